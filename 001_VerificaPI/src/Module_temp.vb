@@ -1,0 +1,15 @@
+Module Module_temp
+
+    ''' <summary>
+    ''' Empty until dirtemp runs; before that, file.xml goes in the current folder.
+    ''' </summary>
+    Public dir_temp As String
+
+    Function dirtemp() As String
+        Dim directory As String
+        directory = System.IO.Path.GetTempPath()
+        dir_temp = directory
+
+        Return dir_temp
+    End Function
+End Module

@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents IncollaImmagineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents SenzaMrginiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConMarginiToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton20 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton21 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton22 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton23 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton25 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDropDownButton2 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents OpzioniColoriToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColoraImmagineToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SostituireColoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents deforma As System.Windows.Forms.CheckBox
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents BlurToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BlueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YellowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YellowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Pictu As System.Windows.Forms.PictureBox
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents catturapdf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnurecenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents direco As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents clipo As System.Windows.Forms.PictureBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VerticaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrizzontaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton17 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents Ruota90ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ruota180ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ruota270ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SpecchioVerticaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

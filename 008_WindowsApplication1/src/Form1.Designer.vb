@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FontToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ruota As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ruota90ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ruota180ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RuoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Opzioni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ScannerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WebcameraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ZoomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomEstensioneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ROSSO As System.Windows.Forms.Label
+    Friend WithEvents a As System.Windows.Forms.TrackBar
+    Friend WithEvents b As System.Windows.Forms.TrackBar
+    Friend WithEvents v As System.Windows.Forms.TrackBar
+    Friend WithEvents r As System.Windows.Forms.TrackBar
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents ALFA As System.Windows.Forms.Label
+    Friend WithEvents BLU As System.Windows.Forms.Label
+    Friend WithEvents VERDE As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents azione As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents OpzioniColoriToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColoraImmagineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Informazioni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InfoFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Infoprog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImmagineVuotaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SenzaMarginiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConMarginiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+End Class

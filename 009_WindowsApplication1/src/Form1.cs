@@ -1,0 +1,1274 @@
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+using Microsoft.VisualBasic.FileIO;
+using System;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.IO;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+using iTextSharp.text.pdf;
+using System.Drawing;
+namespace WindowsApplication1
+{
+	[DesignerGenerated]
+	public class Form1 : Form
+	{
+		private IContainer components;
+		[AccessedThroughProperty("OpenFileDialog1")]
+		private OpenFileDialog _OpenFileDialog1;
+
+		[AccessedThroughProperty("SaveFileDialog1")]
+		private SaveFileDialog _SaveFileDialog1;
+
+		[AccessedThroughProperty("Button2")]
+		private Button _Button2;
+
+		[AccessedThroughProperty("Button1")]
+		private Button _Button1;
+
+		[AccessedThroughProperty("ListBox1")]
+		private ListBox _ListBox1;
+
+		[AccessedThroughProperty("ProgressBar1")]
+		private ProgressBar _ProgressBar1;
+
+		[AccessedThroughProperty("Button3")]
+		private Button _Button3;
+
+		[AccessedThroughProperty("Button4")]
+		private Button _Button4;
+
+		[AccessedThroughProperty("WebBrowser1")]
+		private WebBrowser _WebBrowser1;
+
+		[AccessedThroughProperty("Button5")]
+		private Button _Button5;
+
+		[AccessedThroughProperty("Button6")]
+		private Button _Button6;
+
+		[AccessedThroughProperty("MenuStrip1")]
+		private MenuStrip _MenuStrip1;
+
+		[AccessedThroughProperty("ToolStripMenuItem1")]
+		private ToolStripMenuItem _ToolStripMenuItem1;
+
+		[AccessedThroughProperty("InfoToolStripMenuItem")]
+		private ToolStripMenuItem _InfoToolStripMenuItem;
+
+		[AccessedThroughProperty("LToolStripMenuItem")]
+		private ToolStripMenuItem _LToolStripMenuItem;
+
+		[AccessedThroughProperty("EnglishToolStripMenuItem")]
+		private ToolStripMenuItem _EnglishToolStripMenuItem;
+
+		[AccessedThroughProperty("ItalianoToolStripMenuItem")]
+		private ToolStripMenuItem _ItalianoToolStripMenuItem;
+
+		[AccessedThroughProperty("FrancaiseToolStripMenuItem")]
+		private ToolStripMenuItem _FrancaiseToolStripMenuItem;
+
+		[AccessedThroughProperty("RomanToolStripMenuItem")]
+		private ToolStripMenuItem _RomanToolStripMenuItem;
+
+		[AccessedThroughProperty("SpainToolStripMenuItem")]
+		private ToolStripMenuItem _SpainToolStripMenuItem;
+
+		[DebuggerNonUserCode]
+		public Form1()
+		{
+			// Load is hooked before InitializeComponent runs.
+			base.Load += new EventHandler(Form1_Load);
+			InitializeComponent();
+		}
+
+		[DebuggerNonUserCode]
+		protected override void Dispose(bool disposing)
+		{
+			// base.Dispose runs even if disposing the components throws.
+			try
+			{
+				if (disposing && components != null)
+				{
+					components.Dispose();
+				}
+			}
+			finally
+			{
+				base.Dispose(disposing);
+			}
+		}
+
+		[DebuggerStepThrough]
+		private void InitializeComponent()
+		{
+			ComponentResourceManager a = new ComponentResourceManager(typeof(Form1));
+			OpenFileDialog1 = new OpenFileDialog();
+			SaveFileDialog1 = new SaveFileDialog();
+			Button2 = new Button();
+			Button1 = new Button();
+			ListBox1 = new ListBox();
+			ProgressBar1 = new ProgressBar();
+			Button3 = new Button();
+			Button4 = new Button();
+			WebBrowser1 = new WebBrowser();
+			Button5 = new Button();
+			Button6 = new Button();
+			MenuStrip1 = new MenuStrip();
+			ToolStripMenuItem1 = new ToolStripMenuItem();
+			InfoToolStripMenuItem = new ToolStripMenuItem();
+			LToolStripMenuItem = new ToolStripMenuItem();
+			EnglishToolStripMenuItem = new ToolStripMenuItem();
+			ItalianoToolStripMenuItem = new ToolStripMenuItem();
+			FrancaiseToolStripMenuItem = new ToolStripMenuItem();
+			RomanToolStripMenuItem = new ToolStripMenuItem();
+			SpainToolStripMenuItem = new ToolStripMenuItem();
+			MenuStrip1.SuspendLayout();
+			base.SuspendLayout();
+			OpenFileDialog1.FileName = "OpenFileDialog1";
+			OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf";
+			OpenFileDialog1.RestoreDirectory = true;
+			SaveFileDialog1.Filter = "File RTF  (*.rtf)|*.rtf";
+			Button2.Enabled = false;
+			Button2.FlatStyle = FlatStyle.Popup;
+			Button2.ForeColor = Color.FromArgb(224, 224, 224);
+			Button2.Image = (Image)a.GetObject("Button2.Image");
+			Button2.ImageAlign = ContentAlignment.TopCenter;
+			Button obj = Button2;
+			Point location = new Point(526, 97);
+			obj.Location = location;
+			Button2.Name = "Button2";
+			Button obj2 = Button2;
+			Size size = new Size(110, 60);
+			obj2.Size = size;
+			Button2.TabIndex = 13;
+			Button2.Text = "Unisci Lista PDF";
+			Button2.TextAlign = ContentAlignment.BottomCenter;
+			Button2.UseVisualStyleBackColor = true;
+			Button1.Cursor = Cursors.Hand;
+			Button1.FlatStyle = FlatStyle.Popup;
+			Button1.ForeColor = Color.FromArgb(224, 224, 224);
+			Button1.Image = (Image)a.GetObject("Button1.Image");
+			Button1.ImageAlign = ContentAlignment.TopCenter;
+			Button obj3 = Button1;
+			location = new Point(526, 31);
+			obj3.Location = location;
+			Button1.Name = "Button1";
+			Button obj4 = Button1;
+			size = new Size(110, 60);
+			obj4.Size = size;
+			Button1.TabIndex = 12;
+			Button1.Text = "Carica File PDF";
+			Button1.TextAlign = ContentAlignment.BottomCenter;
+			Button1.UseVisualStyleBackColor = true;
+			ListBox1.BackColor = Color.FromArgb(64, 64, 64);
+			ListBox1.BorderStyle = BorderStyle.None;
+			ListBox1.Font = new Font("Microsoft Sans Serif", 9f, FontStyle.Regular, GraphicsUnit.Point, 0);
+			ListBox1.ForeColor = Color.FromArgb(224, 224, 224);
+			ListBox1.FormattingEnabled = true;
+			ListBox1.HorizontalScrollbar = true;
+			ListBox1.ItemHeight = 15;
+			ListBox obj5 = ListBox1;
+			location = new Point(-2, 30);
+			obj5.Location = location;
+			ListBox1.Name = "ListBox1";
+			ListBox1.ScrollAlwaysVisible = true;
+			ListBox obj6 = ListBox1;
+			size = new Size(522, 105);
+			obj6.Size = size;
+			ListBox1.TabIndex = 14;
+			ProgressBar1.Anchor = (AnchorStyles.Top | AnchorStyles.Left | AnchorStyles.Right);
+			ProgressBar obj7 = ProgressBar1;
+			location = new Point(0, 446);
+			obj7.Location = location;
+			ProgressBar1.Name = "ProgressBar1";
+			ProgressBar obj8 = ProgressBar1;
+			size = new Size(649, 10);
+			obj8.Size = size;
+			ProgressBar1.Style = ProgressBarStyle.Continuous;
+			ProgressBar1.TabIndex = 15;
+			Button3.FlatStyle = FlatStyle.Popup;
+			Button3.ForeColor = Color.FromArgb(224, 224, 224);
+			Button3.Image = (Image)a.GetObject("Button3.Image");
+			Button3.ImageAlign = ContentAlignment.TopCenter;
+			Button obj9 = Button3;
+			location = new Point(526, 363);
+			obj9.Location = location;
+			Button3.Name = "Button3";
+			Button obj10 = Button3;
+			size = new Size(110, 60);
+			obj10.Size = size;
+			Button3.TabIndex = 16;
+			Button3.Text = "Esci Programma";
+			Button3.TextAlign = ContentAlignment.BottomCenter;
+			Button3.UseVisualStyleBackColor = true;
+			Button4.Enabled = false;
+			Button4.FlatStyle = FlatStyle.Popup;
+			Button4.ForeColor = Color.FromArgb(224, 224, 224);
+			Button4.Image = (Image)a.GetObject("Button4.Image");
+			Button4.ImageAlign = ContentAlignment.TopCenter;
+			Button obj11 = Button4;
+			location = new Point(526, 163);
+			obj11.Location = location;
+			Button4.Name = "Button4";
+			Button obj12 = Button4;
+			size = new Size(110, 60);
+			obj12.Size = size;
+			Button4.TabIndex = 17;
+			Button4.Text = "Elimina Riga";
+			Button4.TextAlign = ContentAlignment.BottomCenter;
+			Button4.UseVisualStyleBackColor = true;
+			WebBrowser webBrowser = WebBrowser1;
+			location = new Point(-2, 145);
+			webBrowser.Location = location;
+			WebBrowser webBrowser2 = WebBrowser1;
+			size = new Size(20, 20);
+			webBrowser2.MinimumSize = size;
+			WebBrowser1.Name = "WebBrowser1";
+			WebBrowser webBrowser3 = WebBrowser1;
+			size = new Size(522, 295);
+			webBrowser3.Size = size;
+			WebBrowser1.TabIndex = 18;
+			Button5.FlatStyle = FlatStyle.Popup;
+			Button5.ForeColor = Color.FromArgb(224, 224, 224);
+			Button5.Image = (Image)a.GetObject("Button5.Image");
+			Button5.ImageAlign = ContentAlignment.TopCenter;
+			Button obj13 = Button5;
+			location = new Point(526, 297);
+			obj13.Location = location;
+			Button5.Name = "Button5";
+			Button obj14 = Button5;
+			size = new Size(110, 60);
+			obj14.Size = size;
+			Button5.TabIndex = 19;
+			Button5.Text = "Anteprima";
+			Button5.TextAlign = ContentAlignment.BottomCenter;
+			Button5.UseVisualStyleBackColor = true;
+			Button6.FlatStyle = FlatStyle.Popup;
+			Button6.ForeColor = Color.FromArgb(224, 224, 224);
+			Button6.Image = (Image)a.GetObject("Button6.Image");
+			Button6.ImageAlign = ContentAlignment.TopCenter;
+			Button obj15 = Button6;
+			location = new Point(526, 229);
+			obj15.Location = location;
+			Button6.Name = "Button6";
+			Button obj16 = Button6;
+			size = new Size(110, 60);
+			obj16.Size = size;
+			Button6.TabIndex = 20;
+			Button6.Text = "Inserisci PDF";
+			Button6.TextAlign = ContentAlignment.BottomCenter;
+			Button6.UseVisualStyleBackColor = true;
+			MenuStrip1.BackColor = Color.Transparent;
+			MenuStrip1.Items.AddRange(new ToolStripItem[2]
+			{
+				ToolStripMenuItem1,
+				LToolStripMenuItem
+			});
+			MenuStrip obj17 = MenuStrip1;
+			location = new Point(0, 0);
+			obj17.Location = location;
+			MenuStrip1.Name = "MenuStrip1";
+			MenuStrip1.RenderMode = ToolStripRenderMode.Professional;
+			MenuStrip obj18 = MenuStrip1;
+			size = new Size(646, 24);
+			obj18.Size = size;
+			MenuStrip1.TabIndex = 21;
+			MenuStrip1.Text = "MenuStrip1";
+			ToolStripMenuItem1.DropDownItems.AddRange(new ToolStripItem[1]
+			{
+				InfoToolStripMenuItem
+			});
+			ToolStripMenuItem1.ForeColor = Color.Silver;
+			ToolStripMenuItem1.Name = "ToolStripMenuItem1";
+			ToolStripMenuItem toolStripMenuItem = ToolStripMenuItem1;
+			size = new Size(43, 20);
+			toolStripMenuItem.Size = size;
+			ToolStripMenuItem1.Text = "? ....";
+			InfoToolStripMenuItem.Image = (Image)a.GetObject("InfoToolStripMenuItem.Image");
+			InfoToolStripMenuItem.Name = "InfoToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem2 = InfoToolStripMenuItem;
+			size = new Size(152, 22);
+			toolStripMenuItem2.Size = size;
+			InfoToolStripMenuItem.Text = "Info ....";
+			LToolStripMenuItem.DropDownItems.AddRange(new ToolStripItem[5]
+			{
+				EnglishToolStripMenuItem,
+				ItalianoToolStripMenuItem,
+				FrancaiseToolStripMenuItem,
+				RomanToolStripMenuItem,
+				SpainToolStripMenuItem
+			});
+			LToolStripMenuItem.ForeColor = Color.Silver;
+			LToolStripMenuItem.Name = "LToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem3 = LToolStripMenuItem;
+			size = new Size(50, 20);
+			toolStripMenuItem3.Size = size;
+			LToolStripMenuItem.Text = "Lingua";
+			EnglishToolStripMenuItem.Name = "EnglishToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem4 = EnglishToolStripMenuItem;
+			size = new Size(152, 22);
+			toolStripMenuItem4.Size = size;
+			EnglishToolStripMenuItem.Text = "English";
+			ItalianoToolStripMenuItem.Name = "ItalianoToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem5 = ItalianoToolStripMenuItem;
+			size = new Size(152, 22);
+			toolStripMenuItem5.Size = size;
+			ItalianoToolStripMenuItem.Text = "Italiano";
+			FrancaiseToolStripMenuItem.Name = "FrancaiseToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem6 = FrancaiseToolStripMenuItem;
+			size = new Size(152, 22);
+			toolStripMenuItem6.Size = size;
+			FrancaiseToolStripMenuItem.Text = "Francaise";
+			RomanToolStripMenuItem.Name = "RomanToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem7 = RomanToolStripMenuItem;
+			size = new Size(152, 22);
+			toolStripMenuItem7.Size = size;
+			RomanToolStripMenuItem.Text = "Roman";
+			SpainToolStripMenuItem.Name = "SpainToolStripMenuItem";
+			ToolStripMenuItem toolStripMenuItem8 = SpainToolStripMenuItem;
+			size = new Size(152, 22);
+			toolStripMenuItem8.Size = size;
+			SpainToolStripMenuItem.Text = "Spain";
+			SizeF autoScaleDimensions = (this.AutoScaleDimensions = new SizeF(6f, 13f));
+			base.AutoScaleMode = AutoScaleMode.Font;
+			BackColor = Color.FromArgb(64, 64, 64);
+			size = new Size(646, 459);
+			base.ClientSize = size;
+			base.Controls.Add(Button6);
+			base.Controls.Add(Button5);
+			base.Controls.Add(WebBrowser1);
+			base.Controls.Add(Button4);
+			base.Controls.Add(Button3);
+			base.Controls.Add(ProgressBar1);
+			base.Controls.Add(ListBox1);
+			base.Controls.Add(Button2);
+			base.Controls.Add(Button1);
+			base.Controls.Add(MenuStrip1);
+			base.DoubleBuffered = true;
+			FormBorderStyle = FormBorderStyle.FixedDialog;
+			Icon = (Icon)a.GetObject("$this.Icon");
+			MainMenuStrip = MenuStrip1;
+			MaximizeBox = false;
+			MinimizeBox = false;
+			base.Name = "Form1";
+			StartPosition = FormStartPosition.CenterScreen;
+			Text = "Welvelio PDF ";
+			MenuStrip1.ResumeLayout(false);
+			MenuStrip1.PerformLayout();
+			base.ResumeLayout(false);
+			PerformLayout();
+		}
+
+		internal virtual OpenFileDialog OpenFileDialog1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _OpenFileDialog1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_OpenFileDialog1 = value;
+			}
+		}
+
+		internal virtual SaveFileDialog SaveFileDialog1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _SaveFileDialog1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_SaveFileDialog1 = value;
+			}
+		}
+
+		internal virtual Button Button2
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _Button2;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				// Each control setter moves the Click handler from the old control to the new one.
+				// This stops a replaced control from still firing the handler.
+				EventHandler value2 = Button2_Click_1;
+				if (_Button2 != null)
+				{
+					_Button2.Click -= value2;
+				}
+				_Button2 = value;
+				if (_Button2 != null)
+				{
+					_Button2.Click += value2;
+				}
+			}
+		}
+
+		internal virtual Button Button1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _Button1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = Button1_Click;
+				if (_Button1 != null)
+				{
+					_Button1.Click -= value2;
+				}
+				_Button1 = value;
+				if (_Button1 != null)
+				{
+					_Button1.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ListBox ListBox1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _ListBox1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_ListBox1 = value;
+			}
+		}
+
+		internal virtual ProgressBar ProgressBar1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _ProgressBar1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_ProgressBar1 = value;
+			}
+		}
+
+		internal virtual Button Button3
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _Button3;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = Button3_Click;
+				if (_Button3 != null)
+				{
+					_Button3.Click -= value2;
+				}
+				_Button3 = value;
+				if (_Button3 != null)
+				{
+					_Button3.Click += value2;
+				}
+			}
+		}
+
+		internal virtual Button Button4
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _Button4;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = Button4_Click;
+				if (_Button4 != null)
+				{
+					_Button4.Click -= value2;
+				}
+				_Button4 = value;
+				if (_Button4 != null)
+				{
+					_Button4.Click += value2;
+				}
+			}
+		}
+
+		internal virtual WebBrowser WebBrowser1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _WebBrowser1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_WebBrowser1 = value;
+			}
+		}
+
+		internal virtual Button Button5
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _Button5;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = Button5_Click;
+				if (_Button5 != null)
+				{
+					_Button5.Click -= value2;
+				}
+				_Button5 = value;
+				if (_Button5 != null)
+				{
+					_Button5.Click += value2;
+				}
+			}
+		}
+
+		internal virtual Button Button6
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _Button6;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = Button6_Click;
+				if (_Button6 != null)
+				{
+					_Button6.Click -= value2;
+				}
+				_Button6 = value;
+				if (_Button6 != null)
+				{
+					_Button6.Click += value2;
+				}
+			}
+		}
+
+		internal virtual MenuStrip MenuStrip1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _MenuStrip1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_MenuStrip1 = value;
+			}
+		}
+
+		internal virtual ToolStripMenuItem ToolStripMenuItem1
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _ToolStripMenuItem1;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_ToolStripMenuItem1 = value;
+			}
+		}
+
+		internal virtual ToolStripMenuItem InfoToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _InfoToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = InfoToolStripMenuItem_Click;
+				if (_InfoToolStripMenuItem != null)
+				{
+					_InfoToolStripMenuItem.Click -= value2;
+				}
+				_InfoToolStripMenuItem = value;
+				if (_InfoToolStripMenuItem != null)
+				{
+					_InfoToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ToolStripMenuItem LToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _LToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = LToolStripMenuItem_Click;
+				if (_LToolStripMenuItem != null)
+				{
+					_LToolStripMenuItem.Click -= value2;
+				}
+				_LToolStripMenuItem = value;
+				if (_LToolStripMenuItem != null)
+				{
+					_LToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ToolStripMenuItem EnglishToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _EnglishToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = EnglishToolStripMenuItem_Click;
+				if (_EnglishToolStripMenuItem != null)
+				{
+					_EnglishToolStripMenuItem.Click -= value2;
+				}
+				_EnglishToolStripMenuItem = value;
+				if (_EnglishToolStripMenuItem != null)
+				{
+					_EnglishToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ToolStripMenuItem ItalianoToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _ItalianoToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = ItalianoToolStripMenuItem_Click;
+				if (_ItalianoToolStripMenuItem != null)
+				{
+					_ItalianoToolStripMenuItem.Click -= value2;
+				}
+				_ItalianoToolStripMenuItem = value;
+				if (_ItalianoToolStripMenuItem != null)
+				{
+					_ItalianoToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ToolStripMenuItem FrancaiseToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _FrancaiseToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = FrancaiseToolStripMenuItem_Click;
+				if (_FrancaiseToolStripMenuItem != null)
+				{
+					_FrancaiseToolStripMenuItem.Click -= value2;
+				}
+				_FrancaiseToolStripMenuItem = value;
+				if (_FrancaiseToolStripMenuItem != null)
+				{
+					_FrancaiseToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ToolStripMenuItem RomanToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _RomanToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = RomanToolStripMenuItem_Click;
+				if (_RomanToolStripMenuItem != null)
+				{
+					_RomanToolStripMenuItem.Click -= value2;
+				}
+				_RomanToolStripMenuItem = value;
+				if (_RomanToolStripMenuItem != null)
+				{
+					_RomanToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		internal virtual ToolStripMenuItem SpainToolStripMenuItem
+		{
+			[DebuggerNonUserCode]
+			get
+			{
+				return _SpainToolStripMenuItem;
+			}
+			[DebuggerNonUserCode]
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler value2 = SpainToolStripMenuItem_Click;
+				if (_SpainToolStripMenuItem != null)
+				{
+					_SpainToolStripMenuItem.Click -= value2;
+				}
+				_SpainToolStripMenuItem = value;
+				if (_SpainToolStripMenuItem != null)
+				{
+					_SpainToolStripMenuItem.Click += value2;
+				}
+			}
+		}
+
+		/// <summary>
+		/// Appends Module1.pipo to the list and refreshes Module1.indice. Merging needs at least
+		/// two entries, and removing needs at least one.
+		/// </summary>
+		private void LISTA()
+		{
+			ListBox1.Items.Add(Module1.pipo);
+			Module1.indice = ListBox1.Items.Count;
+			if (Module1.indice > 1)
+			{
+				Button2.Enabled = true;
+			}
+			if (Module1.indice < 1)
+			{
+				Button4.Enabled = false;
+			}
+			else
+			{
+				Button4.Enabled = true;
+			}
+		}
+
+		/// <summary>
+		/// Adds one chosen PDF to the end of the list.
+		/// </summary>
+		private void Button1_Click(object sender, EventArgs e)
+		{
+			try
+			{
+				OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf";
+				if (OpenFileDialog1.ShowDialog() != DialogResult.OK)
+				{
+					return;
+				}
+				Module1.pipo = OpenFileDialog1.FileName;
+				// "OpenFileDialog1" is the file name the dialog starts with in
+				// InitializeComponent, so a result equal to it is not added.
+				if (!Operators.CompareString(Module1.pipo, "OpenFileDialog1", false).Equals(0))
+				{
+					LISTA();
+				}
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		/// <summary>
+		/// Handles the merge button. It runs four steps in order: ask where to save, copy the list
+		/// into the work folder, merge, then clean up. A successful merge deletes the work folder
+		/// and ends the application, so nothing after ELABO runs in the same session.
+		/// </summary>
+		private void Button2_Click_1(object sender, EventArgs e)
+		{
+			ProgressBar1.Value = 0;
+			bool flag = salva();
+			if (flag)
+			{
+				bool flag2 = prep();
+				if (!flag)
+				{
+					int num = (int)MessageBox.Show(Module1.lig[10]);
+					erasefile();
+					ProjectData.EndApp();
+				}
+				if (flag && flag2)
+				{
+					ELABO();
+					int num2 = (int)MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
+					erasefile();
+					ProjectData.EndApp();
+				}
+				else
+				{
+					int num3 = (int)MessageBox.Show(Module1.lig[8]);
+				}
+			}
+		}
+
+		/// <summary>
+		/// Returns true only when a save path was chosen, and stores that path in Module1.miofile.
+		/// Otherwise it clears Module1.miofile.
+		/// </summary>
+		private bool salva()
+		{
+			bool result;
+			try
+			{
+				SaveFileDialog1.Filter = "File PDF (*.pdf)|*.pdf";
+				SaveFileDialog1.ShowDialog();
+				if (!Operators.CompareString(SaveFileDialog1.FileName, "", false).Equals(0))
+				{
+					Module1.miofile = SaveFileDialog1.FileName;
+					result = true;
+				}
+				else
+				{
+					result = false;
+					Module1.miofile = "";
+				}
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				result = false;
+				ProjectData.ClearProjectError();
+			}
+			return result;
+		}
+
+		/// <summary>
+		/// Copies every list entry into the work folder under a name built from its list position,
+		/// padded to three digits. Index 7 becomes "007.pdf" and index 12 becomes "012.pdf".
+		/// Because of the padding, a plain name sort in ELABO gives back the order of the list, and
+		/// the same source file can appear more than once.
+		/// </summary>
+		private bool prep()
+		{
+			// Old copies are removed first. Otherwise PDFs left from an earlier run would be
+			// picked up by ELABO's "*.PDF" scan and merged in.
+			erasefile1();
+			int num = 0;
+			// Module1.indice holds the list count, so the loop covers indices 0 to count - 1.
+			int num2 = checked(Module1.indice - 1);
+			for (int i = num; i <= num2; i = checked(i + 1))
+			{
+				string text = Conversions.ToString(ListBox1.Items[i]);
+				string text2 = Strings.Trim(Conversion.Str(i));
+				switch (Strings.Len(text2))
+				{
+				case 1:
+					text2 = "00" + text2;
+					break;
+				case 2:
+					text2 = "0" + text2;
+					break;
+				}
+				string text3 = Module1.datamio + text2 + ".pdf";
+				WindowsApplication1.My.MyProject.Computer.FileSystem.CopyFile(text, text3);
+			}
+			return true;
+		}
+
+		/// <summary>
+		/// Deletes the whole work folder and its contents. Errors are swallowed, so exiting never
+		/// stops on a locked file.
+		/// </summary>
+		private void erasefile()
+		{
+			try
+			{
+				WindowsApplication1.My.MyProject.Computer.FileSystem.DeleteDirectory(Module1.datamio, DeleteDirectoryOption.DeleteAllContents);
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		private void erasefile1()
+		{
+			try
+			{
+				DirectoryInfo directoryInfo = new DirectoryInfo(Module1.datamio);
+				FileInfo[] files = directoryInfo.GetFiles("*.pdf", System.IO.SearchOption.TopDirectoryOnly);
+				FileInfo[] array = files;
+				foreach (FileInfo fileInfo in array)
+				{
+					fileInfo.Delete();
+				}
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		/// <summary>
+		/// Sets up the work folder "dir_temp_pdf" under the user's temp directory before the
+		/// language data is read. Any failure is only shown to the user, and the form still opens.
+		/// </summary>
+		private void Form1_Load(object sender, EventArgs e)
+		{
+			try
+			{
+				Module1.datamiox = WindowsApplication1.My.MyProject.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\\";
+				Module1.datamioy = WindowsApplication1.My.MyProject.Computer.FileSystem.SpecialDirectories.Temp + "\\";
+				Module1.datamio = WindowsApplication1.My.MyProject.Computer.FileSystem.SpecialDirectories.Temp + "\\";
+				// CreateDirectory does nothing if the folder already exists, so restarting does
+				// not fail.
+				Directory.CreateDirectory(Module1.datamio + "dir_temp_pdf\\");
+				Module1.datamio += "dir_temp_pdf\\";
+				Module1.datamioy += "dir_temp_pdf";
+				Module1.leggi();
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		/// <summary>
+		/// Appends every page of one PDF to the open document, keeping each page's size and
+		/// rotation.
+		/// </summary>
+		private void AddPdf(string sInFilePath, ref iTextSharp.text.Document oPdfDoc, ref PdfWriter oPdfWriter)
+		{
+			PdfContentByte directContent = oPdfWriter.DirectContent;
+			PdfReader pdfReader = new PdfReader(sInFilePath);
+			int numberOfPages = pdfReader.NumberOfPages;
+			int num = 0;
+			// iTextSharp page numbers start at 1, so the counter is incremented before it is used.
+			while (num < numberOfPages)
+			{
+				num = checked(num + 1);
+				int pageRotation = pdfReader.GetPageRotation(num);
+				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, num);
+				// The page size has to be set before NewPage, because it applies to the page that
+				// NewPage opens. Rotated pages use the rotated size, so an A4 page turned by 90
+				// degrees comes out landscape.
+				oPdfDoc.SetPageSize(pdfReader.GetPageSizeWithRotation(num));
+				oPdfDoc.NewPage();
+				// For 90 and 270 degrees, the matrix (0, -1, 1, 0) turns the imported page a
+				// quarter turn. Shifting it up by the rotated height brings it back into the
+				// visible area. Every other rotation is placed unchanged.
+				if (pageRotation == 90 || pageRotation == 270)
+				{
+					directContent.AddTemplate(importedPage, 0f, -1f, 1f, 0f, 0f, pdfReader.GetPageSizeWithRotation(num).Height);
+				}
+				else
+				{
+					directContent.AddTemplate(importedPage, 1f, 0f, 0f, 1f, 0f, 0f);
+				}
+			}
+		}
+
+		/// <summary>
+		/// Merges every PDF in the work folder into Module1.miofile, in name order.
+		/// Module1.datamioy names the same folder as Module1.datamio, just without the trailing
+		/// backslash.
+		/// </summary>
+		private void ELABO()
+		{
+			string path = Module1.datamioy;
+			DirectoryInfo directoryInfo = new DirectoryInfo(path);
+			string text = Module1.miofile;
+			// With no output path chosen, nothing is written.
+			if (Operators.CompareString(Module1.miofile, "", false).Equals(0))
+			{
+				return;
+			}
+			// An existing output file is deleted up front. If it cannot be deleted, the merge
+			// stops here and the old file stays.
+			if (System.IO.File.Exists(text))
+			{
+				try
+				{
+					System.IO.File.Delete(text);
+				}
+				catch (Exception ex)
+				{
+					ProjectData.SetProjectError(ex);
+					Exception ex2 = ex;
+					Console.WriteLine(Module1.lig[6] + text + Module1.lig[7]);
+					ProjectData.ClearProjectError();
+					return;
+				}
+			}
+			string[] files = Directory.GetFiles(path, "*.PDF");
+			// An empty folder produces no output file at all.
+			if (files.Length == 0)
+			{
+				return;
+			}
+			iTextSharp.text.Document document = new iTextSharp.text.Document();
+			PdfWriter instance = PdfWriter.GetInstance(document, new FileStream(text, FileMode.Create));
+			document.Open();
+			// The names carry the three-digit list position, so this sort decides the page order
+			// of the result.
+			Array.Sort(files);
+			int num = 0;
+			int num2 = checked(unchecked((int)files.Length) - 1);
+			for (int i = num; i <= num2; i = checked(i + 1))
+			{
+				string text2 = files[i];
+				FileInfo fileInfo = new FileInfo(text2);
+				// Progress moves per file, not per page. With 3 files it goes 33, 67, 100.
+				ProgressBar1.Value = (int)Math.Round(checked((double)(i + 1) / (double)unchecked((int)files.Length) * 100.0));
+				// A file that fails to read is logged to the console and skipped, and the merge
+				// carries on with the rest.
+				try
+				{
+					AddPdf(text2, ref document, ref instance);
+				}
+				catch (Exception ex3)
+				{
+					ProjectData.SetProjectError(ex3);
+					Exception ex4 = ex3;
+					Console.WriteLine(text2 + "\t" + ex4.Message);
+					ProjectData.ClearProjectError();
+				}
+			}
+			// The document is closed before the writer. If closing fails, the partly written
+			// output file is deleted.
+			try
+			{
+				document.Close();
+				instance.Close();
+			}
+			catch (Exception ex5)
+			{
+				ProjectData.SetProjectError(ex5);
+				Exception ex6 = ex5;
+				Console.WriteLine(ex6.Message);
+				try
+				{
+					System.IO.File.Delete(text);
+				}
+				catch (Exception ex7)
+				{
+					ProjectData.SetProjectError(ex7);
+					Exception ex8 = ex7;
+					ProjectData.ClearProjectError();
+				}
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		/// <summary>
+		/// Removes the work folder before ending, so copies made by prep do not stay in temp.
+		/// </summary>
+		private void Button3_Click(object sender, EventArgs e)
+		{
+			erasefile();
+			ProjectData.EndApp();
+		}
+
+		/// <summary>
+		/// Removes the selected entry and re-applies the button rules from LISTA. Dropping below
+		/// two entries disables merging again.
+		/// </summary>
+		private void Button4_Click(object sender, EventArgs e)
+		{
+			if (ListBox1.SelectedIndex == -1)
+			{
+				return;
+			}
+			ListBox1.Items.RemoveAt(ListBox1.SelectedIndex);
+			Module1.indice = ListBox1.Items.Count;
+			if (Module1.indice > 1)
+			{
+				Button2.Enabled = true;
+			}
+			else
+			{
+				Button2.Enabled = false;
+			}
+			if (Module1.indice < 1)
+			{
+				Button4.Enabled = false;
+			}
+			else
+			{
+				Button4.Enabled = true;
+			}
+		}
+
+		/// <summary>
+		/// Inserts a new file before the selected entry, which moves that entry one place down.
+		/// Nothing happens without a selection.
+		/// </summary>
+		private void Button6_Click(object sender, EventArgs e)
+		{
+			try
+			{
+				if (ListBox1.SelectedIndex != -1)
+				{
+					OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf";
+					if (OpenFileDialog1.ShowDialog() != DialogResult.OK)
+					{
+						return;
+					}
+					Module1.pipo = OpenFileDialog1.FileName;
+					if (!Operators.CompareString(Module1.pipo, "OpenFileDialog1", false).Equals(0))
+					{
+						ListBox1.Items.Insert(ListBox1.SelectedIndex, Module1.pipo);
+						Module1.indice = ListBox1.Items.Count;
+						if (Module1.indice > 1)
+						{
+							Button2.Enabled = true;
+						}
+						else
+						{
+							Button2.Enabled = false;
+						}
+						if (Module1.indice < 1)
+						{
+							Button4.Enabled = false;
+						}
+						else
+						{
+							Button4.Enabled = true;
+						}
+					}
+				}
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		private void InfoToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+			WindowsApplication1.My.MyProject.Forms.AboutBox1.Show();
+		}
+
+		/// <summary>
+		/// Previews the selected file by handing its path to the embedded browser. Navigation
+		/// errors are ignored.
+		/// </summary>
+		private void Button5_Click(object sender, EventArgs e)
+		{
+			if (ListBox1.SelectedIndex == -1)
+			{
+				return;
+			}
+			try
+			{
+				string url = Conversions.ToString(ListBox1.Items[ListBox1.SelectedIndex]);
+				WebBrowser1.Navigate(url);
+			}
+			catch (Exception ex)
+			{
+				ProjectData.SetProjectError(ex);
+				Exception ex2 = ex;
+				ProjectData.ClearProjectError();
+			}
+		}
+
+		private void EnglishToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+			Module1.check_elimina(1);
+			Module1.lingua = "English";
+		}
+
+		private void ItalianoToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+			Module1.check_elimina(2);
+			Module1.lingua = "Italiano";
+		}
+
+		private void FrancaiseToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+			Module1.check_elimina(4);
+			Module1.lingua = "Francaise";
+		}
+
+		private void RomanToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+			Module1.check_elimina(3);
+			Module1.lingua = "Roman";
+		}
+
+		private void SpainToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+			Module1.check_elimina(6);
+			Module1.lingua = "Spain";
+		}
+
+		private void LToolStripMenuItem_Click(object sender, EventArgs e)
+		{
+		}
+	}
+}
