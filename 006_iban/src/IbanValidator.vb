@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-Module IbanValidator
+Public Module IbanValidator
     ' La validazione CheckDigit è basata sull'algoritmo descritto 
     ' nello standard ISO 7064:2003 per la verifica di integrità di alfanumerici
     ' (« Mod 97-10 »).

@@ -1,0 +1,58 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>
+''' Answers the modal windows that a test's call opens, as a user would: a WinForms Timer, started before
+''' the call, looks through Application.OpenForms on each tick. A message box has its text kept in Messages
+''' and is answered with the next of Answers (its first button when none is left); a file dialog gets the next
+''' of Files in its "File name:" box and its Open/Save button pressed. Any other window goes to OnOther.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Files As New Queue(Of String)
+    Public OnOther As Action(Of Form)
+    Private WithEvents Clock As New Timer With {.Interval = 50}
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+
+    Public Sub New(ParamArray files As String())
+        For Each f In files
+            Me.Files.Enqueue(f)
+        Next
+        Clock.Start()
+    End Sub
+
+    Private Sub Clock_Tick(sender As Object, e As EventArgs) Handles Clock.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            Select Case f.GetType().Name
+                Case "MessageBoxForm"
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", Hidden).GetValue(f)))
+                    Dim buttons = CType(f.GetType().GetField("buttons", Hidden).GetValue(f), Button())
+                    Dim pick = buttons.First(Function(b) b IsNot Nothing)
+                    If Answers.Count > 0 Then
+                        Dim want = Answers.Dequeue().ToString()
+                        pick = buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = want)
+                    End If
+                    pick.PerformClick()
+                Case "DialogForm"
+                    Dim owner = f.GetType().GetField("owner", Hidden).GetValue(f)
+                    If TypeOf owner Is FileDialog AndAlso Files.Count > 0 Then
+                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(owner), ComboBox).Text = Files.Dequeue()
+                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button).PerformClick()
+                    ElseIf OnOther IsNot Nothing Then
+                        OnOther(f)
+                    End If
+                Case Else
+                    If f.Modal AndAlso OnOther IsNot Nothing Then OnOther(f)
+            End Select
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Stop()
+        Clock.Dispose()
+    End Sub
+End Class
