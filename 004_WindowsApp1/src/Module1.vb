@@ -130,4 +130,17 @@ Module Module1
 
 
     End Sub
+
+    ' The start: the model's path comes from the command line; preview, its meshes, then its OBJ copy in the temp folder.
+    Sub Main(args As String())
+        If args.Length = 0 Then
+            Console.WriteLine("Uso: WindowsApp1 modello.obj")
+            Return
+        End If
+        immax(args(0))
+        Dim s As Scene = New Scene()
+        s.Open(args(0))
+        FindMeshes(s.RootNode)
+        disa(args(0), 0)
+    End Sub
 End Module
