@@ -7,6 +7,7 @@ Public Module VerificaVies
     Public Function VerificaPartitaIvaVies(ByVal codiceStato As String, ByVal partitaIva As String) As Boolean
         ' ENDPOINT VIES:
         Dim viesEndpoint As String = "https://ec.europa.eu/taxation_customs/vies/services/checkVatService"
+        viesEndpoint = If(Environment.GetEnvironmentVariable("VIES_ENDPOINT"), viesEndpoint)
 
         ' PULIZIA E NORMALIZZAZIONE:
         ' Carattere di spazio nella partita IVA - non ammesso da VIES
