@@ -19,6 +19,7 @@ Namespace Global.iTextSharp.text.pdf.parser
                 file.ReOpen()
                 file.Seek(0)
                 file.ReadFully(bytes)
+                file.Close()
                 lastDocument = UglyToad.PdfPig.PdfDocument.Open(bytes)
                 lastReader = reader
             End If
