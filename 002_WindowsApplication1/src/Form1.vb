@@ -81,6 +81,7 @@ Public Class Form1
             ' Cleared before the dialog so a failed or skipped open leaves no path from an earlier
             ' PDF for the preview.
             miofile = ""
+            OpenFileDialog1.FileName = ""
             OpenFileDialog1.ShowDialog()
             miof = OpenFileDialog1.FileName
             Refresh()
