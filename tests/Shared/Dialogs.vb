@@ -41,7 +41,8 @@ Public Class Dialogs
                     Dim owner = f.GetType().GetField("owner", Hidden).GetValue(f)
                     If TypeOf owner Is FileDialog AndAlso Files.Count > 0 Then
                         CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(owner), ComboBox).Text = Files.Dequeue()
-                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button).PerformClick()
+                        ' Pressed after this tick, so that a question it raises (overwrite?) is answered by the next ones.
+                        f.BeginInvoke(New Action(AddressOf CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button).PerformClick))
                     ElseIf OnOther IsNot Nothing Then
                         OnOther(f)
                     End If
