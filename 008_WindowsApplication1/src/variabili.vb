@@ -226,7 +226,8 @@ Module variabili
                 .ToolStripMenuItem6.Text = lig(309)
                 .GrigioToolStripMenuItem.Text = lig(27)
                 .NegativoToolStripMenuItem.Text = lig(28)
-                .SeppiaToolStripMenuItem.Text = lig(29)
+                .SeppiaToolStripMenuItem1.Text = lig(29)
+                .FreezerToolStripMenuItem1.Text = lig(30)
                 .ToolStripButton29.Text = lig(31) 'luminosita
                 .ToolStripButton30.Text = lig(32) 'scuro
                 .ToolStripButton31.Text = lig(33) 'contrasto
