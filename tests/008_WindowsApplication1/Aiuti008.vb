@@ -96,15 +96,14 @@ Public Module Aiuti008
     End Function
 
     ''' <summary>
-    ''' Runs one test of this assembly in another process with FIGLIO008 = modo, for a job that ends its process;
-    ''' returns the exit code (the output goes to the message of a failed assertion).
+    ''' Runs one test of this assembly in another process with FIGLIO008 = modo, for a job that ends its process
+    ''' (End: the run stops there, so a test that passes prints no result); returns the runner's output.
     ''' </summary>
-    Public Function Figlio(metodo As MethodBase, modo As String, tmp As String) As Integer
+    Public Function Figlio(metodo As MethodBase, modo As String, tmp As String) As String
         Dim p = Processo($"""{Environment.GetCommandLineArgs()(0)}"" ""{metodo.DeclaringType.Assembly.Location}"" -method ""{metodo.DeclaringType.FullName}.{metodo.Name}"" -noshadow -appdomains required", tmp, modo)
         Dim uscita = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        If p.ExitCode <> 0 Then Console.WriteLine(uscita)
-        Return p.ExitCode
+        Return uscita
     End Function
 
     ''' <summary>

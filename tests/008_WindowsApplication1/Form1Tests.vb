@@ -205,6 +205,7 @@ Public Class Form1Tests
                 recenti.DropDownItems(0).PerformClick()
                 Assert.Equal("Image TorsaLor - " & img & Lig(65), f.Text)
                 Assert.Equal(Color.Blue.ToArgb(), Argb(Campo(f, "PictureBox1").Image, 7, 5))
+                File.WriteAllText(Path.Combine(Path.GetTempPath(), "riaperta"), "")
             End If
             Using d As New Dialogs()
                 d.Answers.Enqueue(DialogResult.Yes)
@@ -217,11 +218,12 @@ Public Class Form1Tests
             Dim cad = Path.Combine(Directory.CreateDirectory(Path.Combine(tmp, "TorsaLor24")).FullName, "immacadvet.bmp")
             File.Copy(Immagine("cad.bmp"), cad, True)
             Dim questo = Reflection.MethodBase.GetCurrentMethod()
-            Assert.Equal(0, Figlio(questo, "esci", tmp))
+            Assert.DoesNotContain("[FAIL]", Figlio(questo, "esci", tmp))
             Assert.Contains(img, File.ReadAllLines(Directory.GetFiles(Path.Combine(home, ".config"), "recenti.txt", SearchOption.AllDirectories).Single()))
             Assert.False(File.Exists(cad))
             Assert.False(Directory.Exists(Path.Combine(tmp, "importa_formati")))
-            Assert.Equal(0, Figlio(questo, "riapri", tmp))
+            Assert.DoesNotContain("[FAIL]", Figlio(questo, "riapri", tmp))
+            Assert.True(File.Exists(Path.Combine(tmp, "riaperta")))
         End If
     End Sub
 End Class
