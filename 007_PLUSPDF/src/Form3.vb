@@ -204,7 +204,7 @@ Public Class Form3
             ' Needed for the drag-and-drop reordering below.
             ListBox1.AllowDrop = True
             Me.Text = lig(44)
-            menu.carica_menu1()
+            PLUS_PDF.menu.carica_menu1()
             rese()
 
         Catch ex As Exception
@@ -225,11 +225,13 @@ Public Class Form3
             ' are kept.
             oPdfDoc.SetPageSize(oPdfReader.GetPageSizeWithRotation(iCurrentPage))
             oPdfDoc.NewPage()
-            ' For a rotated page the matrix maps (x, y) to (y, h - x), which turns the content
+            ' For a page rotated by 90 the matrix maps (x, y) to (y, h - x), which turns the content
             ' into the swapped size. For example, A4 with /Rotate 90 gives an 842 x 595 page with
-            ' h = 595.
-            If rotation = 90 Or rotation = 270 Then
+            ' h = 595. For 270 it maps (x, y) to (w - y, x), with w = 842.
+            If rotation = 90 Then
                 oPdfContent.AddTemplate(oPdfImportedPage, 0, -1.0F, 1.0F, 0, 0, oPdfReader.GetPageSizeWithRotation(iCurrentPage).Height)
+            ElseIf rotation = 270 Then
+                oPdfContent.AddTemplate(oPdfImportedPage, 0, 1.0F, -1.0F, 0, oPdfReader.GetPageSizeWithRotation(iCurrentPage).Width, 0)
             Else
                 oPdfContent.AddTemplate(oPdfImportedPage, 1.0F, 0, 0, 1.0F, 0, 0)
             End If
@@ -255,7 +257,7 @@ Public Class Form3
                 Exit Sub
             End Try
         End If
-        Dim fFiles As String() = System.IO.Directory.GetFiles(sDirectoryPath, "*.PDF")
+        Dim fFiles As String() = System.IO.Directory.GetFiles(sDirectoryPath, "*.pdf")
         If fFiles.Length = 0 Then Exit Sub
         Dim oPdfDoc As New Document()
         Dim oPdfWriter As PdfWriter = PdfWriter.GetInstance(oPdfDoc, New System.IO.FileStream(sOutFilePath, System.IO.FileMode.Create))

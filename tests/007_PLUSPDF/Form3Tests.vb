@@ -1,0 +1,79 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+Imports PLUS_PDF
+Imports Xunit
+
+Public Class Form3Tests
+    Inherits Avvio
+
+    Private Function Unione() As Form3
+        Avvia()
+        Dim f3 = DefaultForm(Of Form3)()
+        f3.Show()
+        Return f3
+    End Function
+
+    <Fact>
+    Public Sub LElencoSiComponeAggiungendoInserendoTogliendoESvuotando()
+        Dim f3 = Unione()
+        Dim a = CreaPdf("a", PageSize.A4), b = CreaPdf("b", PageSize.A4), c = CreaPdf("c", PageSize.A4)
+        Using d As New Dialogs($"""{a}"" ""{b}""")
+            f3.Button1.PerformClick()
+        End Using
+        Assert.Equal({a, b}, f3.ListBox1.Items.Cast(Of String))
+        f3.ListBox1.SelectedIndex = 1
+        Using d As New Dialogs(c)
+            f3.Button6.PerformClick()
+        End Using
+        Assert.Equal({a, c, b}, f3.ListBox1.Items.Cast(Of String))
+        ' Drag b with the right button and drop it on the first row, as the mouse does.
+        Dim da = f3.ListBox1.PointToScreen(Drawing.Point.Add(f3.ListBox1.GetItemRectangle(2).Location, New Drawing.Size(20, 5)))
+        Dim su = f3.ListBox1.PointToScreen(Drawing.Point.Add(f3.ListBox1.GetItemRectangle(0).Location, New Drawing.Size(20, 5)))
+        Dim mouse = Process.Start("xdotool", $"mousemove {da.X} {da.Y} sleep 0.3 mousedown 3 mousemove {da.X} {da.Y - 5} sleep 0.3 mousemove {su.X} {su.Y} sleep 0.3 mouseup 3")
+        Do Until mouse.HasExited
+            Application.DoEvents()
+        Loop
+        Application.DoEvents()
+        Assert.Equal({b, a, c}, f3.ListBox1.Items.Cast(Of String))
+        f3.ListBox1.SelectedIndex = 1
+        f3.Button4.PerformClick()
+        Assert.Equal({b, c}, f3.ListBox1.Items.Cast(Of String))
+        f3.Button7.PerformClick()
+        Assert.Empty(f3.ListBox1.Items)
+        Assert.False(f3.Button2.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UnisceNellOrdineDellElencoEChiudendoSvuotaLaCartella()
+        Dim f3 = Unione()
+        Dim ruotata = CreaPdf("ruotata", PageSize.A4)
+        Dim rd As New PdfReader(ruotata)
+        rd.GetPageN(1).Put(PdfName.Rotate, New PdfNumber(270))
+        Dim girata = Path.Combine(Cartella, "girata.pdf")
+        Using st As New PdfStamper(rd, New FileStream(girata, FileMode.Create))
+        End Using
+        Dim due = CreaPdf("due", PageSize.A4, PageSize.A5), orizzontale = CreaPdf("orizzontale", PageSize.A3.Rotate())
+        Dim unito = Path.Combine(Cartella, "unito.pdf")
+        Using d As New Dialogs($"""{girata}"" ""{due}"" ""{orizzontale}""", unito)
+            f3.Button1.PerformClick()
+            f3.Button2.PerformClick()
+            Assert.Equal({lig(36) & vbLf & unito}, d.Messages)
+        End Using
+        Dim r As New PdfReader(unito)
+        Assert.Equal({"842x595", "595x842", "420x595", "1191x842"},
+                     Enumerable.Range(1, r.NumberOfPages).Select(Function(p) $"{r.GetPageSizeWithRotation(p).Width:0}x{r.GetPageSizeWithRotation(p).Height:0}"))
+        ' A page shown turned by 270 degrees keeps its look: the text that stood at the top left of the upright
+        ' page is at the bottom left of the turned one, as the source is viewed.
+        Using pig = UglyToad.PdfPig.PdfDocument.Open(unito)
+            Dim lettera = pig.GetPage(1).Letters.First(Function(l) l.Value = "r")
+            Assert.True(lettera.GlyphRectangle.Left < 421 AndAlso lettera.GlyphRectangle.Bottom < 297, lettera.GlyphRectangle.ToString())
+            Assert.StartsWith("due pagina 2", pig.GetPage(3).Text)
+        End Using
+        Assert.Equal(3, Directory.GetFiles(datamioy, "*.pdf").Length)
+        f3.Button3.PerformClick()
+        Assert.Empty(Directory.GetFiles(datamioy, "*.pdf"))
+        Assert.False(f3.Visible)
+    End Sub
+End Class
