@@ -671,6 +671,7 @@ Partial Class Form2
         '
         Me.RichTextBoxPrintCtrl1.AcceptsTab = True
         Me.RichTextBoxPrintCtrl1.AutoWordSelection = True
+        Me.RichTextBoxPrintCtrl1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.RichTextBoxPrintCtrl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.RichTextBoxPrintCtrl1.Font = New System.Drawing.Font("Arial Narrow", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.RichTextBoxPrintCtrl1.Location = New System.Drawing.Point(0, 58)
