@@ -7,9 +7,12 @@ Public Class PdfManipulation2
     ''' </summary>
     Public Shared Sub xCreateBlankPdf(ByVal pageSize As iTextSharp.text.Rectangle, ByVal path As String)
         Dim doc As New iTextSharp.text.Document(pageSize)
-        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New IO.FileStream(path, IO.FileMode.Create))
-        doc.Open()
-        doc.Add(New iTextSharp.text.Paragraph(testo_nuovo))
-        doc.Close()
+        ' The served iTextSharp leaves the stream open when the document closes: it is closed here.
+        Using fs As New IO.FileStream(path, IO.FileMode.Create)
+            iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
+            doc.Open()
+            doc.Add(New iTextSharp.text.Paragraph(testo_nuovo))
+            doc.Close()
+        End Using
     End Sub
 End Class
