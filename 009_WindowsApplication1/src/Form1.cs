@@ -905,7 +905,7 @@ namespace WindowsApplication1
 		private bool prep()
 		{
 			// Old copies are removed first. Otherwise PDFs left from an earlier run would be
-			// picked up by ELABO's "*.PDF" scan and merged in.
+			// picked up by ELABO's "*.pdf" scan and merged in.
 			erasefile1();
 			int num = 0;
 			// Module1.indice holds the list count, so the loop covers indices 0 to count - 1.
@@ -1016,12 +1016,17 @@ namespace WindowsApplication1
 				// degrees comes out landscape.
 				oPdfDoc.SetPageSize(pdfReader.GetPageSizeWithRotation(num));
 				oPdfDoc.NewPage();
-				// For 90 and 270 degrees, the matrix (0, -1, 1, 0) turns the imported page a
-				// quarter turn. Shifting it up by the rotated height brings it back into the
-				// visible area. Every other rotation is placed unchanged.
-				if (pageRotation == 90 || pageRotation == 270)
+				// For 90 degrees, the matrix (0, -1, 1, 0) turns the imported page a quarter turn.
+				// Shifting it up by the rotated height brings it back into the visible area. For 270,
+				// (0, 1, -1, 0) turns it the other way, shifted right by the rotated width. Every
+				// other rotation is placed unchanged.
+				if (pageRotation == 90)
 				{
 					directContent.AddTemplate(importedPage, 0f, -1f, 1f, 0f, 0f, pdfReader.GetPageSizeWithRotation(num).Height);
+				}
+				else if (pageRotation == 270)
+				{
+					directContent.AddTemplate(importedPage, 0f, 1f, -1f, 0f, pdfReader.GetPageSizeWithRotation(num).Width, 0f);
 				}
 				else
 				{
@@ -1062,7 +1067,7 @@ namespace WindowsApplication1
 					return;
 				}
 			}
-			string[] files = Directory.GetFiles(path, "*.PDF");
+			string[] files = Directory.GetFiles(path, "*.pdf");
 			// An empty folder produces no output file at all.
 			if (files.Length == 0)
 			{
