@@ -130,20 +130,22 @@ Partial Public Class Form1
     Private Sub settar()
         Try
             datax = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\"
-            datamioy = My.Computer.FileSystem.SpecialDirectories.Temp & "\"
-            datamio = My.Computer.FileSystem.SpecialDirectories.Temp & "\"
-            datato = datamio & "TorsaLor24\"
-            datima = datamio & "pass_pdf\"
-            passaggi = datamio & "importa_formati\"
+            ' The temp folders end in "/", which Windows takes too: Image.Save and Image.FromFile hand the
+            ' path to native code, which under Mono would take "\" as part of the file name.
+            datamioy = My.Computer.FileSystem.SpecialDirectories.Temp & "/"
+            datamio = My.Computer.FileSystem.SpecialDirectories.Temp & "/"
+            datato = datamio & "TorsaLor24/"
+            datima = datamio & "pass_pdf/"
+            passaggi = datamio & "importa_formati/"
             ' eli1 runs while datamio still points at the bare temp folder. datamio is narrowed to
             ' Bmp_Image_TorsaLor only further down.
             eli1()
-            Directory.CreateDirectory(datamio & "Bmp_Image_TorsaLor\")
+            Directory.CreateDirectory(datamio & "Bmp_Image_TorsaLor/")
             Directory.CreateDirectory(passaggi)
-            datamio = datamio & "Bmp_Image_TorsaLor\"
+            datamio = datamio & "Bmp_Image_TorsaLor/"
             ' datamioy now equals datato. controlla_img depends on this path, so settar must run
             ' first.
-            datamioy = datamioy & "TorsaLor24\"
+            datamioy = datamioy & "TorsaLor24/"
             If Not My.Computer.FileSystem.DirectoryExists(datato) Then
                 Directory.CreateDirectory(datato)
             End If
