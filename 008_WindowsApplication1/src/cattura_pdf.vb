@@ -48,6 +48,24 @@ Public Class cattura_pdf
         Catch ex As Exception
         End Try
     End Sub
+    ''' <summary>
+    ''' Saves every image of the PDF, page after page, as radice_nome_N.jpeg: N counts the images saved so far,
+    ''' so that a skipped image leaves no gap in the names the list and the TrackBar rebuild.
+    ''' </summary>
+    Private Sub EstraiImmagine(ByVal pdfPath As String)
+        Dim reader As New PdfReader(pdfPath)
+        total = reader.NumberOfPages
+        ToolStripProgressBar1.Maximum = total
+        For pagina As Integer = 1 To total
+            n_pagina = pagina
+            For Each renderInfo As ImageRenderInfo In PdfImageExtractor.GetImagesFromPage(reader, pagina)
+                SalvaImmagine(renderInfo, radice_nome & "_" & (cont_generale + 1) & ".jpeg", cont_generale + 1)
+            Next
+            ToolStripProgressBar1.Value = pagina
+        Next
+        reader.Close()
+        TrackBar1.Maximum = cont_generale
+    End Sub
 #End Region
     Private Sub acce(ByVal acc As Boolean)
         RTFToolStripMenuItem.Enabled = acc
@@ -325,7 +343,8 @@ Public Class cattura_pdf
     ''' </summary>
     Private Sub ToolStripComboBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         Try
-            If ToolStripComboBox1.Selected = True Then
+            ' Any chosen entry, also the first one that apri selects (Selected, the highlight, was False for it).
+            If ToolStripComboBox1.SelectedIndex >= 0 Then
                 Dim piazzacampana As Integer
                 piazzacampana = ToolStripComboBox1.SelectedIndex + 1
                 TrackBar1.Value = piazzacampana
@@ -348,6 +367,8 @@ Public Class cattura_pdf
     End Sub
     Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
         ' Rotate180FlipX gives the same result as a vertical flip.
+        ' Under Mono an image already shown keeps its look through a flip in place: the flip goes to a copy.
+        PictureBox1.Image = PictureBox1.Image.Clone()
         PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
         PictureBox1.Refresh()
     End Sub
