@@ -124,6 +124,8 @@ Public Class stampa
             documento.PrinterSettings.PrinterName = lista_stampanti.Text
             PrintPreviewDialog1.Document = documento
             PrintPreviewDialog1.ShowDialog()
+            ' Mono's preview leaves its own print controller on the document, so that Stampa would print nothing.
+            documento.PrintController = New StandardPrintController
 
         Catch ex As Exception
 
