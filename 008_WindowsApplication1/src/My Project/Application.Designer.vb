@@ -16,6 +16,9 @@ Namespace My
                 IO.Directory.CreateDirectory(suite)
                 IO.File.WriteAllLines(suite & "sxconf.cff", {"", "", "", "", "", "Italiano", "2"})
             End If
+            ' Windows finds the suite's programs that Form1 starts with Shell in this program's folder; Mono looks
+            ' in the current folder and the PATH only.
+            Environment.SetEnvironmentVariable("PATH", My.Application.Info.DirectoryPath & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         End Sub
     End Class
 End Namespace
