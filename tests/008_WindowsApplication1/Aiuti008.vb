@@ -139,4 +139,22 @@ Public Module Aiuti008
     End Function
     <DllImport("libX11")> Private Function XFetchName(d As IntPtr, w As IntPtr, ByRef nome As IntPtr) As Integer
     End Function
+
+    ''' <summary>Whether a process runs whose command line names this program (Mono runs a managed one as "mono X.exe").</summary>
+    Public Function InCorso(programma As String) As Boolean
+        For Each d In Directory.GetDirectories("/proc")
+            Try
+                If File.ReadAllText(d & "/cmdline").Contains(programma) Then Return True
+            Catch
+            End Try
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Clicks the button with this caption, anywhere in a window (a dialog's OK, a radio button).</summary>
+    Public Sub Premi(finestra As Control, testo As String)
+        For Each c As Control In finestra.Controls
+            If TypeOf c Is ButtonBase AndAlso c.Text.Replace("&", "") = testo Then CObj(c).PerformClick() Else Premi(c, testo)
+        Next
+    End Sub
 End Module

@@ -14,6 +14,8 @@ Public Class Dialogs
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Files As New Queue(Of String)
     Public OnOther As Action(Of Form)
+    ''' <summary>When set, message boxes wait until it returns True, as a user waits for another program to finish.</summary>
+    Public WaitFor As Func(Of Boolean)
     Private WithEvents Clock As New Timer With {.Interval = 50}
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
@@ -29,6 +31,7 @@ Public Class Dialogs
             If Not f.Visible Then Continue For
             Select Case f.GetType().Name
                 Case "MessageBoxForm"
+                    If WaitFor IsNot Nothing AndAlso Not WaitFor() Then Continue For
                     Messages.Add(CStr(f.GetType().GetField("msgbox_text", Hidden).GetValue(f)))
                     Dim buttons = CType(f.GetType().GetField("buttons", Hidden).GetValue(f), Button())
                     Dim pick = buttons.First(Function(b) b IsNot Nothing)
