@@ -13,7 +13,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub colorix()
         Dim bit As Bitmap
-        Dim r As Single, v As Single, b As Single, a As Single
+        Dim r As Single = TrackBar1.Value, v As Single = TrackBar2.Value, b As Single = TrackBar3.Value, a As Single = TrackBar4.Value
         Try
 
             bit = ZallaTia_IMMAGINE_RGBA(DirectCast(PictureBox1.Image, Bitmap), r, v, b, a)

@@ -65,6 +65,7 @@ Partial Public Class Form1
             p0.Y = 0
             p1.X = w
             p1.Y = h
+            inizio = point0
 
             Label5.Text = Str(point0.X) + "," + Str(point0.Y)
             Label8.Text = Str(point1.X) + "," + Str(point1.Y)

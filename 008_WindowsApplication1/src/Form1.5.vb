@@ -585,23 +585,22 @@ Partial Public Class Form1
                     ogCol = b1.GetPixel(x, y)
                     ogCol2 = b1.GetPixel(x + 1, y)
 
-                    Dim difR As Integer = ogCol.R - ogCol2.R
-                    Dim difB As Integer = ogCol.B - ogCol2.B
-                    Dim difG As Integer = ogCol.G - ogCol2.G
-                    Dim difA As Integer = ogCol.A - ogCol2.A
+                    Dim difR As Integer = CInt(ogCol.R) - ogCol2.R
+                    Dim difB As Integer = CInt(ogCol.B) - ogCol2.B
+                    Dim difG As Integer = CInt(ogCol.G) - ogCol2.G
+                    Dim difA As Integer = CInt(ogCol.A) - ogCol2.A
 
                     nR = difR \ 10
                     nB = difB \ 10
                     nG = difG \ 10
                     nA = difA \ 10
 
-                    ' Each channel moves away from its neighbour by the full difference. For
-                    ' example, R 200 beside 150 gives 250, and beside 100 gives 300, which is
-                    ' clamped to 255.
-                    nR = difR + ogCol.R
-                    nB = difB + ogCol.B
-                    nG = difG + ogCol.G
-                    nA = difA + ogCol.A
+                    ' Each channel moves away from its neighbour by a tenth of the difference.
+                    ' For example, R 200 beside 150 gives 205, and beside 100 gives 210.
+                    nR = nR + ogCol.R
+                    nB = nB + ogCol.B
+                    nG = nG + ogCol.G
+                    nA = nA + ogCol.A
 
                     ' The clamps are required because Color.FromArgb throws for any component
                     ' outside 0-255.
