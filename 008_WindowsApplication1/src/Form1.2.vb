@@ -131,10 +131,10 @@ Partial Public Class Form1
         Try
             datax = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\"
             datamioy = My.Computer.FileSystem.SpecialDirectories.Temp & "\"
-            datamio = My.Computer.FileSystem.SpecialDirectories.Temp & "\"
+            datamio = My.Computer.FileSystem.SpecialDirectories.Temp & IO.Path.DirectorySeparatorChar
             datato = datamio & "TorsaLor24\"
             datima = datamio & "pass_pdf\"
-            passaggi = datamio & "importa_formati\"
+            passaggi = datamio & "importa_formati" & IO.Path.DirectorySeparatorChar
             ' eli1 runs while datamio still points at the bare temp folder. datamio is narrowed to
             ' Bmp_Image_TorsaLor only further down.
             eli1()
