@@ -139,4 +139,48 @@ Public Module Aiuti008
     End Function
     <DllImport("libX11")> Private Function XFetchName(d As IntPtr, w As IntPtr, ByRef nome As IntPtr) As Integer
     End Function
+
+    ''' <summary>Opens the image file with File > Open (Yes to discarding changes) and clears any selection.</summary>
+    Public Function ApriFile(percorso As String) As Form1
+        Dim f = Avvia()
+        Using d As New Dialogs(percorso)
+            d.Answers.Enqueue(DialogResult.Yes)
+            Clic(f, "Apri")
+        End Using
+        Clic(f, "Deseleziona")
+        Return f
+    End Function
+
+    ''' <summary>A w x h image file in Cartella, its left half one colour and its right half another.</summary>
+    Public Function Dipinta(nome As String, sinistra As Color, destra As Color, Optional w As Integer = 8, Optional h As Integer = 6) As String
+        Dim percorso = Path.Combine(Cartella, nome)
+        Using b As New Bitmap(w, h)
+            For x = 0 To w - 1
+                For y = 0 To h - 1
+                    b.SetPixel(x, y, If(x < w \ 2, sinistra, destra))
+                Next
+            Next
+            b.Save(percorso, Imaging.ImageFormat.Png)
+        End Using
+        Return percorso
+    End Function
+
+    ''' <summary>Picks the selection tool (menu item voce) and clicks its two corners on the picture.</summary>
+    Public Sub Seleziona(f As Form1, voce As String, x0 As Integer, y0 As Integer, x1 As Integer, y1 As Integer)
+        Clic(f, voce)
+        ClicImmagine(f, x0, y0)
+        ClicImmagine(f, x1, y1)
+    End Sub
+
+    ''' <summary>Moves a track bar to a value as the user does, so its Scroll handler runs.</summary>
+    Public Sub Scorri(barra As TrackBar, valore As Integer)
+        barra.Value = valore
+        GetType(TrackBar).GetMethod("OnScroll", Tutti).Invoke(barra, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Asserts a pixel's colour, each channel within 1 of the expected (GDI+ rounds colour matrices).</summary>
+    Public Sub Simile(atteso As Color, img As Image, x As Integer, y As Integer)
+        Dim c = CType(img, Bitmap).GetPixel(x, y)
+        Assert.True({CInt(c.A) - atteso.A, CInt(c.R) - atteso.R, CInt(c.G) - atteso.G, CInt(c.B) - atteso.B}.All(Function(d) Math.Abs(d) <= 1), $"{atteso} expected at {x},{y}, found {c}")
+    End Sub
 End Module
