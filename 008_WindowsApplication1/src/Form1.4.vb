@@ -270,7 +270,8 @@ Partial Public Class Form1
         ' selection as it was when it was opened.
         finizio = inizio
         tav_color.ShowDialog()
-
+        ' As the toolbar's item does: Esci and Salva dispose its previews, so each opening needs a fresh window.
+        tav_color.Dispose()
 
     End Sub
 

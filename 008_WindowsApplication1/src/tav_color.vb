@@ -131,8 +131,8 @@ Public Class tav_color
         Me.Close()
     End Sub
     ''' <summary>
-    ''' This keeps a reference to the same bitmap, not a copy. Steps that draw into the bitmap in
-    ''' place (FloodFill, oscura) change the snapshot too. Only steps that assign a new bitmap to
+    ''' This keeps a reference to the same bitmap, not a copy. A step that draws into the bitmap in
+    ''' place (oscura) changes the snapshot too. Only steps that assign a new bitmap to
     ''' col_pic.Image leave the snapshot intact.
     ''' </summary>
     Private Sub anul()
@@ -384,7 +384,7 @@ Public Class tav_color
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         anul()
-        Dim temp As Bitmap = CType(col_pic.Image, Bitmap)
+        Dim temp As Bitmap = New Bitmap(col_pic.Image)
         FloodFill(temp, punto.X, punto.Y, colo, colo_new)
         pro.Value = 0
 
