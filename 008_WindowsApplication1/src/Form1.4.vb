@@ -121,6 +121,8 @@ Partial Public Class Form1
         des()
         ' Unlike rote, this turn asks nothing about unsaved work and does not go through
         ' copiatutto and paste.
+        ' Under Mono an image already shown keeps its look through a flip in place: the flip goes to a copy.
+        PictureBox1.Image = PictureBox1.Image.Clone()
         PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
         PictureBox1.Refresh()
     End Sub

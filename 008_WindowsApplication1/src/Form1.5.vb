@@ -367,6 +367,8 @@ Partial Public Class Form1
     End Sub
     Private Sub mirror(ByVal index As Integer, ByVal t As String)
         Try
+            ' Under Mono an image already shown keeps its look through a flip in place: the flip goes to a copy.
+            PictureBox1.Image = PictureBox1.Image.Clone()
             Select Case index
                 Case 0
                     ' RotateFlip changes the image in place, so the picture box must be
@@ -394,6 +396,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Ruota180ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ruota180ToolStripMenuItem1.Click
         des()
+        PictureBox1.Image = PictureBox1.Image.Clone()
         PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
         PictureBox1.Refresh()
     End Sub

@@ -258,14 +258,13 @@ Public Class Effetti13Tests
     End Sub
 
     ''' <summary>
-    ''' The program rotates with Rotate90FlipX and Rotate270FlipX, which turn and mirror (the image is transposed).
-    ''' Under Mono, libgdiplus applies no flip-only RotateFlip to a bitmap that has been drawn, so rotate 180 and
-    ''' the two mirrors leave the pixels as they were; the mirror is still recorded in the history.
+    ''' The program rotates with Rotate90FlipX and Rotate270FlipX, which turn and mirror (the image is transposed);
+    ''' Rotate180FlipX flips top to bottom, as the vertical mirror does; the mirror is recorded in the history.
     ''' </summary>
     <Fact>
     Public Sub RotateAndMirror()
         For Each caso In {("Ruota90ToolStripMenuItem", "GRR/GRR/GBB/GBB"), ("RuoToolStripMenuItem", "BBG/BBG/RRG/RRG"), ("rotate90", "BBG/BBG/RRG/RRG"),
-                          ("Ruota180ToolStripMenuItem", "GGGG/RRBB/RRBB"), ("VerticaleToolStripMenuItem", "GGGG/RRBB/RRBB"), ("OrizzontaleToolStripMenuItem", "GGGG/RRBB/RRBB")}
+                          ("Ruota180ToolStripMenuItem", "RRBB/RRBB/GGGG"), ("VerticaleToolStripMenuItem", "RRBB/RRBB/GGGG"), ("OrizzontaleToolStripMenuItem", "GGGG/BBRR/BBRR")}
             Dim f = ApriFile(Immagine("ruota.png", 4, 3))
             Clic(f, caso.Item1)
             Dim righe = From y In Enumerable.Range(0, Img(f).Height) Select String.Concat(From x In Enumerable.Range(0, Img(f).Width) Select "RGB"(Array.IndexOf({Color.Red, Color.Lime, Color.Blue}.Select(Function(c) c.ToArgb()).ToArray(), Argb(Img(f), x, y))))
