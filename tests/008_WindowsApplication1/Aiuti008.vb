@@ -140,6 +140,20 @@ Public Module Aiuti008
     <DllImport("libX11")> Private Function XFetchName(d As IntPtr, w As IntPtr, ByRef nome As IntPtr) As Integer
     End Function
 
+    ''' <summary>The RGB that the X screen shows at a point of a control, as the user sees it.</summary>
+    Public Function Schermo(c As Control, x As Integer, y As Integer) As Integer
+        Application.DoEvents()
+        Dim p = c.PointToScreen(New Point(x, y)), d = XOpenDisplay(IntPtr.Zero)
+        Dim img = XGetImage(d, XDefaultRootWindow(d), p.X, p.Y, 1, 1, New IntPtr(-1), 2)
+        Dim rgb = CInt(XGetPixel(img, 0, 0).ToInt64() And &HFFFFFF)
+        XCloseDisplay(d)
+        Return rgb
+    End Function
+    <DllImport("libX11")> Private Function XGetImage(d As IntPtr, w As IntPtr, x As Integer, y As Integer, l As UInteger, h As UInteger, piani As IntPtr, formato As Integer) As IntPtr
+    End Function
+    <DllImport("libX11")> Private Function XGetPixel(img As IntPtr, x As Integer, y As Integer) As IntPtr
+    End Function
+
     ''' <summary>Whether a process runs whose command line names this program (Mono runs a managed one as "mono X.exe").</summary>
     Public Function InCorso(programma As String) As Boolean
         For Each d In Directory.GetDirectories("/proc")

@@ -65,6 +65,18 @@ Public Class Form1Tests
         End Using
         Assert.Equal(New Size(7, 3), pb.Image.Size)
         Assert.Equal(Color.Blue.ToArgb(), Argb(pb.Image, 6, 2))
+
+        ' A JPEG (no alpha channel) is shown on screen too.
+        Dim jpeg = Path.Combine(Cartella, "foto.jpeg")
+        Using b As New Bitmap(40, 30), g = Graphics.FromImage(b)
+            g.Clear(Color.Red)
+            b.Save(jpeg, Imaging.ImageFormat.Jpeg)
+        End Using
+        Using New Dialogs(jpeg)
+            Clic(f, "ToolStripButton1")
+        End Using
+        pb.Refresh()
+        Assert.True(Color.FromArgb(Schermo(pb, 20, 15)).R > 200)
     End Sub
 
     <Fact>
