@@ -13,15 +13,6 @@ Public Class Finestre14Tests
         If Not percorsi.StartsWith(cartellaProgramma) Then Environment.SetEnvironmentVariable("PATH", cartellaProgramma & ":" & percorsi)
     End Sub
 
-    ''' <summary>Form1 with an image opened through the menu.</summary>
-    Private Function Apri(img As String) As Form1
-        Dim f = Avvia()
-        Using New Dialogs(img)
-            Clic(f, "Apri")
-        End Using
-        Return f
-    End Function
-
     ''' <summary>A PDF holding two images, one a page: Immagine's 8 x 6, then a 4 x 10 one.</summary>
     Private Function Pdf(nome As String) As String
         Dim percorso = Path.Combine(Cartella, nome)
@@ -143,7 +134,7 @@ Public Class Finestre14Tests
 
     <Fact>
     Public Sub PrintWindowListsThePdfPrinterAndMakesItTheUsersDefault()
-        Dim f = Apri(Immagine("stampa.png"))
+        Dim f = ApriFile(Immagine("stampa.png"))
         Dim stampanti As String() = Nothing
         Using d As New Dialogs()
             d.OnOther = Sub(w)
@@ -160,7 +151,7 @@ Public Class Finestre14Tests
     ''' <summary>cups-pdf writes into the PDF folder of the account's home (from /etc/passwd).</summary>
     <Fact>
     Public Sub PreviewPrintIntoTheMarginsAndPageSetup()
-        Dim f = Apri(Immagine("grande.png", 800, 400))
+        Dim f = ApriFile(Immagine("grande.png", 800, 400))
         Dim s = DefaultForm(Of stampa)()
         s.Show()
         Dim pagine = 0
@@ -249,7 +240,7 @@ Public Class Finestre14Tests
 
     <Fact>
     Public Sub SaveInOtherFormatsThroughTheSaver()
-        Dim f = Apri(Immagine("altri.png", 10, 7))
+        Dim f = ApriFile(Immagine("altri.png", 10, 7))
         Dim uscita = Path.Combine(Cartella, "altri.ico")
         Using d As New Dialogs(uscita) With {.WaitFor = Function() Not InCorso("Image_Save.exe")}
             Clic(f, "ToolStripMenuItem5")
@@ -264,7 +255,7 @@ Public Class Finestre14Tests
 
     <Fact>
     Public Sub ExportToPdfWaitsForThePdfMaker()
-        Dim f = Apri(Immagine("esporta.png", 30, 20))
+        Dim f = ApriFile(Immagine("esporta.png", 30, 20))
         Clic(f, "ToolStripMenuItem8")
         Assert.True(AttendiProgramma(f))
         Using pig = PdfDocument.Open(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "PDF TorsaLor.pdf"))

@@ -1,16 +1,6 @@
 ''' <summary>Issue 12's jobs of 008's main window, each driven through Form1 as a user does.</summary>
 Public Class Form1Tests
 
-    ''' <summary>Opens a file with the menu's open dialog and returns the form.</summary>
-    Private Function Apri(nome As String) As Form1
-        Dim f = Avvia()
-        Using d As New Dialogs(Immagine(nome))
-            d.Answers.Enqueue(DialogResult.Yes)
-            Clic(f, "Apri")
-        End Using
-        Return f
-    End Function
-
     <Fact>
     Public Sub StartMakesWorkFoldersCaptionsAndStatusBar()
         Dim f = Avvia()
@@ -48,7 +38,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub OpenFromMenuToolbarAndDrop()
-        Dim f = Apri("menu.png")
+        Dim f = ApriFile(Immagine("menu.png"))
         Dim pb = Campo(f, "PictureBox1")
         Assert.Equal(New Size(8, 6), pb.Image.Size)
         Assert.Equal(Color.Red.ToArgb(), Argb(pb.Image, 1, 3))
@@ -101,7 +91,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SaveAsTheFilterChooses()
-        Dim f = Apri("dasalvare.png")
+        Dim f = ApriFile(Immagine("dasalvare.png"))
         For Each caso In {(2, "j.jpeg", New Byte() {&HFF, &HD8}), (4, "p.png", New Byte() {&H89, &H50}), (5, "g.gif", New Byte() {&H47, &H49}), (6, "t.tiff", New Byte() {&H49, &H49})}
             Dim uscita = Path.Combine(Cartella, caso.Item2)
             Campo(f, "SalvaImmagine").FilterIndex = caso.Item1
@@ -116,7 +106,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub UndoHistoryListsRestoresAndClears()
-        Dim f = Apri("storia.png")
+        Dim f = ApriFile(Immagine("storia.png"))
         Dim storia As ToolStripMenuItem = Campo(f, "CronologiaAnnullamentiToolStripMenuItem")
         ClicImmagine(f, 1, 3, MouseButtons.Right)
         Clic(f, "ColoreToolStripMenuItem")
@@ -136,7 +126,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SelectAllRectangleEllipseAndRightClickDeselects()
-        Dim f = Apri("selezione.png")
+        Dim f = ApriFile(Immagine("selezione.png"))
         Clic(f, "Tutto_s")
         Assert.Equal(" 8, 6", Campo(f, "Label8").Text)
         Assert.True(Campo(f, "Taglia").Enabled)
@@ -160,7 +150,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ZoomWindowShowsAndRefreshesTheImage()
-        Dim f = Apri("zoom.png")
+        Dim f = ApriFile(Immagine("zoom.png"))
         Clic(f, "ZoomEstensioneToolStripMenuItem")
         Dim zoom = DefaultForm(Of Form3)()
         Assert.True(zoom.Visible)
@@ -175,7 +165,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub FileAndColourInformation()
-        Dim f = Apri("info.png")
+        Dim f = ApriFile(Immagine("info.png"))
         ClicImmagine(f, 1, 3, MouseButtons.Right)
         Using d As New Dialogs()
             Clic(f, "InfoFile")
@@ -187,7 +177,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ClosingAsksFirst()
-        Dim f = Apri("chiudi.png")
+        Dim f = ApriFile(Immagine("chiudi.png"))
         Clic(f, "VerticaleToolStripMenuItem")
         Using d As New Dialogs()
             d.Answers.Enqueue(DialogResult.No)
@@ -209,7 +199,7 @@ Public Class Form1Tests
         If modo <> "" Then
             Dim f As Form1
             If modo = "esci" Then
-                f = Apri("recente.png")
+                f = ApriFile(Immagine("recente.png"))
             Else
                 f = Avvia()
                 Dim recenti As ToolStripMenuItem = Campo(f, "mnurecenti")
