@@ -18,6 +18,8 @@ Public Class Dialogs
     Public WaitFor As Func(Of Boolean)
     Private WithEvents Clock As New Timer With {.Interval = 50}
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+    ' The file dialog being answered, with its name, until it closes, and the ticks since its button was pressed.
+    Private Filling As Form, FillingName As String, Waited As Integer
 
     Public Sub New(ParamArray files As String())
         For Each f In files
@@ -42,8 +44,20 @@ Public Class Dialogs
                     pick.PerformClick()
                 Case "DialogForm"
                     Dim owner = f.GetType().GetField("owner", Hidden).GetValue(f)
-                    If TypeOf owner Is FileDialog AndAlso Files.Count > 0 Then
-                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(owner), ComboBox).Text = Files.Dequeue()
+                    If TypeOf owner Is FileDialog AndAlso (f Is Filling OrElse Files.Count > 0) Then
+                        If f IsNot Filling Then
+                            Filling = f
+                            FillingName = Files.Dequeue()
+                            Waited = 0
+                            AddHandler f.VisibleChanged, AddressOf Filled
+                        ElseIf Waited < 20 OrElse Application.OpenForms.Cast(Of Form).Any(Function(m) m.Visible AndAlso m.GetType().Name = "MessageBoxForm") Then
+                            ' Still open a second after its button was pressed, with no question pending: pressed again,
+                            ' as Mono now and then lets a press made while the dialog is still filling pass unheeded.
+                            Waited += 1
+                            Continue For
+                        End If
+                        Waited = 0
+                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(owner), ComboBox).Text = FillingName
                         ' Pressed after this tick, so that a question it raises (overwrite?) is answered by the next ones.
                         f.BeginInvoke(New Action(AddressOf CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button).PerformClick))
                     ElseIf OnOther IsNot Nothing Then
@@ -53,6 +67,12 @@ Public Class Dialogs
                     If f.Modal AndAlso OnOther IsNot Nothing Then OnOther(f)
             End Select
         Next
+    End Sub
+
+    Private Sub Filled(sender As Object, e As EventArgs)
+        If Filling.Visible Then Return
+        RemoveHandler Filling.VisibleChanged, AddressOf Filled
+        Filling = Nothing
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
