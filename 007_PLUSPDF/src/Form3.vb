@@ -114,6 +114,7 @@ Public Class Form3
 
         Try
             SaveFileDialog1.Filter = "File PDF (*.pdf)|*.pdf"
+            SaveFileDialog1.FileName = ""
             SaveFileDialog1.ShowDialog()
             If SaveFileDialog1.FileName <> "" Then
                 miofile = SaveFileDialog1.FileName
@@ -194,6 +195,7 @@ Public Class Form3
         pipo = ""
         StampaPDFToolStripMenuItem.Enabled = False
         Button8.Enabled = False
+        indice = ListBox1.Items.Count
         parziali()
 
     End Sub
@@ -313,10 +315,11 @@ Public Class Form3
         Try
             If ListBox1.SelectedIndex = -1 Then Exit Sub
             OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf"
+            OpenFileDialog1.FileName = ""
             OpenFileDialog1.ShowDialog()
             pipo = OpenFileDialog1.FileName
-            ' Cancel leaves FileName unchanged. Its designer value is "OpenFileDialog1".
-            If pipo = "OpenFileDialog1" Then Exit Sub
+            ' Cancel leaves FileName at the "" set above. Its designer value is "OpenFileDialog1".
+            If pipo = "OpenFileDialog1" Or pipo = "" Then Exit Sub
             ' The new file goes before the selected item.
             ListBox1.Items.Insert(ListBox1.SelectedIndex, pipo)
 

@@ -49,6 +49,18 @@ Public MustInherit Class Avvio
         Next
     End Sub
 
+    ''' <summary>Clicks the button with the given caption in a dialog window.</summary>
+    Protected Shared Function Premi(c As Control, testo As String) As Boolean
+        For Each x As Control In c.Controls
+            If (TypeOf x Is ButtonBase AndAlso x.Text.Replace("&", "") = testo) Then
+                If TypeOf x Is RadioButton Then CType(x, RadioButton).Checked = True Else CType(x, Button).PerformClick()
+                Return True
+            End If
+            If Premi(x, testo) Then Return True
+        Next
+        Return False
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()

@@ -29,18 +29,6 @@ Public Class Form2Tests
         Loop
     End Sub
 
-    ''' <summary>Clicks the button with the given caption in a dialog window.</summary>
-    Private Shared Function Premi(c As Control, testo As String) As Boolean
-        For Each x As Control In c.Controls
-            If (TypeOf x Is ButtonBase AndAlso x.Text.Replace("&", "") = testo) Then
-                If TypeOf x Is RadioButton Then CType(x, RadioButton).Checked = True Else CType(x, Button).PerformClick()
-                Return True
-            End If
-            If Premi(x, testo) Then Return True
-        Next
-        Return False
-    End Function
-
     Private Shared Function Lungo() As String
         Return String.Join(vbLf, Enumerable.Range(1, 120).Select(Function(i) "Riga numero " & i & " del testo da stampare"))
     End Function

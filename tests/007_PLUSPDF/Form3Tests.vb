@@ -28,6 +28,11 @@ Public Class Form3Tests
             f3.Button6.PerformClick()
         End Using
         Assert.Equal({a, c, b}, f3.ListBox1.Items.Cast(Of String))
+        ' Cancel inserts nothing, though the dialog chose c last time.
+        Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, "Cancel")}
+            f3.Button6.PerformClick()
+        End Using
+        Assert.Equal({a, c, b}, f3.ListBox1.Items.Cast(Of String))
         ' Drag b with the right button and drop it on the first row, as the mouse does.
         Dim da = f3.ListBox1.PointToScreen(Drawing.Point.Add(f3.ListBox1.GetItemRectangle(2).Location, New Drawing.Size(20, 5)))
         Dim su = f3.ListBox1.PointToScreen(Drawing.Point.Add(f3.ListBox1.GetItemRectangle(0).Location, New Drawing.Size(20, 5)))
@@ -61,6 +66,11 @@ Public Class Form3Tests
             f3.Button2.PerformClick()
             Assert.Equal({lig(36) & vbLf & unito}, d.Messages)
         End Using
+        ' Merging again and cancelling the save dialog writes nothing and says nothing.
+        Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, "Cancel")}
+            f3.Button2.PerformClick()
+            Assert.Empty(d.Messages)
+        End Using
         Dim r As New PdfReader(unito)
         Assert.Equal({"842x595", "595x842", "420x595", "1191x842"},
                      Enumerable.Range(1, r.NumberOfPages).Select(Function(p) $"{r.GetPageSizeWithRotation(p).Width:0}x{r.GetPageSizeWithRotation(p).Height:0}"))
@@ -75,5 +85,9 @@ Public Class Form3Tests
         f3.Button3.PerformClick()
         Assert.Empty(Directory.GetFiles(datamioy, "*.pdf"))
         Assert.False(f3.Visible)
+        ' Opened again, the window's list is empty, and so are its buttons.
+        f3 = Unione()
+        Assert.Empty(f3.ListBox1.Items)
+        Assert.False(f3.Button2.Enabled Or f3.Button6.Enabled)
     End Sub
 End Class
