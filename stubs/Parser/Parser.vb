@@ -4,6 +4,8 @@
 Imports System.IO
 Imports UglyToad.PdfPig
 Imports UglyToad.PdfPig.Content
+Imports UglyToad.PdfPig.Core
+Imports UglyToad.PdfPig.Util
 
 Namespace Global.iTextSharp.text.pdf.parser
 
@@ -30,8 +32,14 @@ Namespace Global.iTextSharp.text.pdf.parser
     Public Class PdfTextExtractor
         ''' <summary>The text of a page (1-based) in reading order, a line break between its lines.</summary>
         Public Shared Function GetTextFromPage(reader As PdfReader, page As Integer) As String
+            ' PdfPig hands the letters of a page turned by /Rotate as the page is shown: they are turned back into the
+            ' unrotated page, so that its words and lines are found there as on a page that is not turned.
+            Dim p = Documents.Open(reader).GetPage(page)
+            Dim back = TransformationMatrix.GetRotationMatrix(p.Rotation.Value)
+            Dim letters = p.Letters.Select(Function(l) New Letter(l.Value, back.Transform(l.BoundingBox), back.Transform(l.GlyphRectangleLoose), back.Transform(l.StartBaseLine), back.Transform(l.EndBaseLine),
+                l.Width, l.FontSize, l.FontDetails, l.RenderingMode, l.StrokeColor, l.FillColor, l.PointSize, l.TextSequence)).ToList()
             Dim lines As New List(Of List(Of Word))
-            For Each w In Documents.Open(reader).GetPage(page).GetWords().OrderByDescending(Function(x) x.BoundingBox.Bottom)
+            For Each w In DefaultWordExtractor.Instance.GetWords(letters).OrderByDescending(Function(x) x.BoundingBox.Bottom)
                 Dim line = lines.LastOrDefault()
                 If line Is Nothing OrElse Math.Abs(line(0).BoundingBox.Bottom - w.BoundingBox.Bottom) > w.BoundingBox.Height / 2 Then
                     line = New List(Of Word)
