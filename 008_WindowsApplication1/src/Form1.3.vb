@@ -499,11 +499,13 @@ Partial Public Class Form1
         Try
 
             ' Polled on each tick so paste commands are enabled only while the clipboard holds an
-            ' image. If another program is holding the clipboard the call throws, and the state
+            ' image. Where it gives none back (Mono, even for the program's own copy) the copy
+            ' already in clipo is kept and shown, and with none there either the commands stay
+            ' disabled. If another program is holding the clipboard the call throws, and the state
             ' stays as it is until the next tick.
-            If Clipboard.ContainsImage = True Then
-                PictureBox2.Image = Clipboard.GetImage()
-                clipo.Image = Clipboard.GetImage()
+            If Clipboard.ContainsImage = True And If(Clipboard.GetImage(), clipo.Image) IsNot Nothing Then
+                PictureBox2.Image = If(Clipboard.GetImage(), clipo.Image)
+                clipo.Image = If(Clipboard.GetImage(), clipo.Image)
                 Incolla.Enabled = True
 
                 Button4.Enabled = True

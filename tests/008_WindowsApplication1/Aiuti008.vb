@@ -204,6 +204,14 @@ Public Module Aiuti008
         ClicImmagine(f, x1, y1)
     End Sub
 
+    ''' <summary>Pumps the program's messages for ms milliseconds, as time passes for a user (its timers tick).</summary>
+    Public Sub Attendi(ms As Integer)
+        For i = 1 To ms \ 50
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+    End Sub
+
     ''' <summary>Moves a track bar to a value as the user does, so its Scroll handler runs.</summary>
     Public Sub Scorri(barra As TrackBar, valore As Integer)
         barra.Value = valore

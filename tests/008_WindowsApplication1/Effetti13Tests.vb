@@ -129,15 +129,21 @@ Public Class Effetti13Tests
         Assert.Equal(50, CType(Img(f), Bitmap).GetPixel(0, 0).A)
     End Sub
 
-    ''' <summary>Copy all, copy a selection, paste it as the new image; cut fills the selection with white.</summary>
+    ''' <summary>
+    ''' Copy all, copy a selection, paste it as the new image, each a second later (the clipboard polled meanwhile, which
+    ''' under Mono gives no image back); cut fills the selection with white.
+    ''' </summary>
     <Fact>
     Public Sub CopyPasteAsNewImageAndCut()
         Dim f = ApriFile(Immagine("copia.png"))
         Clic(f, "Copia")
+        Attendi(1000)
         Assert.Equal(Color.Blue.ToArgb(), Argb(Campo(f, "clipo").Image, 6, 3))
+        Assert.Equal(Color.Blue.ToArgb(), Argb(Campo(f, "PictureBox2").Image, 6, 3))
 
         Seleziona(f, "Rettangolo_s", 3, 2, 6, 4)
         Clic(f, "ToolStripButton13")
+        Attendi(1000)
         Clic(f, "Immagine_i")
         Assert.Equal(New Size(3, 2), Img(f).Size)
         Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {Argb(Img(f), 0, 1), Argb(Img(f), 2, 1)})
@@ -158,6 +164,7 @@ Public Class Effetti13Tests
         Dim f = ApriFile(Dipinta("rosso.png", Color.Red, Color.Red))
         Seleziona(f, "Rettangolo_s", 0, 0, 4, 2)
         Clic(f, "Copia")
+        Attendi(1000)
         For Each caso In {(True, False, 77), (False, False, 77), (False, True, 185)}
             f = ApriFile(Dipinta("bianco.png", Color.White, Color.White))
             If Campo(f, "CheckBox2").Checked <> caso.Item1 Then Campo(f, "CheckBox2").Checked = caso.Item1

@@ -90,13 +90,17 @@ Public Class Finestre14Tests
             Assert.Equal(caso.Item3, File.ReadAllBytes(uscita).Take(2))
         Next
 
-        ' Mono gives back no image from its own clipboard: the copy is seen there, and in the window's copy preview.
+        ' Mono gives back no image from its own clipboard: the copy is seen there, and in the window's copy preview;
+        ' Form1, polling the clipboard, has then no image to paste and keeps its paste items disabled.
         Clipboard.Clear()
+        Attendi(1000)
         Using d As New Dialogs()
             Clic(c, "CopiaImmagineToolStripMenuItem")
             Assert.Equal({Lig(227)}, d.Messages)
         End Using
         Assert.True(Clipboard.ContainsImage())
+        Attendi(1000)
+        Assert.False(Campo(Avvia(), "Incolla").Enabled)
         Assert.Equal(New Size(8, 6), Campo(c, "PictureBox2").Image.Size)
         Assert.True(File.Exists(Campo(Nothing, "datima") & "salva_1.png"))
 
