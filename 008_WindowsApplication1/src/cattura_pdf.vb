@@ -301,6 +301,7 @@ Public Class cattura_pdf
                 Me.Text = Application.ProductName & " - [" & radice_nome & ".PDF]"
 
                 cont_generale = 0
+                ToolStripComboBox1.Items.Clear()
                 n_pagina = 1
                 TrackBar1.Maximum = 1
                 EstraiImmagine(OpenFileDialog1.FileName)

@@ -13,13 +13,13 @@ Public Class Finestre14Tests
         If Not percorsi.StartsWith(cartellaProgramma) Then Environment.SetEnvironmentVariable("PATH", cartellaProgramma & ":" & percorsi)
     End Sub
 
-    ''' <summary>A PDF holding two images, one a page: Immagine's 8 x 6, then a 4 x 10 one.</summary>
-    Private Function Pdf(nome As String) As String
+    ''' <summary>A PDF holding two images, one a page: Immagine's w x 6, then a 4 x 10 one.</summary>
+    Private Function Pdf(nome As String, Optional w As Integer = 8) As String
         Dim percorso = Path.Combine(Cartella, nome)
         Dim documento As New iTextSharp.text.Document()
         iTextSharp.text.pdf.PdfWriter.GetInstance(documento, New FileStream(percorso, FileMode.Create))
         documento.Open()
-        documento.Add(iTextSharp.text.Image.GetInstance(Immagine("pagina1.png")))
+        documento.Add(iTextSharp.text.Image.GetInstance(Immagine("pagina1.png", w)))
         documento.NewPage()
         documento.Add(iTextSharp.text.Image.GetInstance(Immagine("pagina2.png", 4, 10)))
         documento.Close()
@@ -61,6 +61,12 @@ Public Class Finestre14Tests
         Assert.Equal(Color.Red.ToArgb(), Argb(pb.Image, 1, 3))
         Assert.Equal(100, Campo(c, "ToolStripProgressBar1").Value * 100 \ Campo(c, "ToolStripProgressBar1").Maximum)
 
+        ' A second PDF in the same window: its own list, its first image shown at once, then browsed.
+        Using New Dialogs(Pdf("seconda.pdf", 5))
+            Clic(c, "PDFToolStripMenuItem")
+        End Using
+        Assert.Equal({"seconda_1.jpeg", "seconda_2.jpeg"}, elenco.Items.Cast(Of String))
+        Assert.Equal(New Size(5, 6), pb.Image.Size)
         elenco.SelectedIndex = 1
         Assert.Equal(New Size(4, 10), pb.Image.Size)
         Assert.Equal("[Immagine] ..2", Campo(c, "Label3").Text)
