@@ -39,7 +39,7 @@ Namespace Global.Aspose.ThreeD
         Public ReadOnly Property RootNode As New Node
 
         ' Reads a Wavefront OBJ file: each o/g block becomes a child node of the root holding a Mesh, whose control
-        ' points are the block's v lines and whose polygons are its f lines; usemtl names the node's material.
+        ' points are the vertices its faces use and whose polygons are its f lines; usemtl names the node's material.
         ' Texture coordinates, normals, smoothing groups and the material library are not kept.
         Public Sub Open(file As String, Optional format As FileFormat = FileFormat.WavefrontOBJ)
             Dim points As New List(Of Vector3)
@@ -60,7 +60,7 @@ Namespace Global.Aspose.ThreeD
                     Case Else
                         Throw New InvalidDataException(file & " is not a Wavefront OBJ file.")
                 End Select
-                If mesh Is Nothing Then
+                If mesh Is Nothing AndAlso t(0) <> "v" Then
                     mesh = New Mesh()
                     node = RootNode.CreateChildNode(name, mesh)
                     local = New Dictionary(Of Integer, Integer)
@@ -68,9 +68,7 @@ Namespace Global.Aspose.ThreeD
                 End If
                 Select Case t(0)
                     Case "v"
-                        local(points.Count) = mesh.ControlPoints.Count
                         points.Add(New Vector3(Num(t(1)), Num(t(2)), Num(t(3))))
-                        mesh.ControlPoints.Add(points.Last())
                     Case "f"
                         ' OBJ counts vertices over the whole file from 1 (negative: back from the last one).
                         Dim face As New List(Of Integer)

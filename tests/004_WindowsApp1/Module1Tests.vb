@@ -18,8 +18,8 @@ Public Class Module1Tests
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
-        File.WriteAllLines(Model, {"o Cubo", "v 0 0 0", "v 1 0 0", "v 1 1 0", "v 0 1 0", "f 1 2 3 4",
-                                   "o Punta", "v 0 0 1", "v 1 0 1", "v 0.5 0.5 2", "f 5 6 7"})
+        File.WriteAllLines(Model, {"v 0 0 0", "v 1 0 0", "v 1 1 0", "v 0 1 0", "o Cubo", "f 1 2 3 4",
+                                   "v 0 0 1", "v 1 0 1", "v 0.5 0.5 2", "o Punta", "f 5 6 7"})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
