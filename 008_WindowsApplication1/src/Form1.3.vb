@@ -503,9 +503,10 @@ Partial Public Class Form1
             ' already in clipo is kept and shown, and with none there either the commands stay
             ' disabled. If another program is holding the clipboard the call throws, and the state
             ' stays as it is until the next tick.
-            If Clipboard.ContainsImage = True And If(Clipboard.GetImage(), clipo.Image) IsNot Nothing Then
-                PictureBox2.Image = If(Clipboard.GetImage(), clipo.Image)
-                clipo.Image = If(Clipboard.GetImage(), clipo.Image)
+            Dim appunti As Image = If(Clipboard.ContainsImage = True, If(Clipboard.GetImage(), clipo.Image), Nothing)
+            If appunti IsNot Nothing Then
+                PictureBox2.Image = appunti
+                clipo.Image = appunti
                 Incolla.Enabled = True
 
                 Button4.Enabled = True
