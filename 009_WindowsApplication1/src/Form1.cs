@@ -849,9 +849,8 @@ namespace WindowsApplication1
 					erasefile();
 					ProjectData.EndApp();
 				}
-				if (flag && flag2)
+				if (flag && flag2 && ELABO())
 				{
-					ELABO();
 					int num2 = (int)MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
 					erasefile();
 					ProjectData.EndApp();
@@ -1036,19 +1035,21 @@ namespace WindowsApplication1
 		}
 
 		/// <summary>
-		/// Merges every PDF in the work folder into Module1.miofile, in name order.
+		/// Merges every PDF in the work folder into Module1.miofile, in name order, and returns
+		/// whether all of them were merged.
 		/// Module1.datamioy names the same folder as Module1.datamio, just without the trailing
 		/// backslash.
 		/// </summary>
-		private void ELABO()
+		private bool ELABO()
 		{
+			bool result = true;
 			string path = Module1.datamioy;
 			DirectoryInfo directoryInfo = new DirectoryInfo(path);
 			string text = Module1.miofile;
 			// With no output path chosen, nothing is written.
 			if (Operators.CompareString(Module1.miofile, "", false).Equals(0))
 			{
-				return;
+				return false;
 			}
 			// An existing output file is deleted up front. If it cannot be deleted, the merge
 			// stops here and the old file stays.
@@ -1062,19 +1063,20 @@ namespace WindowsApplication1
 				{
 					ProjectData.SetProjectError(ex);
 					Exception ex2 = ex;
-					Console.WriteLine(Module1.lig[6] + text + Module1.lig[7]);
+					MessageBox.Show(Module1.lig[6] + text + Module1.lig[7]);
 					ProjectData.ClearProjectError();
-					return;
+					return false;
 				}
 			}
 			string[] files = Directory.GetFiles(path, "*.pdf");
 			// An empty folder produces no output file at all.
 			if (files.Length == 0)
 			{
-				return;
+				return false;
 			}
 			iTextSharp.text.Document document = new iTextSharp.text.Document();
-			PdfWriter instance = PdfWriter.GetInstance(document, new FileStream(text, FileMode.Create));
+			FileStream fileStream = new FileStream(text, FileMode.Create);
+			PdfWriter instance = PdfWriter.GetInstance(document, fileStream);
 			document.Open();
 			// The names carry the three-digit list position, so this sort decides the page order
 			// of the result.
@@ -1088,7 +1090,7 @@ namespace WindowsApplication1
 				// Progress moves per file, not per page. With 3 files it goes 33, 67, 100.
 				ProgressBar1.Value = (int)Math.Round(checked((double)(i + 1) / (double)unchecked((int)files.Length) * 100.0));
 				// A file that fails to read is logged to the console and skipped, and the merge
-				// carries on with the rest.
+				// carries on with the rest, but is not reported as done.
 				try
 				{
 					AddPdf(text2, ref document, ref instance);
@@ -1098,11 +1100,12 @@ namespace WindowsApplication1
 					ProjectData.SetProjectError(ex3);
 					Exception ex4 = ex3;
 					Console.WriteLine(text2 + "\t" + ex4.Message);
+					result = false;
 					ProjectData.ClearProjectError();
 				}
 			}
-			// The document is closed before the writer. If closing fails, the partly written
-			// output file is deleted.
+			// The document is closed before the writer. If closing fails, the output stream is
+			// closed and the partly written output file is deleted.
 			try
 			{
 				document.Close();
@@ -1113,8 +1116,10 @@ namespace WindowsApplication1
 				ProjectData.SetProjectError(ex5);
 				Exception ex6 = ex5;
 				Console.WriteLine(ex6.Message);
+				result = false;
 				try
 				{
+					fileStream.Close();
 					System.IO.File.Delete(text);
 				}
 				catch (Exception ex7)
@@ -1125,6 +1130,7 @@ namespace WindowsApplication1
 				}
 				ProjectData.ClearProjectError();
 			}
+			return result;
 		}
 
 		/// <summary>
