@@ -76,6 +76,7 @@ namespace WindowsApplication1
             {
                 ProjectData.SetProjectError(ex);
                 Exception ex2 = ex;
+                FileSystem.FileClose(1);
                 MessageBox.Show("Error: " + ex2.Message);
                 ProjectData.ClearProjectError();
             }
@@ -176,6 +177,7 @@ namespace WindowsApplication1
                 // effect.
                 ProjectData.SetProjectError(ex);
                 Exception ex2 = ex;
+                FileSystem.FileClose(1);
                 ProjectData.ClearProjectError();
             }
         }
