@@ -191,6 +191,26 @@ namespace WindowsApplication1.Tests
 		}
 
 		[Fact]
+		public void MergeWithAnUnreadablePdfIsNotReportedAsDone()
+		{
+			// Button2 shows the success message and ends only when ELABO says all was merged.
+			string a = Pdf("a.pdf", 100, 100, 0), bad = Path.Combine(dir, "bad.pdf");
+			File.WriteAllText(bad, "not a PDF");
+			Run(form =>
+			{
+				using (new Dialogs(a, bad))
+				{
+					form.Button1.PerformClick();
+					form.Button1.PerformClick();
+				}
+				using (new Dialogs(Path.Combine(dir, "out.pdf")))
+					Assert.True((bool)Call(form, "salva"));
+				Assert.True((bool)Call(form, "prep"));
+				Assert.False((bool)Call(form, "ELABO"));
+			});
+		}
+
+		[Fact]
 		public void PreviewNavigatesOnlyWithARowSelected()
 		{
 			// Mono's WebBrowser renders nothing: Navigate only clears its private documentReady flag.
