@@ -19,8 +19,9 @@ Public Class Form1
             If (visoriginal Is Nothing) Then Exit Sub
             Using ms As System.IO.MemoryStream = New MemoryStream()
                 visoriginal.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-                Dim ris As System.Drawing.Bitmap = New System.Drawing.Bitmap(visoriginal)
-                ris.Save("C:\" & "\" & NomeFileDaSalvare)
+                Using ris As System.Drawing.Bitmap = New System.Drawing.Bitmap(visoriginal)
+                    ris.Save("C:\" & "\" & NomeFileDaSalvare)
+                End Using
             End Using
         End Using
     End Sub
@@ -76,6 +77,7 @@ Public Class Form1
     End Sub
 
     Private Sub PDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDFToolStripMenuItem.Click
+        Dim pdfReader As PdfReader = Nothing
         Try
             Dim miof As String = ""
             ' Cleared before the dialog so a failed or skipped open leaves no path from an earlier
@@ -96,7 +98,7 @@ Public Class Form1
                 miofile = miof
                 Me.Cursor = Cursors.WaitCursor
                 RichTextBox1.Text = ""
-                Dim pdfReader As PdfReader = New PdfReader(miof)
+                pdfReader = New PdfReader(miof)
                 Dim miost As String = ""
                 ' PdfReader pages are 1-based, so the loop runs 1 to NumberOfPages inclusive. Page
                 ' texts are joined with no separator between pages.
@@ -111,10 +113,12 @@ Public Class Form1
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
-            ' Any failure while reading the PDF lands here silently. The cursor is reset and only
-            ' the edit menu is disabled. The other items keep their previous state.
+            ' Any failure while reading the PDF lands here. The reader is closed, the cursor is reset,
+            ' the error is shown and everything that needs extracted text is turned off.
+            If pdfReader IsNot Nothing Then pdfReader.Close()
             Me.Cursor = Cursors.Default
-            ChangeToolStripMenuItem.Enabled = False
+            MessageBox.Show("Error: " + ex.Message)
+            acce(False)
         End Try
     End Sub
 
