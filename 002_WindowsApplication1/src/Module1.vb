@@ -59,7 +59,7 @@ Module Module1
                 Form1.LinguaToolStripMenuItem.Visible = False
             End If
         Catch ex As Exception
-
+            FileClose(1)
         End Try
     End Sub
     Public Function leggi() As Boolean
@@ -113,8 +113,9 @@ Module Module1
                 MessageBox.Show("Error File .TRL .....!")
             End If
 
-            ' The translation file needs at least 20 lines, since indices up to 19 are read. If
-            ' the file was missing, the captions come from whatever lig already holds.
+            ' The translation file needs at least 21 lines, since indices up to 19 are read here and
+            ' 20 by the preview's error message. If the file was missing, the captions come from
+            ' whatever lig already holds.
             Form1.PDFToolStripMenuItem.Text = lig(0) 'pdf
             Form1.ChangeToolStripMenuItem.Text = lig(14) 'new file
             Form1.ToolStripMenuItem4.Text = lig(1) 'create
