@@ -98,7 +98,7 @@ Module Module1
             ' Only direct children of the root are visited, so deeper nodes keep their materials.
             For Each node In s.RootNode.ChildNodes
                 For Each mat In node.Materials
-                    mat.SetProperty("DoubleSlided", True)
+                    mat.SetProperty("doubleSided", True)
                 Next
             Next
 
