@@ -17,9 +17,9 @@ Partial Public Class Form1
             ' loaded with Image.FromFile is never written over.
             n_copia = n_copia + 1
             bm.Save(percorso, Imaging.ImageFormat.Png)
-            ' The preview and the clipboard each get their own Image loaded from the saved file.
-            clipo.Image = Image.FromFile(percorso)
-            Clipboard.SetImage(Image.FromFile(percorso))
+            ' The preview and the clipboard each get their own unlocked copy of the saved file.
+            clipo.Image = LoadImageUnlocked(percorso)
+            Clipboard.SetImage(LoadImageUnlocked(percorso))
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

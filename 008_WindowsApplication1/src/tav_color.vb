@@ -84,7 +84,7 @@ Public Class tav_color
         col_pic.Region = Nothing
         If met = True Then
             If My.Computer.FileSystem.FileExists(filegen) = True Then
-                undo.Image = Image.FromFile(filegen)
+                undo.Image = LoadImageUnlocked(filegen)
             End If
             Form1.PictureBox1.Image = undo.Image
         End If

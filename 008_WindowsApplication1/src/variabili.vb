@@ -354,8 +354,9 @@ Module variabili
             ' Image.FromStream needs its stream open for as long as the image lives, so the Bitmap
             ' copy is made inside the Using block; the returned copy no longer depends on the
             ' file, and the file is released when the block ends.
-            Dim img As Image = Image.FromStream(imageFile)
-            Return New Bitmap(img)
+            Using img As Image = Image.FromStream(imageFile)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
 
