@@ -322,12 +322,14 @@ Partial Public Class Form1
             '############################################
 
             If F_format <> 2 Then
-                stammx = IngAC_24(stammx)
-                stammx.Save(stammi, Imaging.ImageFormat.Bmp)
+                Using stamm24 As Bitmap = IngAC_24(stammx)
+                    stamm24.Save(stammi, Imaging.ImageFormat.Bmp)
+                End Using
 
             Else
                 stammx.Save(stammi, Imaging.ImageFormat.Bmp)
             End If
+            stammx.Dispose()
 
             file = stammi
             aggiungi_rec(stammi)
@@ -633,6 +635,7 @@ Partial Public Class Form1
             Dim Modifica As New Bitmap(Disegno.Width, Disegno.Height)
             Dim ModificaGrafica As Graphics = Graphics.FromImage(Modifica)
             ModificaGrafica.DrawImage(PictureBox1.Image, 0, 0, w, h)
+            ModificaGrafica.Dispose()
             ' AggiornaCronologia reads this Tag back as the menu text.
             Modifica.Tag = Azione
             CronologiaAnnullamenti.Add(Modifica)
@@ -725,6 +728,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub svuota()
+        For Each Annullamento As Bitmap In CronologiaAnnullamenti
+            Annullamento.Dispose()
+        Next
         CronologiaAnnullamenti.Clear()
         AggiornaCronologia()
         Form3.Close()

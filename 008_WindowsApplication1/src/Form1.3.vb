@@ -24,6 +24,7 @@ Partial Public Class Form1
             ' Order matters here. The result is first drawn onto the current drawing surface, then
             ' Grafica is rebound to the new bitmap so later drawing lands on the displayed image.
             Grafica.DrawImage(bit, 0, 0)
+            Grafica.Dispose()
             Grafica = Graphics.FromImage(bit)
             salvato = False
         Catch ex As Exception
@@ -658,6 +659,7 @@ Partial Public Class Form1
             ' Same order as in colorix: draw onto the old surface first, then rebind Grafica to
             ' the new bitmap.
             Grafica.DrawImage(bita, 0, 0)
+            Grafica.Dispose()
             Grafica = Graphics.FromImage(bita)
             salvato = False
         Catch ex As Exception
@@ -709,6 +711,7 @@ Partial Public Class Form1
                     AggiungiElementoCronologia(ToolStripMenuItem1.Text)
                     Dim bita As Image = PictureBox1.Image
                     Grafica.DrawImage(bita, 0, 0)
+                    Grafica.Dispose()
                     Grafica = Graphics.FromImage(bita)
                     salvato = False
                 End If

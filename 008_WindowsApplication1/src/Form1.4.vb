@@ -439,6 +439,7 @@ Partial Public Class Form1
         Grafica.DrawImage(bm2, 0, 0)
         ' From here on Grafica draws on bm2, the bitmap now shown, rather than on the one it held
         ' before.
+        Grafica.Dispose()
         Grafica = Graphics.FromImage(bm2)
         salvato = False
         GroupBox2.Visible = False
@@ -473,6 +474,7 @@ Partial Public Class Form1
             Dim mm As Image = PictureBox1.Image
             Grafica.DrawImage(bp, 0, 0)
             ' Grafica is pointed at the new sepia bitmap so later drawing lands on what is shown.
+            Grafica.Dispose()
             Grafica = Graphics.FromImage(bp)
             salvato = False
         Catch ex As Exception

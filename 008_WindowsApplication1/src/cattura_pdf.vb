@@ -35,8 +35,9 @@ Public Class cattura_pdf
                 If img IsNot Nothing Then
                     Using ms As New System.IO.MemoryStream()
                         img.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-                        Dim bmp As New Bitmap(img)
-                        bmp.Save(cartella & NomeFileDaSalvare)
+                        Using bmp As New Bitmap(img)
+                            bmp.Save(cartella & NomeFileDaSalvare)
+                        End Using
                         cont_generale = nume
                         ' The list relies on each saved name following radice_nome_N.jpeg, with N
                         ' one more than its list position, because the selection and TrackBar
