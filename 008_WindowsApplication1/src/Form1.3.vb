@@ -206,15 +206,15 @@ Partial Public Class Form1
             End If
             Dim m As Integer = ridx
             Dim x As Integer = ridy
-            ' The lower bound is checked first and both bounds set both sides to the same value,
-            ' so the aspect ratio is lost. 10x5000 becomes 16x16, and 3000x5000 becomes 4000x4000.
+            ' Each side is clamped to 16..4000 on its own, so 10x5000 becomes 16x4000 and
+            ' 3000x5000 becomes 3000x4000.
             If m < 16 Or x < 16 Then
-                m = 16
-                x = 16
+                m = Math.Max(m, 16)
+                x = Math.Max(x, 16)
             End If
             If m > 4000 Or x > 4000 Then
-                m = 4000
-                x = 4000
+                m = Math.Min(m, 4000)
+                x = Math.Min(x, 4000)
             End If
             Dim bitma As Bitmap = ZallaTia_IMMAGINE_RIDIMENSIONA(DirectCast(PictureBox1.Image, Bitmap), m, x, defo)
 

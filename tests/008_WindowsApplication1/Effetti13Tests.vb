@@ -249,7 +249,7 @@ Public Class Effetti13Tests
     <Fact>
     Public Sub ResizeWithAndWithoutKeepingTheRatio()
         Dim f = ApriFile(Immagine("dimensioni.png"))
-        For Each caso In {(True, "40", " 6", New Size(40, 30)), (False, "20", "30", New Size(20, 30)), (False, "8", "300", New Size(16, 16))}
+        For Each caso In {(True, "40", " 6", New Size(40, 30)), (False, "20", "30", New Size(20, 30)), (False, "8", "300", New Size(16, 300))}
             If Campo(f, "deforma").Checked <> caso.Item1 Then Campo(f, "deforma").Checked = caso.Item1
             Clic(f, "RidimensioneToolStripMenuItem")
             Campo(f, "TextBox1").Text = caso.Item2
