@@ -389,9 +389,9 @@ Partial Public Class Form1
         If file <> "" Then
             ' File.
             Dim myFile As New System.IO.FileInfo(file)
-            ' Remove(0, 1) drops the leading dot; a file with no extension has an empty Extension
-            ' and Remove throws.
-            Dim type As String = myFile.Extension.Remove(0, 1).ToUpper()
+            ' TrimStart drops the leading dot; a file with no extension has an empty Extension
+            ' and an empty type.
+            Dim type As String = myFile.Extension.TrimStart("."c).ToUpper()
             Dim created As String = myFile.CreationTime.ToLongDateString() & _
                                     " " & _
                                     myFile.CreationTime.ToLongTimeString()

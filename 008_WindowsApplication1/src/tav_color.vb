@@ -589,7 +589,7 @@ Public Class tav_color
             End Using
             poligonoPrincipale.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(lig(78) & ex.Message)
         End Try
 
 
