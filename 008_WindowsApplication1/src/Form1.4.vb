@@ -17,9 +17,9 @@ Partial Public Class Form1
             ' loaded with Image.FromFile is never written over.
             n_copia = n_copia + 1
             bm.Save(percorso, Imaging.ImageFormat.Png)
-            ' The preview and the clipboard each get their own Image loaded from the saved file.
-            clipo.Image = Image.FromFile(percorso)
-            Clipboard.SetImage(Image.FromFile(percorso))
+            ' The preview and the clipboard each get their own unlocked copy of the saved file.
+            clipo.Image = LoadImageUnlocked(percorso)
+            Clipboard.SetImage(LoadImageUnlocked(percorso))
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -389,9 +389,9 @@ Partial Public Class Form1
         If file <> "" Then
             ' File.
             Dim myFile As New System.IO.FileInfo(file)
-            ' Remove(0, 1) drops the leading dot; a file with no extension has an empty Extension
-            ' and Remove throws.
-            Dim type As String = myFile.Extension.Remove(0, 1).ToUpper()
+            ' TrimStart drops the leading dot; a file with no extension has an empty Extension
+            ' and an empty type.
+            Dim type As String = myFile.Extension.TrimStart("."c).ToUpper()
             Dim created As String = myFile.CreationTime.ToLongDateString() & _
                                     " " & _
                                     myFile.CreationTime.ToLongTimeString()
@@ -439,6 +439,7 @@ Partial Public Class Form1
         Grafica.DrawImage(bm2, 0, 0)
         ' From here on Grafica draws on bm2, the bitmap now shown, rather than on the one it held
         ' before.
+        Grafica.Dispose()
         Grafica = Graphics.FromImage(bm2)
         salvato = False
         GroupBox2.Visible = False
@@ -473,6 +474,7 @@ Partial Public Class Form1
             Dim mm As Image = PictureBox1.Image
             Grafica.DrawImage(bp, 0, 0)
             ' Grafica is pointed at the new sepia bitmap so later drawing lands on what is shown.
+            Grafica.Dispose()
             Grafica = Graphics.FromImage(bp)
             salvato = False
         Catch ex As Exception
