@@ -90,6 +90,9 @@ Public Class Form3
             b1 = salva()
             ' Cancelling the save dialog stops here, before any file is copied or deleted.
             If b1 = False Then Exit Sub
+            ' miofile now names the new output, so printing waits until the merge has written it.
+            StampaPDFToolStripMenuItem.Enabled = False
+            Button8.Enabled = False
             b2 = prep()
 
             If b1 = False Then MessageBox.Show(lig(37), lig(44), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -250,36 +253,39 @@ Public Class Form3
         If miofile = "" Then Exit Sub
 
         ' The output is replaced. If the old file is locked, the merge is abandoned and the reason
-        ' goes only to the console.
+        ' goes to the caller.
         If System.IO.File.Exists(sOutFilePath) Then    'already exists
             Try
                 System.IO.File.Delete(sOutFilePath)    'try to delete it
             Catch ex As Exception
-                Console.WriteLine(lig(6) & sOutFilePath & lig(7))
-                Exit Sub
+                Throw New System.IO.IOException(sOutFilePath & lig(7), ex)
             End Try
         End If
         Dim fFiles As String() = System.IO.Directory.GetFiles(sDirectoryPath, "*.pdf")
         If fFiles.Length = 0 Then Exit Sub
         Dim oPdfDoc As New Document()
-        Dim oPdfWriter As PdfWriter = PdfWriter.GetInstance(oPdfDoc, New System.IO.FileStream(sOutFilePath, System.IO.FileMode.Create))
+        Dim oStream As New System.IO.FileStream(sOutFilePath, System.IO.FileMode.Create)
+        Dim oPdfWriter As PdfWriter = PdfWriter.GetInstance(oPdfDoc, oStream)
         oPdfDoc.Open()
         'ordina l'array(ORDER BY)
         System.Array.Sort(fFiles)
 
+        Dim sSkipped As String = ""
         For x As Integer = 0 To fFiles.Length - 1
             Dim mysing As String = fFiles(x)
             Dim fileInfo As New System.IO.FileInfo(mysing)
             ' Percent of files done. For 3 files this gives 33, 67, then 100.
             ToolStripProgressBar1.Value = (x + 1) / fFiles.Length * 100
+            ' A file that cannot be read is left out, and the caller is told once the output is closed.
             Try
                 AddPdf(mysing, oPdfDoc, oPdfWriter)
             Catch ex As Exception
-                Console.WriteLine(mysing & vbTab & ex.Message)
+                sSkipped &= vbLf & mysing & vbTab & ex.Message
             End Try
         Next
         ' If closing fails, for example because no page was written, the partial output is
-        ' deleted.
+        ' deleted. The served iTextSharp leaves the stream open when the document closes: it is
+        ' closed here.
         Try
             oPdfDoc.Close()
             oPdfWriter.Close()
@@ -288,11 +294,14 @@ Public Class Form3
             Console.WriteLine(ex.Message)
 
             Try
+                oStream.Close()
                 System.IO.File.Delete(sOutFilePath)    'try to delete it
             Catch ex3 As Exception
 
             End Try
         End Try
+        oStream.Close()
+        If sSkipped <> "" Then Throw New Exception(sSkipped)
 
     End Sub
 
@@ -411,6 +420,8 @@ Public Class Form3
                         lst.Items.RemoveAt(hotIndex + 1)
                     End If
                 End If
+                indice = lst.Items.Count
+                parziali()
             End If
         End If
     End Sub
@@ -446,6 +457,8 @@ Public Class Form3
                     ' Insert item into the listbox at the specified index.
                     lst.Items.Insert(hotIndex, str)
                 End If
+                indice = lst.Items.Count
+                parziali()
             End If
         End If
     End Sub

@@ -15,6 +15,22 @@ Public Class Form3Tests
         Return f3
     End Function
 
+    ''' <summary>Drags row da with the right button and drops it on row su, as the mouse does; with Ctrl held, a copy.</summary>
+    Private Shared Sub Trascina(lista As ListBox, da As Integer, su As Integer, Optional ctrl As Boolean = False)
+        Dim p = lista.PointToScreen(Drawing.Point.Add(lista.GetItemRectangle(da).Location, New Drawing.Size(20, 5)))
+        Dim q = lista.PointToScreen(Drawing.Point.Add(lista.GetItemRectangle(su).Location, New Drawing.Size(20, 5)))
+        Dim tasto = If(ctrl, "keydown ctrl ", "")
+        ' Mono's drag gives KeyState 0 with Ctrl held, so the Copy that Windows gives for Ctrl (KeyState bit 8) is set here.
+        Dim copia As DragEventHandler = Sub(o, e) If Control.ModifierKeys = Keys.Control Then e.Effect = DragDropEffects.Copy
+        AddHandler lista.DragOver, copia
+        Dim mouse = Process.Start("xdotool", $"mousemove {p.X} {p.Y} sleep 0.3 {tasto}mousedown 3 mousemove {p.X} {p.Y - 5} sleep 0.3 mousemove {q.X} {q.Y} sleep 0.3 mouseup 3 {tasto.Replace("down", "up")}")
+        Do Until mouse.HasExited
+            Application.DoEvents()
+        Loop
+        Application.DoEvents()
+        RemoveHandler lista.DragOver, copia
+    End Sub
+
     <Fact>
     Public Sub LElencoSiComponeAggiungendoInserendoTogliendoESvuotando()
         Dim f3 = Unione()
@@ -34,13 +50,7 @@ Public Class Form3Tests
         End Using
         Assert.Equal({a, c, b}, f3.ListBox1.Items.Cast(Of String))
         ' Drag b with the right button and drop it on the first row, as the mouse does.
-        Dim da = f3.ListBox1.PointToScreen(Drawing.Point.Add(f3.ListBox1.GetItemRectangle(2).Location, New Drawing.Size(20, 5)))
-        Dim su = f3.ListBox1.PointToScreen(Drawing.Point.Add(f3.ListBox1.GetItemRectangle(0).Location, New Drawing.Size(20, 5)))
-        Dim mouse = Process.Start("xdotool", $"mousemove {da.X} {da.Y} sleep 0.3 mousedown 3 mousemove {da.X} {da.Y - 5} sleep 0.3 mousemove {su.X} {su.Y} sleep 0.3 mouseup 3")
-        Do Until mouse.HasExited
-            Application.DoEvents()
-        Loop
-        Application.DoEvents()
+        Trascina(f3.ListBox1, 2, 0)
         Assert.Equal({b, a, c}, f3.ListBox1.Items.Cast(Of String))
         f3.ListBox1.SelectedIndex = 1
         f3.Button4.PerformClick()
@@ -89,5 +99,60 @@ Public Class Form3Tests
         f3 = Unione()
         Assert.Empty(f3.ListBox1.Items)
         Assert.False(f3.Button2.Enabled Or f3.Button6.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UnaCopiaTrascinataConCtrlEntraNellUnione()
+        Dim f3 = Unione()
+        Dim a = CreaPdf("a", PageSize.A4), b = CreaPdf("b", PageSize.A4)
+        Using d As New Dialogs($"""{a}"" ""{b}""")
+            f3.Button1.PerformClick()
+        End Using
+        ' With Ctrl held, dropping b on the first row puts a copy of it there.
+        Trascina(f3.ListBox1, 1, 0, ctrl:=True)
+        Assert.Equal({b, a, b}, f3.ListBox1.Items.Cast(Of String))
+        Dim unito = Path.Combine(Cartella, "unito.pdf")
+        Using d As New Dialogs(unito)
+            f3.Button2.PerformClick()
+            Assert.Equal({lig(36) & vbLf & unito}, d.Messages)
+        End Using
+        Using pig = UglyToad.PdfPig.PdfDocument.Open(unito)
+            Assert.Equal({"b pagina 1", "a pagina 1", "b pagina 1"}, pig.GetPages().Select(Function(p) p.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnPdfIlleggibileOUnaDestinazioneBloccataSonoErroriNonUnioniRiuscite()
+        Dim f3 = Unione()
+        Dim a = CreaPdf("a", PageSize.A4), b = CreaPdf("b", PageSize.A4), guasto = Path.Combine(Cartella, "guasto.pdf")
+        File.WriteAllText(guasto, "non un PDF")
+        Dim unito = Path.Combine(Cartella, "unito.pdf")
+        Using d As New Dialogs($"""{a}"" ""{guasto}"" ""{b}""", unito)
+            f3.Button1.PerformClick()
+            f3.Button2.PerformClick()
+            Assert.StartsWith("Error: " & vbLf & Path.Combine(datamioy, "001.pdf") & vbTab, Assert.Single(d.Messages))
+        End Using
+        Assert.False(f3.Button8.Enabled)
+        f3.ListBox1.SelectedIndex = 1
+        f3.Button4.PerformClick()
+        Using d As New Dialogs(unito)
+            f3.Button2.PerformClick()
+            Assert.Equal(lig(36) & vbLf & unito, d.Messages.Last())
+        End Using
+        Assert.True(f3.Button8.Enabled)
+        ' An output that cannot be replaced is kept, and printing is off. Mono deletes a file that a viewer holds open, so
+        ' the file is made immutable (chattr, as root) to stand in for that lock.
+        Dim prima = File.ReadAllBytes(unito)
+        Process.Start("chattr", "+i " & unito).WaitForExit()
+        Try
+            Using d As New Dialogs(unito)
+                f3.Button2.PerformClick()
+                Assert.Equal("Error: " & unito & lig(7), d.Messages.Last())
+            End Using
+        Finally
+            Process.Start("chattr", "-i " & unito).WaitForExit()
+        End Try
+        Assert.False(f3.Button8.Enabled)
+        Assert.Equal(prima, File.ReadAllBytes(unito))
     End Sub
 End Class
