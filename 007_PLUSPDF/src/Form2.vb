@@ -307,7 +307,7 @@ Public Class Form2
 
     Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontToolStripMenuItem.Click
         Try
-            Me.FontDialog1.ShowDialog()
+            If Me.FontDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             Dim f As Object
             f = Me.FontDialog1.Font
             ' The font applies only to the selected text. Deselecting afterwards shows the result
@@ -320,7 +320,7 @@ Public Class Form2
     End Sub
     Private Sub ColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorToolStripMenuItem.Click
         Try
-            Me.ColorDialog1.ShowDialog()
+            If Me.ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             Dim c As Object
             c = Me.ColorDialog1.Color
             ' The colour applies to the selection only, like the font.
@@ -451,11 +451,14 @@ Public Class Form2
             End If
             If myfile = "" Then Exit Sub
             ' The image travels through the clipboard, so anything copied before is replaced by
-            ' the image.
-            Dim bitmap As System.Drawing.Bitmap = New System.Drawing.Bitmap(myfile)
-            Clipboard.SetImage(bitmap)
-            Me.RichTextBoxPrintCtrl1.Paste()
+            ' the image. The clipboard gets a copy, so the file is released when the loaded image
+            ' is disposed.
+            Using bitmap As System.Drawing.Bitmap = New System.Drawing.Bitmap(myfile)
+                Clipboard.SetImage(New System.Drawing.Bitmap(bitmap))
+                Me.RichTextBoxPrintCtrl1.Paste()
+            End Using
         Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, lig(43), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
@@ -485,7 +488,7 @@ Public Class Form2
                     Me.RichTextBoxPrintCtrl1.Copy()
                     Me.RichTextBoxPrintCtrl1.DeselectAll()
                 End If
-                testo_nuovo = Clipboard.GetText()
+                testo_nuovo = Me.RichTextBoxPrintCtrl1.Text
 
                 Dim RectA As iTextSharp.text.Rectangle
                 ' A4 in iTextSharp is 595 by 842 points.
@@ -493,6 +496,7 @@ Public Class Form2
                 PdfManipulation2.xCreateBlankPdf(RectA, myfile)
             End If
         Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, lig(43), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
@@ -575,10 +579,11 @@ Public Class Form2
         If ope.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Try
                 ' LoadFile without a stream type expects RTF. Any other file throws, the Catch
-                ' swallows it, and the controls stay as they were.
+                ' shows why, and the controls stay as they were.
                 Me.RichTextBoxPrintCtrl1.LoadFile(ope.FileName)
                 acceX(True)
-            Catch
+            Catch ex As Exception
+                MessageBox.Show("Error: " & ex.Message, lig(43), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         End If
     End Sub

@@ -96,8 +96,16 @@ Public Class Form2Tests
         Dim r As New PdfReader(pdf)
         Assert.True(r.NumberOfPages > 1)
         Assert.Equal(595, r.GetPageSize(1).Width)
-        Dim letto = String.Concat(Enumerable.Range(1, r.NumberOfPages).Select(Function(p) PdfTextExtractor.GetTextFromPage(r, p) & vbLf))
-        Assert.Equal(Lungo().Split(vbLf), letto.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+        Dim letto = Function() String.Concat(Enumerable.Range(1, r.NumberOfPages).Select(Function(p) PdfTextExtractor.GetTextFromPage(r, p) & vbLf))
+        Assert.Equal(Lungo().Split(vbLf), letto().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+        ' Text copied earlier, here or in another program, stays out of the PDF, which holds the document.
+        Clipboard.SetText("copiato prima")
+        pdf = Path.Combine(Cartella, "testo2.pdf")
+        Using d As New Dialogs(pdf)
+            f2.ToolStripMenuItem8.PerformClick()
+        End Using
+        r = New PdfReader(pdf)
+        Assert.Equal(Lungo().Split(vbLf), letto().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
     <Fact>
@@ -126,6 +134,18 @@ Public Class Form2Tests
         Assert.Equal(20, r.SelectionFont.Size)
         Assert.Equal(Color.Red.ToArgb(), r.SelectionColor.ToArgb())
         Assert.Equal(HorizontalAlignment.Center, r.SelectionAlignment)
+        ' Cancel leaves the selection's font and colour as they are.
+        f2.FontDialog1.Font = New Drawing.Font(FontFamily.GenericSansSerif, 8)
+        f2.ColorDialog1.Color = Color.Blue
+        Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, "Cancel")}
+            r.Select(0, 5)
+            f2.FontToolStripMenuItem.PerformClick()
+            r.Select(0, 5)
+            f2.ColorToolStripMenuItem.PerformClick()
+        End Using
+        r.Select(1, 2)
+        Assert.Equal(20, r.SelectionFont.Size)
+        Assert.Equal(Color.Red.ToArgb(), r.SelectionColor.ToArgb())
         f2.ToolStripTextBox2.Text = "300"
         f2.ToolStripTextBox2.PerformClick()
         Assert.Equal(300, r.RightMargin)
