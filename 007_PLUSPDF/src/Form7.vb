@@ -33,4 +33,9 @@ Public Class Form7
         indos = lista.SelectedIndex
         lingua = lista.SelectedItem.ToString
     End Sub
+
+    Private Sub Form7_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' Closed without OK after another pick: the language saved at Load comes back.
+        If Not (indos = c_lingua) Then lingua = lingu
+    End Sub
 End Class
