@@ -120,14 +120,18 @@ Public Class Form2Tests
         End Using
         Assert.True(Clipboard.ContainsImage())
         Dim r = f2.RichTextBoxPrintCtrl1
+        ' Font, then colour, for the first five letters, each dialog answered with the given button.
+        Dim carattereEColore = Sub(tasto As String)
+                                   Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, tasto)}
+                                       r.Select(0, 5)
+                                       f2.FontToolStripMenuItem.PerformClick()
+                                       r.Select(0, 5)
+                                       f2.ColorToolStripMenuItem.PerformClick()
+                                   End Using
+                               End Sub
         f2.FontDialog1.Font = New Drawing.Font(FontFamily.GenericSerif, 20)
         f2.ColorDialog1.Color = Color.Red
-        Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, "OK")}
-            r.Select(0, 5)
-            f2.FontToolStripMenuItem.PerformClick()
-            r.Select(0, 5)
-            f2.ColorToolStripMenuItem.PerformClick()
-        End Using
+        carattereEColore("OK")
         r.Select(0, 5)
         f2.CenterToolStripMenuItem.PerformClick()
         r.Select(1, 2)
@@ -137,12 +141,7 @@ Public Class Form2Tests
         ' Cancel leaves the selection's font and colour as they are.
         f2.FontDialog1.Font = New Drawing.Font(FontFamily.GenericSansSerif, 8)
         f2.ColorDialog1.Color = Color.Blue
-        Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, "Cancel")}
-            r.Select(0, 5)
-            f2.FontToolStripMenuItem.PerformClick()
-            r.Select(0, 5)
-            f2.ColorToolStripMenuItem.PerformClick()
-        End Using
+        carattereEColore("Cancel")
         r.Select(1, 2)
         Assert.Equal(20, r.SelectionFont.Size)
         Assert.Equal(Color.Red.ToArgb(), r.SelectionColor.ToArgb())
