@@ -141,9 +141,12 @@ Public Class Form3Tests
         End Using
         Assert.True(f3.Button8.Enabled)
         ' An output that cannot be replaced is kept, and printing is off. Mono deletes a file that a viewer holds open, so
-        ' the file is made immutable (chattr, as root) to stand in for that lock.
+        ' the file is made immutable (chattr, as root) to stand in for that lock; without root or such a file system
+        ' the lock can't be staged and the test ends here.
         Dim prima = File.ReadAllBytes(unito)
-        Process.Start("chattr", "+i " & unito).WaitForExit()
+        Dim blocco = Process.Start("chattr", "+i " & unito)
+        blocco.WaitForExit()
+        If blocco.ExitCode <> 0 Then Return
         Try
             Using d As New Dialogs(unito)
                 f3.Button2.PerformClick()
