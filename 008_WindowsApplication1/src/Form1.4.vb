@@ -98,16 +98,16 @@ Partial Public Class Form1
 
         des()
         svuota()
-        ' Cases 2 and 3 apply the same flip; any other value rotates nothing but still saves and
+        ' Cases 2 and 3 apply the same turn; any other value rotates nothing but still saves and
         ' pastes.
         Select Case iii
             Case 1
                 ' A 90-degree turn swaps the sides: 800x600 becomes 600x800.
-                PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipX)
+                PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
             Case 2
-                PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipX)
+                PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
             Case 3
-                PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipX)
+                PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End Select
         PictureBox1.Refresh()
         ' Must follow RotateFlip so the file copiatutto writes holds the rotated pixels that paste
@@ -123,7 +123,7 @@ Partial Public Class Form1
         ' copiatutto and paste.
         ' Under Mono an image already shown keeps its look through a flip in place: the flip goes to a copy.
         PictureBox1.Image = PictureBox1.Image.Clone()
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipNone)
         PictureBox1.Refresh()
     End Sub
 

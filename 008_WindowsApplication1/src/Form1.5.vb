@@ -397,7 +397,7 @@ Partial Public Class Form1
     Private Sub Ruota180ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ruota180ToolStripMenuItem1.Click
         des()
         PictureBox1.Image = PictureBox1.Image.Clone()
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub Ruota270ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ruota270ToolStripMenuItem.Click

@@ -361,20 +361,20 @@ Public Class cattura_pdf
         End Try
     End Sub
     Private Sub ToolStripDropDownButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton1.Click
-        ' RotateFlip changes the image in place. Rotate90FlipX turns the image and then mirrors it
-        ' horizontally, so the result is not a plain rotation.
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipX)
+        ' RotateFlip changes the image in place. Rotate90FlipNone turns the image a quarter clockwise,
+        ' with no mirror.
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
-        ' Rotate180FlipX gives the same result as a vertical flip.
+        ' Rotate180FlipNone turns the image half round, with no mirror.
         ' Under Mono an image already shown keeps its look through a flip in place: the flip goes to a copy.
         PictureBox1.Image = PictureBox1.Image.Clone()
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub ToolStripDropDownButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton2.Click
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipX)
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

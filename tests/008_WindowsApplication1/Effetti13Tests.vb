@@ -265,13 +265,13 @@ Public Class Effetti13Tests
     End Sub
 
     ''' <summary>
-    ''' The program rotates with Rotate90FlipX and Rotate270FlipX, which turn and mirror (the image is transposed);
-    ''' Rotate180FlipX flips top to bottom, as the vertical mirror does; the mirror is recorded in the history.
+    ''' Rotate 90 turns clockwise, 270 and -90 counterclockwise, 180 (menu and toolbar) half round, with no mirror;
+    ''' the mirrors flip top to bottom and left to right; the mirror is recorded in the history.
     ''' </summary>
     <Fact>
     Public Sub RotateAndMirror()
-        For Each caso In {("Ruota90ToolStripMenuItem", "GRR/GRR/GBB/GBB"), ("RuoToolStripMenuItem", "BBG/BBG/RRG/RRG"), ("rotate90", "BBG/BBG/RRG/RRG"),
-                          ("Ruota180ToolStripMenuItem", "RRBB/RRBB/GGGG"), ("VerticaleToolStripMenuItem", "RRBB/RRBB/GGGG"), ("OrizzontaleToolStripMenuItem", "GGGG/BBRR/BBRR")}
+        For Each caso In {("Ruota90ToolStripMenuItem", "RRG/RRG/BBG/BBG"), ("RuoToolStripMenuItem", "GBB/GBB/GRR/GRR"), ("rotate90", "GBB/GBB/GRR/GRR"),
+                          ("Ruota180ToolStripMenuItem", "BBRR/BBRR/GGGG"), ("Ruota180ToolStripMenuItem1", "BBRR/BBRR/GGGG"), ("VerticaleToolStripMenuItem", "RRBB/RRBB/GGGG"), ("OrizzontaleToolStripMenuItem", "GGGG/BBRR/BBRR")}
             Dim f = ApriFile(Immagine("ruota.png", 4, 3))
             Clic(f, caso.Item1)
             Dim righe = From y In Enumerable.Range(0, Img(f).Height) Select String.Concat(From x In Enumerable.Range(0, Img(f).Width) Select "RGB"(Array.IndexOf({Color.Red, Color.Lime, Color.Blue}.Select(Function(c) c.ToArgb()).ToArray(), Argb(Img(f), x, y))))

@@ -110,12 +110,16 @@ Public Class Finestre14Tests
         Assert.Equal(New Size(8, 6), Campo(c, "PictureBox2").Image.Size)
         Assert.True(File.Exists(Campo(Nothing, "datima") & "salva_1.png"))
 
+        ' Turned half round, then a quarter clockwise and back: no mirror.
         Clic(c, "ToolStripStatusLabel1")
         Assert.Equal(255, CType(pb.Image, Bitmap).GetPixel(2, 5).G)
+        Assert.Equal(Color.Blue.ToArgb(), Argb(pb.Image, 1, 3))
         Clic(c, "ToolStripDropDownButton1")
         Assert.Equal(New Size(6, 8), pb.Image.Size)
+        Assert.Equal({255, 255}, {CType(pb.Image, Bitmap).GetPixel(0, 1).G, CType(pb.Image, Bitmap).GetPixel(3, 6).R})
         Clic(c, "ToolStripDropDownButton2")
         Assert.Equal(New Size(8, 6), pb.Image.Size)
+        Assert.Equal(Color.Blue.ToArgb(), Argb(pb.Image, 1, 3))
         c.Dispose()
     End Sub
 
