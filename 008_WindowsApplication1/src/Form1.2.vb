@@ -247,9 +247,10 @@ Partial Public Class Form1
                    System.IO.FileMode.Open, _
                    System.IO.FileAccess.Read)
                 iin = Image.FromStream(fs)
+                ' A 32-bit copy, taken while the stream is open, as GDI+ may read a JPEG, GIF or TIFF from it later
+                ' and Mono paints no image without an alpha channel (JPEG, 24-bit PNG, BMP) on screen.
+                iin = New Bitmap(iin)
             End Using
-            ' Mono paints no image without an alpha channel (JPEG, 24-bit PNG, BMP) on screen: it gets a 32-bit copy.
-            If (iin.PixelFormat And Imaging.PixelFormat.Alpha) = 0 Then iin = New Bitmap(iin)
             PictureBox1.Image = iin
         Catch ex As Exception
             ' On failure PictureBox1 keeps whatever image it already had, and menapri carries on
