@@ -253,9 +253,10 @@ Partial Public Class Form1
             End Using
             PictureBox1.Image = iin
         Catch ex As Exception
-            ' On failure PictureBox1 keeps whatever image it already had, and menapri carries on
-            ' with that image.
+            ' On failure PictureBox1 keeps whatever image it already had; the caller is told, and
+            ' stops before taking the file as opened.
             MessageBox.Show(lig(76) & vbLf & ex.Message, "Image TorsaLor", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
 
         End Try
 

@@ -67,6 +67,16 @@ Public Class Form1Tests
         End Using
         pb.Refresh()
         Assert.True(Color.FromArgb(Schermo(pb, 20, 15)).R > 200)
+
+        ' A file that does not load: said, and the image and title stay as they were.
+        Dim guasto = Path.Combine(Cartella, "guasto.png"), titolo = f.Text
+        File.WriteAllText(guasto, "no image")
+        Using d As New Dialogs(guasto)
+            Clic(f, "ToolStripButton1")
+            Assert.StartsWith(Lig(76), d.Messages.Single())
+        End Using
+        Assert.Equal(titolo, f.Text)
+        Assert.Equal(New Size(40, 30), pb.Image.Size)
     End Sub
 
     <Fact>
