@@ -350,14 +350,15 @@ Partial Public Class Form1
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Try
-            Dim mm As Bitmap = PictureBox1.Image
+            Dim mm As Bitmap = New Bitmap(PictureBox1.Image)
             ' Every pixel that exactly matches PictureBox5.BackColor becomes fully transparent,
-            ' changing the bitmap in place.
+            ' in a copy that is then shown, so the Clear below cannot wipe it.
             mm.MakeTransparent(PictureBox5.BackColor)
             ' Cleared to transparent first so the old pixels do not show through the new
             ' transparent holes when mm is drawn back.
             Grafica.Clear(Color.Transparent)
             Grafica.DrawImage(mm, 0, 0)
+            PictureBox1.Image = mm
             AggiungiElementoCronologia(Button9.Text)
             PictureBox1.Refresh()
         Catch ex As Exception

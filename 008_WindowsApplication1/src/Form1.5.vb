@@ -96,9 +96,9 @@ Partial Public Class Form1
     End Sub
     Private Sub ToolStripButton23_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton23.Click
         Try
-            Disegno = CType(PictureBox1.Image, Bitmap)
-            ' Immagine1 refers to the same bitmap as Disegno, not a copy, so MakeTransparent
-            ' alters the displayed image itself.
+            Disegno = New Bitmap(PictureBox1.Image)
+            ' Immagine1 refers to the same bitmap as Disegno, a copy of the displayed image, so the
+            ' Clear below cannot wipe it when Grafica draws on the displayed image.
             Dim Immagine1 As Bitmap = Disegno
             Immagine1.MakeTransparent(Colore)
             Grafica.Clear(Color.Transparent)

@@ -95,11 +95,15 @@ Public Class Effetti13Tests
         Assert.Equal(Color.Red.ToArgb(), Argb(Img(f), 1, 3))
         Assert.Equal(Color.Black.ToArgb(), Argb(Img(f), 6, 3))
 
-        f = ApriFile(Immagine("trasparente.png"))
-        ClicImmagine(f, 6, 3, MouseButtons.Right)
-        Clic(f, "ToolStripButton23")
-        Assert.Equal(0, Argb(Img(f), 6, 3))
-        Assert.Equal(Color.Red.ToArgb(), Argb(Img(f), 1, 3))
+        ' From the toolbar and the tool panel, after a mirror (from then on Grafica draws on the shown image) or not.
+        For Each caso In {("ToolStripButton23", True), ("Button9", True), ("ToolStripButton23", False), ("Button9", False)}
+            f = ApriFile(Immagine("trasparente.png"))
+            If caso.Item2 Then Clic(f, "OrizzontaleToolStripMenuItem")
+            ClicImmagine(f, 6, 3, MouseButtons.Right)
+            Clic(f, caso.Item1)
+            Assert.Equal(0, Argb(Img(f), 6, 3))
+            Assert.Equal(If(caso.Item2, Color.Blue, Color.Red).ToArgb(), Argb(Img(f), 1, 3))
+        Next
     End Sub
 
     ''' <summary>Opacity on the whole image, on a selection, and on "select all" after a selection elsewhere.</summary>
