@@ -547,9 +547,10 @@ Public Class tav_color
                         (Color.FromArgb(50, Color.Blue))
 
                     e.Graphics.FillPath(brush, path)
-                    ' This runs on every repaint while isDrawing is set, so poligonoPrincipale
-                    ' gains another copy of the polygon with each repaint, not just once per
-                    ' closed shape.
+                    ' This runs on every repaint while isDrawing is set, so poligonoPrincipale is
+                    ' emptied first: it holds the shape shown, once (two copies cancel out under the
+                    ' alternate fill), and no polygon cancelled before it.
+                    poligonoPrincipale.Reset()
                     poligonoPrincipale.AddPolygon(polyPoints.ToArray)
                     ' Button13 is enabled only here, once a closed polygon has been painted.
                     ' spento always leaves it disabled.
