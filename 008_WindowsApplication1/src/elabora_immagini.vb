@@ -244,8 +244,8 @@ Module elabora_immagini
         Return ZallaTia_IMMAGINE_RGBA(img, 1 + r, 1 + g, 1 + b, opacita)
     End Function
 
-    ' aggiunge (fino a 1 = tutto il canale) o toglie a ogni canale; l'opacità (0-1) si aggiunge all'alfa
+    ' aggiunge (fino a 1 = tutto il canale) o toglie a ogni canale; l'opacità (0-1) moltiplica l'alfa, come in ApplicaFiltroColore2
     Function ApplicaFiltroColore(ByVal img As Image, ByVal r As Single, ByVal g As Single, ByVal b As Single, ByVal opacita As Single) As Bitmap
-        Return matrice(img, New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {r, g, b, opacita, 1}})
+        Return matrice(img, New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, opacita, 0}, New Single() {r, g, b, 0, 1}})
     End Function
 End Module

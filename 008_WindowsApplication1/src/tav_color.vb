@@ -363,6 +363,7 @@ Public Class tav_color
         Dim valmod As Single = CSng(TrackBar1.Value / 10)
         Dim temp As Bitmap = CType(col_pic.Image, Bitmap)
         Dim ros, verd, bluu, opcx As Single
+        opcx = CSng(opc2 / 255)
         Dim exp1 As Color = colo_new
         If exp1.R > exp1.G And exp1.R > exp1.B Then
             ros = valmod

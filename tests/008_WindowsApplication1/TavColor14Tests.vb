@@ -146,6 +146,10 @@ Public Class TavColor14Tests
                       Clic(t, "Button11")
                       Simile(Color.FromArgb(120, 100, 151), Img(t), 0, 0)
                       Simile(Color.FromArgb(240, 50, 101), Img(t), 7, 0)
+                      ' At half the opacity of its slider, the slider's filter makes the image half transparent too.
+                      Scorri(Campo(t, "topy"), 128)
+                      Scorri(Campo(t, "TrackBar1"), 0)
+                      Assert.Equal(128, CType(Img(t), Bitmap).GetPixel(0, 0).A)
                   End Sub)
     End Sub
 
