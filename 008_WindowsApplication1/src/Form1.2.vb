@@ -416,12 +416,12 @@ Partial Public Class Form1
         If SalvaImmagine.ShowDialog() = DialogResult.OK Then
             salva()
             Me.Text = "Image TorsaLor - " & file
-            MessageBox.Show(lig(68) & file & vbLf & lig(69))
+            MessageBox.Show(lig(68) & file & vbLf & If(salv, lig(69), lig(70)))
+            salvato = salv
 
         End If
-        ' salvato is set whether or not the dialog was confirmed and whether or not the save
-        ' succeeded.
-        salvato = True
+        ' salv is reset so that a result left from this save cannot be read by the next one.
+        salv = False
 
     End Sub
 

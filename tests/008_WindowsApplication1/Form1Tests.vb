@@ -112,6 +112,16 @@ Public Class Form1Tests
             Assert.Equal(caso.Item3, File.ReadAllBytes(uscita).Take(2))
             Assert.Equal(New Size(8, 6), Image.FromFile(uscita).Size)
         Next
+        ' From the toolbar, a save that fails (a 16-bit BMP, which Mono does not write) is said so, and the image stays unsaved.
+        Campo(f, "SalvaImmagine").FilterIndex = 1
+        Using d As New Dialogs(Path.Combine(Cartella, "b16.bmp")) With {.OnOther = Sub(w)
+                                                                              Campo(w, "Formato0").Checked = True
+                                                                              Clic(w, "OK_Button")
+                                                                          End Sub}
+            Clic(f, "ToolStripButton2")
+            Assert.EndsWith(Lig(70), d.Messages.Last())
+        End Using
+        Assert.False(Campo(f, "salvato"))
     End Sub
 
     <Fact>
