@@ -295,12 +295,12 @@ Partial Public Class Form1
         Try
             salva_rec()
             If (My.Computer.FileSystem.FileExists(datamioy & "immacadvet.bmp")) = True Then
-                ' If the picture box is visible but holds no image, one of these Dispose calls
-                ' throws. The catch then shows the message and eliminatutto does not run.
-                PictureBox1.Image.Dispose()
+                ' The picture box can be visible with no image (a resize shows it), so each
+                ' Dispose asks for an image.
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
                 My.Computer.FileSystem.DeleteFile(datamioy & "immacadvet.bmp")
             End If
-            If PictureBox1.Visible = True Then
+            If PictureBox1.Image IsNot Nothing Then
                 PictureBox1.Image.Dispose()
             End If
             eliminatutto()

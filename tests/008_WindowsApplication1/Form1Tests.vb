@@ -210,7 +210,7 @@ Public Class Form1Tests
     ''' <summary>
     ''' Exit ends the process, so it runs in a child process: it opens an image and exits, which saves the recent
     ''' list and removes the temp files (the image the CAD program left there too); a second child, the restart,
-    ''' finds the image in the recent files, reopens it and exits.
+    ''' finds the image in the recent files, reopens it and exits; a third exits with no image.
     ''' </summary>
     <Fact>
     Public Sub ExitSavesTheRecentListAndRemovesTempFilesRestartReopens()
@@ -220,6 +220,11 @@ Public Class Form1Tests
             Dim f As Form1
             If modo = "esci" Then
                 f = ApriFile(Immagine("recente.png"))
+            ElseIf modo = "vuota" Then
+                ' No image, and the window resized (which shows the empty picture box).
+                f = Avvia()
+                f.Width -= 50
+                File.WriteAllText(Campo(Nothing, "datamio") & "resto.bmp", "")
             Else
                 f = Avvia()
                 Dim recenti As ToolStripMenuItem = Campo(f, "mnurecenti")
@@ -246,6 +251,8 @@ Public Class Form1Tests
             Assert.False(Directory.Exists(Path.Combine(tmp, "importa_formati")))
             Assert.DoesNotContain("[FAIL]", Figlio(questo, "riapri", tmp))
             Assert.True(File.Exists(Path.Combine(tmp, "riaperta")))
+            Assert.DoesNotContain("[FAIL]", Figlio(questo, "vuota", tmp))
+            Assert.False(File.Exists(Path.Combine(tmp, "Bmp_Image_TorsaLor", "resto.bmp")))
         End If
     End Sub
 End Class
