@@ -299,14 +299,20 @@ Partial Public Class Form1
                     inizio.Y = point0.Y
                 Case 1
                     point1 = e.Location
+                    ' Whichever way the corners were clicked, point0 becomes the top left one and
+                    ' point1 the bottom right one, as the selection's users take them.
+                    Dim angolo As Point = point0
+                    point0 = New Point(Math.Min(angolo.X, point1.X), Math.Min(angolo.Y, point1.Y))
+                    point1 = New Point(Math.Max(angolo.X, point1.X), Math.Max(angolo.Y, point1.Y))
+                    inizio = point0
+                    Label5.Text = Str(point0.X) & "," & Str(point0.Y)
 
 
                     Label8.Text = Str(point1.X) & "," & Str(point1.Y)
 
                     pnt3 = e.Location
-                    ' The rectangle always starts at point0 and grows right and down by the
-                    ' absolute differences. point0 (100,100) and point1 (40,60) give a 60x40 area
-                    ' at (100,100).
+                    ' The rectangle starts at point0, the top left corner, and grows right and down:
+                    ' corners (100,100) and (40,60) give a 60x40 area at (40,60).
                     Dim rett As New Rectangle(point0.X, point0.Y, Math.Abs(point1.X - point0.X), Math.Abs(point1.Y - point0.Y))
                     rec = rett
                     nsel = 2
@@ -364,7 +370,7 @@ Partial Public Class Form1
                 ' A zero width or height is skipped, so the rubber band is redrawn only once the
                 ' pointer has moved on both axes.
                 If Math.Abs(pnt.X - inizio.X) <> 0 And Math.Abs(pnt.Y - inizio.Y) <> 0 And nsel = 1 Then
-                    Dim rett As New Rectangle(inizio.X, inizio.Y, Math.Abs(pnt.X - inizio.X), Math.Abs(pnt.Y - inizio.Y))
+                    Dim rett As New Rectangle(Math.Min(inizio.X, pnt.X), Math.Min(inizio.Y, pnt.Y), Math.Abs(pnt.X - inizio.X), Math.Abs(pnt.Y - inizio.Y))
                     rec = rett
 
                     rect = e.Location

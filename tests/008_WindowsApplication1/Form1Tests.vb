@@ -166,6 +166,12 @@ Public Class Form1Tests
         ClicImmagine(f, 3, 3, MouseButtons.Right)
         Assert.False(Campo(Nothing, "sel"))
         Assert.False(Campo(f, "Taglia").Enabled)
+
+        ' Corners clicked the other way round: the same rectangle, which a crop then takes.
+        Seleziona(f, "Rettangolo_s", 5, 4, 1, 2)
+        Assert.Equal(New Rectangle(1, 2, 4, 2), Campo(f, "rec"))
+        Clic(f, "SenzaMarginiToolStripMenuItem")
+        Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {Argb(Campo(f, "PictureBox1").Image, 0, 0), Argb(Campo(f, "PictureBox1").Image, 3, 1)})
     End Sub
 
     <Fact>
