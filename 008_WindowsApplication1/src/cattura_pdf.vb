@@ -202,7 +202,7 @@ Public Class cattura_pdf
                 cart = ""
             End If
             If cart <> "" Then
-                PictureBox1.Image = Image.FromFile(cart)
+                PictureBox1.Image = LoadImageUnlocked(cart)
             End If
         Catch ex As Exception
 
@@ -247,7 +247,7 @@ Public Class cattura_pdf
             ' This overwrites any earlier copy with the same number. The clipboard is filled from
             ' the reloaded file, not from PictureBox1.
             PictureBox1.Image.Save(file_y, ImageFormat.Png)
-            PictureBox2.Image = Image.FromFile(file_y)
+            PictureBox2.Image = LoadImageUnlocked(file_y)
             MessageBox.Show(lig(227), lig(241), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Clipboard.Clear()
             Clipboard.SetImage(PictureBox2.Image)
@@ -260,7 +260,7 @@ Public Class cattura_pdf
             cart = Str(TrackBar1.Value)
             cart = Trim(cart)
             Label3.Text = "[Immagine] .." & cart
-            PictureBox1.Image = Image.FromFile(cartella & radice_nome & "_" & cart & ".jpeg")
+            PictureBox1.Image = LoadImageUnlocked(cartella & radice_nome & "_" & cart & ".jpeg")
             FIL = cartella & radice_nome & "_" & cart & ".jpeg"
         Catch ex As Exception
             ' On a missing or unreadable file, the slider returns to its minimum and the preview
@@ -354,7 +354,7 @@ Public Class cattura_pdf
                 cart = Str(TrackBar1.Value)
                 cart = Trim(cart)
                 Label3.Text = "[Immagine] .." & cart
-                PictureBox1.Image = Image.FromFile(cartella & radice_nome & "_" & cart & ".jpeg")
+                PictureBox1.Image = LoadImageUnlocked(cartella & radice_nome & "_" & cart & ".jpeg")
                 FIL = cartella & radice_nome & "_" & cart & ".jpeg"
             End If
         Catch ex As Exception
