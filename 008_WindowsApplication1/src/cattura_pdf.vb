@@ -118,6 +118,7 @@ Public Class cattura_pdf
                 End Select
             End If
         Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, lig(241), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub rese()

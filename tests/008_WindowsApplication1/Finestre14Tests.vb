@@ -95,6 +95,11 @@ Public Class Finestre14Tests
             End Using
             Assert.Equal(caso.Item3, File.ReadAllBytes(uscita).Take(2))
         Next
+        ' A save that fails (into a folder that is not there) is said so.
+        Using d As New Dialogs(Path.Combine(Cartella, "manca", "c.png"))
+            Clic(c, "ToolStripButton3")
+            Assert.StartsWith("Error: ", d.Messages.Single())
+        End Using
 
         ' Mono gives back no image from its own clipboard: the copy is seen there, and in the window's copy preview;
         ' Form1, polling the clipboard, has then no image to paste and keeps its paste items disabled.
