@@ -30,7 +30,7 @@ Module recenti
         Try
             Dim i As Integer
             Dim i2 As Integer
-            If nf >= 4 Then
+            If nf > 4 Then
                 ' Writes the last five entries, e.g. nf = 9 saves 5 through 9.
                 i2 = nf - 4
             Else

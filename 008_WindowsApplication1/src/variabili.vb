@@ -377,10 +377,10 @@ Module variabili
             filenomecopia = filegen
             ' The format is chosen from the extension of the opened file. An extension not listed
             ' here gets BMP data under that same extension.
-            Select Case ExtOfFile
+            Select Case LCase(ExtOfFile)
                 Case ".bmp"
                     bmp3.Save(filenomecopia, Imaging.ImageFormat.Bmp) ' formato dell immagine
-                Case ".jpg"
+                Case ".jpg", ".jpeg"
                     bmp3.Save(filenomecopia, Imaging.ImageFormat.Jpeg) ' formato dell immagine
                 Case ".png"
                     bmp3.Save(filenomecopia, Imaging.ImageFormat.Png) ' formato dell immagine
