@@ -247,14 +247,16 @@ Partial Public Class Form1
                    System.IO.FileMode.Open, _
                    System.IO.FileAccess.Read)
                 iin = Image.FromStream(fs)
+                ' A 32-bit copy, taken while the stream is open, as GDI+ may read a JPEG, GIF or TIFF from it later
+                ' and Mono paints no image without an alpha channel (JPEG, 24-bit PNG, BMP) on screen.
+                iin = New Bitmap(iin)
             End Using
-            ' Mono paints no image without an alpha channel (JPEG, 24-bit PNG, BMP) on screen: it gets a 32-bit copy.
-            If (iin.PixelFormat And Imaging.PixelFormat.Alpha) = 0 Then iin = New Bitmap(iin)
             PictureBox1.Image = iin
         Catch ex As Exception
-            ' On failure PictureBox1 keeps whatever image it already had, and menapri carries on
-            ' with that image.
+            ' On failure PictureBox1 keeps whatever image it already had; the caller is told, and
+            ' stops before taking the file as opened.
             MessageBox.Show(lig(76) & vbLf & ex.Message, "Image TorsaLor", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
 
         End Try
 
@@ -293,12 +295,12 @@ Partial Public Class Form1
         Try
             salva_rec()
             If (My.Computer.FileSystem.FileExists(datamioy & "immacadvet.bmp")) = True Then
-                ' If the picture box is visible but holds no image, one of these Dispose calls
-                ' throws. The catch then shows the message and eliminatutto does not run.
-                PictureBox1.Image.Dispose()
+                ' The picture box can be visible with no image (a resize shows it), so each
+                ' Dispose asks for an image.
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
                 My.Computer.FileSystem.DeleteFile(datamioy & "immacadvet.bmp")
             End If
-            If PictureBox1.Visible = True Then
+            If PictureBox1.Image IsNot Nothing Then
                 PictureBox1.Image.Dispose()
             End If
             eliminatutto()
@@ -416,12 +418,12 @@ Partial Public Class Form1
         If SalvaImmagine.ShowDialog() = DialogResult.OK Then
             salva()
             Me.Text = "Image TorsaLor - " & file
-            MessageBox.Show(lig(68) & file & vbLf & lig(69))
+            MessageBox.Show(lig(68) & file & vbLf & If(salv, lig(69), lig(70)))
+            salvato = salv
 
         End If
-        ' salvato is set whether or not the dialog was confirmed and whether or not the save
-        ' succeeded.
-        salvato = True
+        ' salv is reset so that a result left from this save cannot be read by the next one.
+        salv = False
 
     End Sub
 

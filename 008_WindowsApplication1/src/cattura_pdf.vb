@@ -119,6 +119,7 @@ Public Class cattura_pdf
                 End Select
             End If
         Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, lig(241), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub rese()
@@ -203,7 +204,7 @@ Public Class cattura_pdf
                 cart = ""
             End If
             If cart <> "" Then
-                PictureBox1.Image = Image.FromFile(cart)
+                PictureBox1.Image = LoadImageUnlocked(cart)
             End If
         Catch ex As Exception
 
@@ -248,7 +249,7 @@ Public Class cattura_pdf
             ' This overwrites any earlier copy with the same number. The clipboard is filled from
             ' the reloaded file, not from PictureBox1.
             PictureBox1.Image.Save(file_y, ImageFormat.Png)
-            PictureBox2.Image = Image.FromFile(file_y)
+            PictureBox2.Image = LoadImageUnlocked(file_y)
             MessageBox.Show(lig(227), lig(241), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Clipboard.Clear()
             Clipboard.SetImage(PictureBox2.Image)
@@ -261,7 +262,7 @@ Public Class cattura_pdf
             cart = Str(TrackBar1.Value)
             cart = Trim(cart)
             Label3.Text = "[Immagine] .." & cart
-            PictureBox1.Image = Image.FromFile(cartella & radice_nome & "_" & cart & ".jpeg")
+            PictureBox1.Image = LoadImageUnlocked(cartella & radice_nome & "_" & cart & ".jpeg")
             FIL = cartella & radice_nome & "_" & cart & ".jpeg"
         Catch ex As Exception
             ' On a missing or unreadable file, the slider returns to its minimum and the preview
@@ -355,27 +356,27 @@ Public Class cattura_pdf
                 cart = Str(TrackBar1.Value)
                 cart = Trim(cart)
                 Label3.Text = "[Immagine] .." & cart
-                PictureBox1.Image = Image.FromFile(cartella & radice_nome & "_" & cart & ".jpeg")
+                PictureBox1.Image = LoadImageUnlocked(cartella & radice_nome & "_" & cart & ".jpeg")
                 FIL = cartella & radice_nome & "_" & cart & ".jpeg"
             End If
         Catch ex As Exception
         End Try
     End Sub
     Private Sub ToolStripDropDownButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton1.Click
-        ' RotateFlip changes the image in place. Rotate90FlipX turns the image and then mirrors it
-        ' horizontally, so the result is not a plain rotation.
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipX)
+        ' RotateFlip changes the image in place. Rotate90FlipNone turns the image a quarter clockwise,
+        ' with no mirror.
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
-        ' Rotate180FlipX gives the same result as a vertical flip.
+        ' Rotate180FlipNone turns the image half round, with no mirror.
         ' Under Mono an image already shown keeps its look through a flip in place: the flip goes to a copy.
         PictureBox1.Image = PictureBox1.Image.Clone()
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub ToolStripDropDownButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton2.Click
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipX)
+        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         PictureBox1.Refresh()
     End Sub
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

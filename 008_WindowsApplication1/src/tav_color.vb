@@ -363,6 +363,7 @@ Public Class tav_color
         Dim valmod As Single = CSng(TrackBar1.Value / 10)
         Dim temp As Bitmap = CType(col_pic.Image, Bitmap)
         Dim ros, verd, bluu, opcx As Single
+        opcx = CSng(opc2 / 255)
         Dim exp1 As Color = colo_new
         If exp1.R > exp1.G And exp1.R > exp1.B Then
             ros = valmod
@@ -547,9 +548,10 @@ Public Class tav_color
                         (Color.FromArgb(50, Color.Blue))
 
                     e.Graphics.FillPath(brush, path)
-                    ' This runs on every repaint while isDrawing is set, so poligonoPrincipale
-                    ' gains another copy of the polygon with each repaint, not just once per
-                    ' closed shape.
+                    ' This runs on every repaint while isDrawing is set, so poligonoPrincipale is
+                    ' emptied first: it holds the shape shown, once (two copies cancel out under the
+                    ' alternate fill), and no polygon cancelled before it.
+                    poligonoPrincipale.Reset()
                     poligonoPrincipale.AddPolygon(polyPoints.ToArray)
                     ' Button13 is enabled only here, once a closed polygon has been painted.
                     ' spento always leaves it disabled.

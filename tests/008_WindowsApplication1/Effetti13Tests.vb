@@ -95,11 +95,15 @@ Public Class Effetti13Tests
         Assert.Equal(Color.Red.ToArgb(), Argb(Img(f), 1, 3))
         Assert.Equal(Color.Black.ToArgb(), Argb(Img(f), 6, 3))
 
-        f = ApriFile(Immagine("trasparente.png"))
-        ClicImmagine(f, 6, 3, MouseButtons.Right)
-        Clic(f, "ToolStripButton23")
-        Assert.Equal(0, Argb(Img(f), 6, 3))
-        Assert.Equal(Color.Red.ToArgb(), Argb(Img(f), 1, 3))
+        ' From the toolbar and the tool panel, after a mirror (from then on Grafica draws on the shown image) or not.
+        For Each caso In {("ToolStripButton23", True), ("Button9", True), ("ToolStripButton23", False), ("Button9", False)}
+            f = ApriFile(Immagine("trasparente.png"))
+            If caso.Item2 Then Clic(f, "OrizzontaleToolStripMenuItem")
+            ClicImmagine(f, 6, 3, MouseButtons.Right)
+            Clic(f, caso.Item1)
+            Assert.Equal(0, Argb(Img(f), 6, 3))
+            Assert.Equal(If(caso.Item2, Color.Blue, Color.Red).ToArgb(), Argb(Img(f), 1, 3))
+        Next
     End Sub
 
     ''' <summary>Opacity on the whole image, on a selection, and on "select all" after a selection elsewhere.</summary>
@@ -265,13 +269,13 @@ Public Class Effetti13Tests
     End Sub
 
     ''' <summary>
-    ''' The program rotates with Rotate90FlipX and Rotate270FlipX, which turn and mirror (the image is transposed);
-    ''' Rotate180FlipX flips top to bottom, as the vertical mirror does; the mirror is recorded in the history.
+    ''' Rotate 90 turns clockwise, 270 and -90 counterclockwise, 180 (menu and toolbar) half round, with no mirror;
+    ''' the mirrors flip top to bottom and left to right; the mirror is recorded in the history.
     ''' </summary>
     <Fact>
     Public Sub RotateAndMirror()
-        For Each caso In {("Ruota90ToolStripMenuItem", "GRR/GRR/GBB/GBB"), ("RuoToolStripMenuItem", "BBG/BBG/RRG/RRG"), ("rotate90", "BBG/BBG/RRG/RRG"),
-                          ("Ruota180ToolStripMenuItem", "RRBB/RRBB/GGGG"), ("VerticaleToolStripMenuItem", "RRBB/RRBB/GGGG"), ("OrizzontaleToolStripMenuItem", "GGGG/BBRR/BBRR")}
+        For Each caso In {("Ruota90ToolStripMenuItem", "RRG/RRG/BBG/BBG"), ("RuoToolStripMenuItem", "GBB/GBB/GRR/GRR"), ("rotate90", "GBB/GBB/GRR/GRR"),
+                          ("Ruota180ToolStripMenuItem", "BBRR/BBRR/GGGG"), ("Ruota180ToolStripMenuItem1", "BBRR/BBRR/GGGG"), ("VerticaleToolStripMenuItem", "RRBB/RRBB/GGGG"), ("OrizzontaleToolStripMenuItem", "GGGG/BBRR/BBRR")}
             Dim f = ApriFile(Immagine("ruota.png", 4, 3))
             Clic(f, caso.Item1)
             Dim righe = From y In Enumerable.Range(0, Img(f).Height) Select String.Concat(From x In Enumerable.Range(0, Img(f).Width) Select "RGB"(Array.IndexOf({Color.Red, Color.Lime, Color.Blue}.Select(Function(c) c.ToArgb()).ToArray(), Argb(Img(f), x, y))))

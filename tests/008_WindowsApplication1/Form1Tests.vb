@@ -67,6 +67,16 @@ Public Class Form1Tests
         End Using
         pb.Refresh()
         Assert.True(Color.FromArgb(Schermo(pb, 20, 15)).R > 200)
+
+        ' A file that does not load: said, and the image and title stay as they were.
+        Dim guasto = Path.Combine(Cartella, "guasto.png"), titolo = f.Text
+        File.WriteAllText(guasto, "no image")
+        Using d As New Dialogs(guasto)
+            Clic(f, "ToolStripButton1")
+            Assert.StartsWith(Lig(76), d.Messages.Single())
+        End Using
+        Assert.Equal(titolo, f.Text)
+        Assert.Equal(New Size(40, 30), pb.Image.Size)
     End Sub
 
     <Fact>
@@ -102,6 +112,16 @@ Public Class Form1Tests
             Assert.Equal(caso.Item3, File.ReadAllBytes(uscita).Take(2))
             Assert.Equal(New Size(8, 6), Image.FromFile(uscita).Size)
         Next
+        ' From the toolbar, a save that fails (a 16-bit BMP, which Mono does not write) is said so, and the image stays unsaved.
+        Campo(f, "SalvaImmagine").FilterIndex = 1
+        Using d As New Dialogs(Path.Combine(Cartella, "b16.bmp")) With {.OnOther = Sub(w)
+                                                                              Campo(w, "Formato0").Checked = True
+                                                                              Clic(w, "OK_Button")
+                                                                          End Sub}
+            Clic(f, "ToolStripButton2")
+            Assert.EndsWith(Lig(70), d.Messages.Last())
+        End Using
+        Assert.False(Campo(f, "salvato"))
     End Sub
 
     <Fact>
@@ -146,6 +166,12 @@ Public Class Form1Tests
         ClicImmagine(f, 3, 3, MouseButtons.Right)
         Assert.False(Campo(Nothing, "sel"))
         Assert.False(Campo(f, "Taglia").Enabled)
+
+        ' Corners clicked the other way round: the same rectangle, which a crop then takes.
+        Seleziona(f, "Rettangolo_s", 5, 4, 1, 2)
+        Assert.Equal(New Rectangle(1, 2, 4, 2), Campo(f, "rec"))
+        Clic(f, "SenzaMarginiToolStripMenuItem")
+        Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {Argb(Campo(f, "PictureBox1").Image, 0, 0), Argb(Campo(f, "PictureBox1").Image, 3, 1)})
     End Sub
 
     <Fact>
@@ -190,7 +216,7 @@ Public Class Form1Tests
     ''' <summary>
     ''' Exit ends the process, so it runs in a child process: it opens an image and exits, which saves the recent
     ''' list and removes the temp files (the image the CAD program left there too); a second child, the restart,
-    ''' finds the image in the recent files, reopens it and exits.
+    ''' finds the image in the recent files, reopens it and exits; a third exits with no image.
     ''' </summary>
     <Fact>
     Public Sub ExitSavesTheRecentListAndRemovesTempFilesRestartReopens()
@@ -200,6 +226,11 @@ Public Class Form1Tests
             Dim f As Form1
             If modo = "esci" Then
                 f = ApriFile(Immagine("recente.png"))
+            ElseIf modo = "vuota" Then
+                ' No image, and the window resized (which shows the empty picture box).
+                f = Avvia()
+                f.Width -= 50
+                File.WriteAllText(Campo(Nothing, "datamio") & "resto.bmp", "")
             Else
                 f = Avvia()
                 Dim recenti As ToolStripMenuItem = Campo(f, "mnurecenti")
@@ -226,6 +257,8 @@ Public Class Form1Tests
             Assert.False(Directory.Exists(Path.Combine(tmp, "importa_formati")))
             Assert.DoesNotContain("[FAIL]", Figlio(questo, "riapri", tmp))
             Assert.True(File.Exists(Path.Combine(tmp, "riaperta")))
+            Assert.DoesNotContain("[FAIL]", Figlio(questo, "vuota", tmp))
+            Assert.False(File.Exists(Path.Combine(tmp, "Bmp_Image_TorsaLor", "resto.bmp")))
         End If
     End Sub
 End Class
