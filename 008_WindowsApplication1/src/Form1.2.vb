@@ -248,8 +248,11 @@ Partial Public Class Form1
                    System.IO.FileAccess.Read)
                 iin = Image.FromStream(fs)
                 ' A 32-bit copy, taken while the stream is open, as GDI+ may read a JPEG, GIF or TIFF from it later
-                ' and Mono paints no image without an alpha channel (JPEG, 24-bit PNG, BMP) on screen.
-                iin = New Bitmap(iin)
+                ' and Mono paints no image without an alpha channel (JPEG, 24-bit PNG, BMP) on screen; the
+                ' decoded image is let go once copied, as LoadImageUnlocked does.
+                Using decodificata As Image = iin
+                    iin = New Bitmap(decodificata)
+                End Using
             End Using
             PictureBox1.Image = iin
         Catch ex As Exception
