@@ -45,6 +45,17 @@ Public Class Dialogs
                 Case "DialogForm"
                     Dim owner = f.GetType().GetField("owner", Hidden).GetValue(f)
                     If TypeOf owner Is FileDialog AndAlso (f Is Filling OrElse Files.Count > 0) Then
+                        ' Mono makes the folder's thumbnails on a thread that waits for this one while it holds a lock, which
+                        ' the Open/Save button also takes: they are stopped first, and the lock is held until the button is pressed.
+                        Dim view = GetType(FileDialog).GetField("mwfFileView", Hidden).GetValue(owner)
+                        Dim thumbs = view.GetType().GetField("thumbCreator", Hidden).GetValue(view)
+                        Dim key = If(thumbs Is Nothing, New Object, thumbs.GetType().GetField("lockobject", Hidden).GetValue(thumbs))
+                        If Not Threading.Monitor.TryEnter(key) Then Continue For
+                        If thumbs IsNot Nothing AndAlso Not CBool(thumbs.GetType().GetField("stopped", Hidden).GetValue(thumbs)) Then
+                            thumbs.GetType().GetField("stopped", Hidden).SetValue(thumbs, True)
+                            Threading.Monitor.Exit(key)
+                            Continue For
+                        End If
                         If f IsNot Filling Then
                             Filling = f
                             FillingName = Files.Dequeue()
@@ -54,12 +65,20 @@ Public Class Dialogs
                             ' Still open a second after its button was pressed, with no question pending: pressed again,
                             ' as Mono now and then lets a press made while the dialog is still filling pass unheeded.
                             Waited += 1
+                            Threading.Monitor.Exit(key)
                             Continue For
                         End If
                         Waited = 0
                         CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(owner), ComboBox).Text = FillingName
                         ' Pressed after this tick, so that a question it raises (overwrite?) is answered by the next ones.
-                        f.BeginInvoke(New Action(AddressOf CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button).PerformClick))
+                        Dim button = CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button)
+                        f.BeginInvoke(New Action(Sub()
+                                                     Try
+                                                         button.PerformClick()
+                                                     Finally
+                                                         Threading.Monitor.Exit(key)
+                                                     End Try
+                                                 End Sub))
                     ElseIf OnOther IsNot Nothing Then
                         OnOther(f)
                     End If
