@@ -101,9 +101,14 @@ Public Module Aiuti008
     ''' </summary>
     Public Function Figlio(metodo As MethodBase, modo As String, tmp As String) As String
         Dim p = Processo($"""{Environment.GetCommandLineArgs()(0)}"" ""{metodo.DeclaringType.Assembly.Location}"" -method ""{metodo.DeclaringType.FullName}.{metodo.Name}"" -noshadow -appdomains required", tmp, modo)
-        Dim uscita = p.StandardOutput.ReadToEnd()
+        ' Read while this thread pumps its messages, so that the child's requests for the clipboard that this process
+        ' may hold (the program polls it) are answered.
+        Dim uscita = p.StandardOutput.ReadToEndAsync()
+        Do Until uscita.Wait(50)
+            Application.DoEvents()
+        Loop
         p.WaitForExit()
-        Return uscita
+        Return uscita.Result
     End Function
 
     ''' <summary>
