@@ -175,7 +175,12 @@ Public Class Finestre14Tests
         s.Show()
         Dim pagine = 0
         AddHandler CType(Campo(s, "documento"), Printing.PrintDocument).PrintPage, Sub() pagine += 1
-        Using New Dialogs() With {.OnOther = Sub(w) w.Close()}
+        ' Closed once the preview has drawn its page (as a user looks at it first), or after five seconds.
+        Dim attese = 0
+        Using New Dialogs() With {.OnOther = Sub(w)
+                                                 attese += 1
+                                                 If pagine > 0 OrElse attese > 100 Then w.Close()
+                                             End Sub}
             Clic(s, "btnAnteprima")
         End Using
         Assert.Equal(1, pagine)
