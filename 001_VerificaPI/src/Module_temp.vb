@@ -6,9 +6,7 @@ Module Module_temp
     Public dir_temp As String
 
     Function dirtemp() As String
-        Dim directory As String
-        directory = System.IO.Path.GetTempPath()
-        dir_temp = directory
+        dir_temp = System.IO.Path.GetTempPath()
 
         Return dir_temp
     End Function
