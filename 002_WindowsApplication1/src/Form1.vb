@@ -128,14 +128,15 @@ Public Class Form1
 
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         ' Steps of 0.1 from the designer's 1.5 reach about 3.0 after 15 clicks. The context-menu
-        ' handler at 173 uses the same bound and must stay in step with this one.
+        ' handler ZoomToolStripMenuItem_Click uses the same bound and must stay in step with this one.
         If RichTextBox1.ZoomFactor < 3 Then
             RichTextBox1.ZoomFactor = RichTextBox1.ZoomFactor + 0.1
         End If
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        ' The floor is 1.0, five steps down from the starting 1.5. This bound is shared with 179.
+        ' The floor is 1.0, five steps down from the starting 1.5. This bound is shared with
+        ' ZoomToolStripMenuItem1_Click.
         If RichTextBox1.ZoomFactor > 1 Then
             RichTextBox1.ZoomFactor = RichTextBox1.ZoomFactor - 0.1
         End If
