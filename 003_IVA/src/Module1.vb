@@ -86,11 +86,9 @@ Friend Module Module1
             doc.Add(tabella)
 
             ' Aggiunta di informazioni aggiuntive
-            Dim infoSpese As New Paragraph(" ") ' Linea vuota per spazio
-            doc.Add(infoSpese)
+            doc.Add(New Paragraph(" ")) ' Linea vuota per spazio
 
-            Dim infoPagamento As New Paragraph("Lì ..................                                  Quietanza", fontSottotitolo)
-            doc.Add(infoPagamento)
+            doc.Add(New Paragraph("Lì ..................                                  Quietanza", fontSottotitolo))
 
         Catch ex As Exception
             ' Only the message of the original error is carried into the new exception.
