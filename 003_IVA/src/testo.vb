@@ -4,7 +4,7 @@ Friend Module testo
     ''' <summary>
     ''' Rates arrive as percentages, such as 22 for 22%, and are divided by 100 here.
     ''' </summary>
-    Public Sub filetxt(ByVal fil As String, ByVal imponibile As Decimal, ByVal percCassa As Decimal, ByVal percIva As Decimal, ByVal percRitenuta As Decimal)
+    Public Sub filetxt(ByVal percorsoFile As String, ByVal imponibile As Decimal, ByVal percCassa As Decimal, ByVal percIva As Decimal, ByVal percRitenuta As Decimal)
         ' Calcolo della Cassa Previdenziale
         Dim importoCassa As Decimal = Math.Round(imponibile * (percCassa / 100), 2)
         Dim imponibilex As Decimal = imponibile + importoCassa
@@ -34,9 +34,6 @@ Friend Module testo
         "NETTO DA VERSARE: {9:C}",
         imponibile, percCassa, importoCassa, percIva, importoIva, totaleFattura, percRitenuta, importoRitenuta, spesa, importoNetto)
 
-
-        ' Percorso dove salvare il file di testo
-        Dim percorsoFile As String = fil
 
         ' Scrittura nel file di testo
         Try
