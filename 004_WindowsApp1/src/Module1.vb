@@ -38,10 +38,7 @@ Module Module1
         opt.AssetDirectories.Add(directory & "\texture")
         Dim jpegFile As String = directory & "\anteprima_3d.jpg"
 
-        Dim s2 As Size = New Size(256, 256)
-
-
-        s.Render(camera, jpegFile, s2, ImageFormat.Jpeg, opt)
+        s.Render(camera, jpegFile, New Size(256, 256), ImageFormat.Jpeg, opt)
 
     End Sub
 
