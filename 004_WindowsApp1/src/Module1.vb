@@ -16,7 +16,6 @@ Module Module1
 
 
         Dim fil As FileInfo = New FileInfo(filx)
-        Dim file As String = fil.FullName
         Dim directory As String = fil.DirectoryName
 
         MessageBox.Show(directory)
@@ -81,7 +80,6 @@ Module Module1
     Public Sub disa(filx As String, inde As Integer)
         Try
             Dim fil As FileInfo = New FileInfo(filx)
-            Dim file As String = fil.FullName
             Dim directory As String = fil.DirectoryName
 
             Dim fileName As String = Path.GetFileName(filx)
