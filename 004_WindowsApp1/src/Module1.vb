@@ -16,7 +16,6 @@ Module Module1
 
 
         Dim fil As FileInfo = New FileInfo(filx)
-        Dim file As String = fil.FullName
         Dim directory As String = fil.DirectoryName
 
         MessageBox.Show(directory)
@@ -38,10 +37,7 @@ Module Module1
         opt.AssetDirectories.Add(directory & "\texture")
         Dim jpegFile As String = directory & "\anteprima_3d.jpg"
 
-        Dim s2 As Size = New Size(256, 256)
-
-
-        s.Render(camera, jpegFile, s2, ImageFormat.Jpeg, opt)
+        s.Render(camera, jpegFile, New Size(256, 256), ImageFormat.Jpeg, opt)
 
     End Sub
 
@@ -84,7 +80,6 @@ Module Module1
     Public Sub disa(filx As String, inde As Integer)
         Try
             Dim fil As FileInfo = New FileInfo(filx)
-            Dim file As String = fil.FullName
             Dim directory As String = fil.DirectoryName
 
             Dim fileName As String = Path.GetFileName(filx)
