@@ -767,7 +767,7 @@ namespace WindowsApplication1
 			{
 				ProjectData.SetProjectError(ex);
 				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex2.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -786,19 +786,19 @@ namespace WindowsApplication1
 				bool flag2 = prep();
 				if (!flag)
 				{
-					int num = (int)MessageBox.Show(Module1.lig[10]);
+					MessageBox.Show(Module1.lig[10]);
 					erasefile();
 					ProjectData.EndApp();
 				}
 				if (flag && flag2 && ELABO())
 				{
-					int num2 = (int)MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
+					MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
 					erasefile();
 					ProjectData.EndApp();
 				}
 				else
 				{
-					int num3 = (int)MessageBox.Show(Module1.lig[8]);
+					MessageBox.Show(Module1.lig[8]);
 				}
 			}
 		}
@@ -829,7 +829,7 @@ namespace WindowsApplication1
 			{
 				ProjectData.SetProjectError(ex);
 				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex2.Message);
 				result = false;
 				ProjectData.ClearProjectError();
 			}
@@ -903,7 +903,7 @@ namespace WindowsApplication1
 			{
 				ProjectData.SetProjectError(ex);
 				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex2.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -930,7 +930,7 @@ namespace WindowsApplication1
 			{
 				ProjectData.SetProjectError(ex);
 				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex2.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -1156,7 +1156,7 @@ namespace WindowsApplication1
 			{
 				ProjectData.SetProjectError(ex);
 				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex2.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
