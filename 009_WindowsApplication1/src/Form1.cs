@@ -766,8 +766,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -828,8 +827,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				result = false;
 				ProjectData.ClearProjectError();
 			}
@@ -882,7 +880,6 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -902,8 +899,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -929,8 +925,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -1003,7 +998,6 @@ namespace WindowsApplication1
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
-					Exception ex2 = ex;
 					MessageBox.Show(Module1.lig[6] + text + Module1.lig[7]);
 					ProjectData.ClearProjectError();
 					return false;
@@ -1039,8 +1033,7 @@ namespace WindowsApplication1
 				catch (Exception ex3)
 				{
 					ProjectData.SetProjectError(ex3);
-					Exception ex4 = ex3;
-					Console.WriteLine(text2 + "\t" + ex4.Message);
+					Console.WriteLine(text2 + "\t" + ex3.Message);
 					result = false;
 					ProjectData.ClearProjectError();
 				}
@@ -1055,8 +1048,7 @@ namespace WindowsApplication1
 			catch (Exception ex5)
 			{
 				ProjectData.SetProjectError(ex5);
-				Exception ex6 = ex5;
-				Console.WriteLine(ex6.Message);
+				Console.WriteLine(ex5.Message);
 				result = false;
 				try
 				{
@@ -1066,7 +1058,6 @@ namespace WindowsApplication1
 				catch (Exception ex7)
 				{
 					ProjectData.SetProjectError(ex7);
-					Exception ex8 = ex7;
 					ProjectData.ClearProjectError();
 				}
 				ProjectData.ClearProjectError();
@@ -1155,8 +1146,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -1184,7 +1174,6 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
 				ProjectData.ClearProjectError();
 			}
 		}

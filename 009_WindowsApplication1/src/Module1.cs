@@ -75,9 +75,8 @@ namespace WindowsApplication1
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
                 FileSystem.FileClose(1);
-                MessageBox.Show("Error: " + ex2.Message);
+                MessageBox.Show("Error: " + ex.Message);
                 ProjectData.ClearProjectError();
             }
             // The return value is never assigned, so callers always get false.
@@ -139,8 +138,7 @@ namespace WindowsApplication1
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                MessageBox.Show("Errore: " + ex2.Message);
+                MessageBox.Show("Errore: " + ex.Message);
                 ProjectData.ClearProjectError();
             }
         }
@@ -176,7 +174,6 @@ namespace WindowsApplication1
                 // Errors here are swallowed with no message, and the local settings stay in
                 // effect.
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
                 FileSystem.FileClose(1);
                 ProjectData.ClearProjectError();
             }
@@ -229,8 +226,7 @@ namespace WindowsApplication1
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                MessageBox.Show("Error: " + ex2.Message);
+                MessageBox.Show("Error: " + ex.Message);
                 ProjectData.ClearProjectError();
             }
         }
@@ -251,8 +247,7 @@ namespace WindowsApplication1
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                MessageBox.Show("Error: " + ex2.Message);
+                MessageBox.Show("Error: " + ex.Message);
                 ProjectData.ClearProjectError();
             }
 
