@@ -845,10 +845,8 @@ namespace WindowsApplication1
 			// Old copies are removed first. Otherwise PDFs left from an earlier run would be
 			// picked up by ELABO's "*.pdf" scan and merged in.
 			erasefile1();
-			int num = 0;
 			// Module1.indice holds the list count, so the loop covers indices 0 to count - 1.
-			int num2 = checked(Module1.indice - 1);
-			for (int i = num; i <= num2; i = checked(i + 1))
+			for (int i = 0; i < Module1.indice; i++)
 			{
 				string text = Conversions.ToString(ListBox1.Items[i]);
 				string text2 = Strings.Trim(Conversion.Str(i));
@@ -890,8 +888,7 @@ namespace WindowsApplication1
 			{
 				DirectoryInfo directoryInfo = new DirectoryInfo(Module1.datamio);
 				FileInfo[] files = directoryInfo.GetFiles("*.pdf", System.IO.SearchOption.TopDirectoryOnly);
-				FileInfo[] array = files;
-				foreach (FileInfo fileInfo in array)
+				foreach (FileInfo fileInfo in files)
 				{
 					fileInfo.Delete();
 				}
@@ -943,7 +940,7 @@ namespace WindowsApplication1
 			// iTextSharp page numbers start at 1, so the counter is incremented before it is used.
 			while (num < numberOfPages)
 			{
-				num = checked(num + 1);
+				num++;
 				int pageRotation = pdfReader.GetPageRotation(num);
 				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, num);
 				// The page size has to be set before NewPage, because it applies to the page that
@@ -1016,14 +1013,11 @@ namespace WindowsApplication1
 			// The names carry the three-digit list position, so this sort decides the page order
 			// of the result.
 			Array.Sort(files);
-			int num = 0;
-			int num2 = checked(unchecked((int)files.Length) - 1);
-			for (int i = num; i <= num2; i = checked(i + 1))
+			for (int i = 0; i < files.Length; i++)
 			{
 				string text2 = files[i];
-				FileInfo fileInfo = new FileInfo(text2);
 				// Progress moves per file, not per page. With 3 files it goes 33, 67, 100.
-				ProgressBar1.Value = (int)Math.Round(checked((double)(i + 1) / (double)unchecked((int)files.Length) * 100.0));
+				ProgressBar1.Value = (int)Math.Round((double)(i + 1) / files.Length * 100.0);
 				// A file that fails to read is logged to the console and skipped, and the merge
 				// carries on with the rest, but is not reported as done.
 				try
