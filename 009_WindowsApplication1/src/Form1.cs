@@ -779,17 +779,17 @@ namespace WindowsApplication1
 		private void Button2_Click_1(object sender, EventArgs e)
 		{
 			ProgressBar1.Value = 0;
-			bool flag = salva();
-			if (flag)
+			bool saved = salva();
+			if (saved)
 			{
-				bool flag2 = prep();
-				if (!flag)
+				bool prepared = prep();
+				if (!saved)
 				{
 					MessageBox.Show(Module1.lig[10]);
 					erasefile();
 					ProjectData.EndApp();
 				}
-				if (flag && flag2 && ELABO())
+				if (saved && prepared && ELABO())
 				{
 					MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
 					erasefile();
@@ -848,19 +848,19 @@ namespace WindowsApplication1
 			// Module1.indice holds the list count, so the loop covers indices 0 to count - 1.
 			for (int i = 0; i < Module1.indice; i++)
 			{
-				string text = Conversions.ToString(ListBox1.Items[i]);
-				string text2 = Strings.Trim(Conversion.Str(i));
-				switch (Strings.Len(text2))
+				string source = Conversions.ToString(ListBox1.Items[i]);
+				string number = Strings.Trim(Conversion.Str(i));
+				switch (Strings.Len(number))
 				{
 				case 1:
-					text2 = "00" + text2;
+					number = "00" + number;
 					break;
 				case 2:
-					text2 = "0" + text2;
+					number = "0" + number;
 					break;
 				}
-				string text3 = Module1.datamio + text2 + ".pdf";
-				WindowsApplication1.My.MyProject.Computer.FileSystem.CopyFile(text, text3);
+				string target = Module1.datamio + number + ".pdf";
+				WindowsApplication1.My.MyProject.Computer.FileSystem.CopyFile(source, target);
 			}
 			return true;
 		}
