@@ -135,13 +135,9 @@ namespace WindowsApplication1
 			Button2.ForeColor = Color.FromArgb(224, 224, 224);
 			Button2.Image = (Image)a.GetObject("Button2.Image");
 			Button2.ImageAlign = ContentAlignment.TopCenter;
-			Button obj = Button2;
-			Point location = new Point(526, 97);
-			obj.Location = location;
+			Button2.Location = new Point(526, 97);
 			Button2.Name = "Button2";
-			Button obj2 = Button2;
-			Size size = new Size(110, 60);
-			obj2.Size = size;
+			Button2.Size = new Size(110, 60);
 			Button2.TabIndex = 13;
 			Button2.Text = "Unisci Lista PDF";
 			Button2.TextAlign = ContentAlignment.BottomCenter;
@@ -151,13 +147,9 @@ namespace WindowsApplication1
 			Button1.ForeColor = Color.FromArgb(224, 224, 224);
 			Button1.Image = (Image)a.GetObject("Button1.Image");
 			Button1.ImageAlign = ContentAlignment.TopCenter;
-			Button obj3 = Button1;
-			location = new Point(526, 31);
-			obj3.Location = location;
+			Button1.Location = new Point(526, 31);
 			Button1.Name = "Button1";
-			Button obj4 = Button1;
-			size = new Size(110, 60);
-			obj4.Size = size;
+			Button1.Size = new Size(110, 60);
 			Button1.TabIndex = 12;
 			Button1.Text = "Carica File PDF";
 			Button1.TextAlign = ContentAlignment.BottomCenter;
@@ -169,36 +161,24 @@ namespace WindowsApplication1
 			ListBox1.FormattingEnabled = true;
 			ListBox1.HorizontalScrollbar = true;
 			ListBox1.ItemHeight = 15;
-			ListBox obj5 = ListBox1;
-			location = new Point(-2, 30);
-			obj5.Location = location;
+			ListBox1.Location = new Point(-2, 30);
 			ListBox1.Name = "ListBox1";
 			ListBox1.ScrollAlwaysVisible = true;
-			ListBox obj6 = ListBox1;
-			size = new Size(522, 105);
-			obj6.Size = size;
+			ListBox1.Size = new Size(522, 105);
 			ListBox1.TabIndex = 14;
 			ProgressBar1.Anchor = (AnchorStyles.Top | AnchorStyles.Left | AnchorStyles.Right);
-			ProgressBar obj7 = ProgressBar1;
-			location = new Point(0, 446);
-			obj7.Location = location;
+			ProgressBar1.Location = new Point(0, 446);
 			ProgressBar1.Name = "ProgressBar1";
-			ProgressBar obj8 = ProgressBar1;
-			size = new Size(649, 10);
-			obj8.Size = size;
+			ProgressBar1.Size = new Size(649, 10);
 			ProgressBar1.Style = ProgressBarStyle.Continuous;
 			ProgressBar1.TabIndex = 15;
 			Button3.FlatStyle = FlatStyle.Popup;
 			Button3.ForeColor = Color.FromArgb(224, 224, 224);
 			Button3.Image = (Image)a.GetObject("Button3.Image");
 			Button3.ImageAlign = ContentAlignment.TopCenter;
-			Button obj9 = Button3;
-			location = new Point(526, 363);
-			obj9.Location = location;
+			Button3.Location = new Point(526, 363);
 			Button3.Name = "Button3";
-			Button obj10 = Button3;
-			size = new Size(110, 60);
-			obj10.Size = size;
+			Button3.Size = new Size(110, 60);
 			Button3.TabIndex = 16;
 			Button3.Text = "Esci Programma";
 			Button3.TextAlign = ContentAlignment.BottomCenter;
@@ -208,39 +188,25 @@ namespace WindowsApplication1
 			Button4.ForeColor = Color.FromArgb(224, 224, 224);
 			Button4.Image = (Image)a.GetObject("Button4.Image");
 			Button4.ImageAlign = ContentAlignment.TopCenter;
-			Button obj11 = Button4;
-			location = new Point(526, 163);
-			obj11.Location = location;
+			Button4.Location = new Point(526, 163);
 			Button4.Name = "Button4";
-			Button obj12 = Button4;
-			size = new Size(110, 60);
-			obj12.Size = size;
+			Button4.Size = new Size(110, 60);
 			Button4.TabIndex = 17;
 			Button4.Text = "Elimina Riga";
 			Button4.TextAlign = ContentAlignment.BottomCenter;
 			Button4.UseVisualStyleBackColor = true;
-			WebBrowser webBrowser = WebBrowser1;
-			location = new Point(-2, 145);
-			webBrowser.Location = location;
-			WebBrowser webBrowser2 = WebBrowser1;
-			size = new Size(20, 20);
-			webBrowser2.MinimumSize = size;
+			WebBrowser1.Location = new Point(-2, 145);
+			WebBrowser1.MinimumSize = new Size(20, 20);
 			WebBrowser1.Name = "WebBrowser1";
-			WebBrowser webBrowser3 = WebBrowser1;
-			size = new Size(522, 295);
-			webBrowser3.Size = size;
+			WebBrowser1.Size = new Size(522, 295);
 			WebBrowser1.TabIndex = 18;
 			Button5.FlatStyle = FlatStyle.Popup;
 			Button5.ForeColor = Color.FromArgb(224, 224, 224);
 			Button5.Image = (Image)a.GetObject("Button5.Image");
 			Button5.ImageAlign = ContentAlignment.TopCenter;
-			Button obj13 = Button5;
-			location = new Point(526, 297);
-			obj13.Location = location;
+			Button5.Location = new Point(526, 297);
 			Button5.Name = "Button5";
-			Button obj14 = Button5;
-			size = new Size(110, 60);
-			obj14.Size = size;
+			Button5.Size = new Size(110, 60);
 			Button5.TabIndex = 19;
 			Button5.Text = "Anteprima";
 			Button5.TextAlign = ContentAlignment.BottomCenter;
@@ -249,13 +215,9 @@ namespace WindowsApplication1
 			Button6.ForeColor = Color.FromArgb(224, 224, 224);
 			Button6.Image = (Image)a.GetObject("Button6.Image");
 			Button6.ImageAlign = ContentAlignment.TopCenter;
-			Button obj15 = Button6;
-			location = new Point(526, 229);
-			obj15.Location = location;
+			Button6.Location = new Point(526, 229);
 			Button6.Name = "Button6";
-			Button obj16 = Button6;
-			size = new Size(110, 60);
-			obj16.Size = size;
+			Button6.Size = new Size(110, 60);
 			Button6.TabIndex = 20;
 			Button6.Text = "Inserisci PDF";
 			Button6.TextAlign = ContentAlignment.BottomCenter;
@@ -266,14 +228,10 @@ namespace WindowsApplication1
 				ToolStripMenuItem1,
 				LToolStripMenuItem
 			});
-			MenuStrip obj17 = MenuStrip1;
-			location = new Point(0, 0);
-			obj17.Location = location;
+			MenuStrip1.Location = new Point(0, 0);
 			MenuStrip1.Name = "MenuStrip1";
 			MenuStrip1.RenderMode = ToolStripRenderMode.Professional;
-			MenuStrip obj18 = MenuStrip1;
-			size = new Size(646, 24);
-			obj18.Size = size;
+			MenuStrip1.Size = new Size(646, 24);
 			MenuStrip1.TabIndex = 21;
 			MenuStrip1.Text = "MenuStrip1";
 			ToolStripMenuItem1.DropDownItems.AddRange(new ToolStripItem[1]
@@ -282,15 +240,11 @@ namespace WindowsApplication1
 			});
 			ToolStripMenuItem1.ForeColor = Color.Silver;
 			ToolStripMenuItem1.Name = "ToolStripMenuItem1";
-			ToolStripMenuItem toolStripMenuItem = ToolStripMenuItem1;
-			size = new Size(43, 20);
-			toolStripMenuItem.Size = size;
+			ToolStripMenuItem1.Size = new Size(43, 20);
 			ToolStripMenuItem1.Text = "? ....";
 			InfoToolStripMenuItem.Image = (Image)a.GetObject("InfoToolStripMenuItem.Image");
 			InfoToolStripMenuItem.Name = "InfoToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem2 = InfoToolStripMenuItem;
-			size = new Size(152, 22);
-			toolStripMenuItem2.Size = size;
+			InfoToolStripMenuItem.Size = new Size(152, 22);
 			InfoToolStripMenuItem.Text = "Info ....";
 			LToolStripMenuItem.DropDownItems.AddRange(new ToolStripItem[5]
 			{
@@ -302,40 +256,27 @@ namespace WindowsApplication1
 			});
 			LToolStripMenuItem.ForeColor = Color.Silver;
 			LToolStripMenuItem.Name = "LToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem3 = LToolStripMenuItem;
-			size = new Size(50, 20);
-			toolStripMenuItem3.Size = size;
+			LToolStripMenuItem.Size = new Size(50, 20);
 			LToolStripMenuItem.Text = "Lingua";
 			EnglishToolStripMenuItem.Name = "EnglishToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem4 = EnglishToolStripMenuItem;
-			size = new Size(152, 22);
-			toolStripMenuItem4.Size = size;
+			EnglishToolStripMenuItem.Size = new Size(152, 22);
 			EnglishToolStripMenuItem.Text = "English";
 			ItalianoToolStripMenuItem.Name = "ItalianoToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem5 = ItalianoToolStripMenuItem;
-			size = new Size(152, 22);
-			toolStripMenuItem5.Size = size;
+			ItalianoToolStripMenuItem.Size = new Size(152, 22);
 			ItalianoToolStripMenuItem.Text = "Italiano";
 			FrancaiseToolStripMenuItem.Name = "FrancaiseToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem6 = FrancaiseToolStripMenuItem;
-			size = new Size(152, 22);
-			toolStripMenuItem6.Size = size;
+			FrancaiseToolStripMenuItem.Size = new Size(152, 22);
 			FrancaiseToolStripMenuItem.Text = "Francaise";
 			RomanToolStripMenuItem.Name = "RomanToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem7 = RomanToolStripMenuItem;
-			size = new Size(152, 22);
-			toolStripMenuItem7.Size = size;
+			RomanToolStripMenuItem.Size = new Size(152, 22);
 			RomanToolStripMenuItem.Text = "Roman";
 			SpainToolStripMenuItem.Name = "SpainToolStripMenuItem";
-			ToolStripMenuItem toolStripMenuItem8 = SpainToolStripMenuItem;
-			size = new Size(152, 22);
-			toolStripMenuItem8.Size = size;
+			SpainToolStripMenuItem.Size = new Size(152, 22);
 			SpainToolStripMenuItem.Text = "Spain";
-			SizeF autoScaleDimensions = (this.AutoScaleDimensions = new SizeF(6f, 13f));
+			AutoScaleDimensions = new SizeF(6f, 13f);
 			base.AutoScaleMode = AutoScaleMode.Font;
 			BackColor = Color.FromArgb(64, 64, 64);
-			size = new Size(646, 459);
-			base.ClientSize = size;
+			base.ClientSize = new Size(646, 459);
 			base.Controls.Add(Button6);
 			base.Controls.Add(Button5);
 			base.Controls.Add(WebBrowser1);
@@ -825,8 +766,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -839,25 +779,25 @@ namespace WindowsApplication1
 		private void Button2_Click_1(object sender, EventArgs e)
 		{
 			ProgressBar1.Value = 0;
-			bool flag = salva();
-			if (flag)
+			bool saved = salva();
+			if (saved)
 			{
-				bool flag2 = prep();
-				if (!flag)
+				bool prepared = prep();
+				if (!saved)
 				{
-					int num = (int)MessageBox.Show(Module1.lig[10]);
+					MessageBox.Show(Module1.lig[10]);
 					erasefile();
 					ProjectData.EndApp();
 				}
-				if (flag && flag2 && ELABO())
+				if (saved && prepared && ELABO())
 				{
-					int num2 = (int)MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
+					MessageBox.Show(Module1.lig[9] + "\n" + Module1.miofile);
 					erasefile();
 					ProjectData.EndApp();
 				}
 				else
 				{
-					int num3 = (int)MessageBox.Show(Module1.lig[8]);
+					MessageBox.Show(Module1.lig[8]);
 				}
 			}
 		}
@@ -887,8 +827,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				result = false;
 				ProjectData.ClearProjectError();
 			}
@@ -906,24 +845,22 @@ namespace WindowsApplication1
 			// Old copies are removed first. Otherwise PDFs left from an earlier run would be
 			// picked up by ELABO's "*.pdf" scan and merged in.
 			erasefile1();
-			int num = 0;
 			// Module1.indice holds the list count, so the loop covers indices 0 to count - 1.
-			int num2 = checked(Module1.indice - 1);
-			for (int i = num; i <= num2; i = checked(i + 1))
+			for (int i = 0; i < Module1.indice; i++)
 			{
-				string text = Conversions.ToString(ListBox1.Items[i]);
-				string text2 = Strings.Trim(Conversion.Str(i));
-				switch (Strings.Len(text2))
+				string source = Conversions.ToString(ListBox1.Items[i]);
+				string number = Strings.Trim(Conversion.Str(i));
+				switch (Strings.Len(number))
 				{
 				case 1:
-					text2 = "00" + text2;
+					number = "00" + number;
 					break;
 				case 2:
-					text2 = "0" + text2;
+					number = "0" + number;
 					break;
 				}
-				string text3 = Module1.datamio + text2 + ".pdf";
-				WindowsApplication1.My.MyProject.Computer.FileSystem.CopyFile(text, text3);
+				string target = Module1.datamio + number + ".pdf";
+				WindowsApplication1.My.MyProject.Computer.FileSystem.CopyFile(source, target);
 			}
 			return true;
 		}
@@ -941,7 +878,6 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -952,8 +888,7 @@ namespace WindowsApplication1
 			{
 				DirectoryInfo directoryInfo = new DirectoryInfo(Module1.datamio);
 				FileInfo[] files = directoryInfo.GetFiles("*.pdf", System.IO.SearchOption.TopDirectoryOnly);
-				FileInfo[] array = files;
-				foreach (FileInfo fileInfo in array)
+				foreach (FileInfo fileInfo in files)
 				{
 					fileInfo.Delete();
 				}
@@ -961,8 +896,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -988,8 +922,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -1007,7 +940,7 @@ namespace WindowsApplication1
 			// iTextSharp page numbers start at 1, so the counter is incremented before it is used.
 			while (num < numberOfPages)
 			{
-				num = checked(num + 1);
+				num++;
 				int pageRotation = pdfReader.GetPageRotation(num);
 				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, num);
 				// The page size has to be set before NewPage, because it applies to the page that
@@ -1062,7 +995,6 @@ namespace WindowsApplication1
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
-					Exception ex2 = ex;
 					MessageBox.Show(Module1.lig[6] + text + Module1.lig[7]);
 					ProjectData.ClearProjectError();
 					return false;
@@ -1081,14 +1013,11 @@ namespace WindowsApplication1
 			// The names carry the three-digit list position, so this sort decides the page order
 			// of the result.
 			Array.Sort(files);
-			int num = 0;
-			int num2 = checked(unchecked((int)files.Length) - 1);
-			for (int i = num; i <= num2; i = checked(i + 1))
+			for (int i = 0; i < files.Length; i++)
 			{
 				string text2 = files[i];
-				FileInfo fileInfo = new FileInfo(text2);
 				// Progress moves per file, not per page. With 3 files it goes 33, 67, 100.
-				ProgressBar1.Value = (int)Math.Round(checked((double)(i + 1) / (double)unchecked((int)files.Length) * 100.0));
+				ProgressBar1.Value = (int)Math.Round((double)(i + 1) / files.Length * 100.0);
 				// A file that fails to read is logged to the console and skipped, and the merge
 				// carries on with the rest, but is not reported as done.
 				try
@@ -1098,8 +1027,7 @@ namespace WindowsApplication1
 				catch (Exception ex3)
 				{
 					ProjectData.SetProjectError(ex3);
-					Exception ex4 = ex3;
-					Console.WriteLine(text2 + "\t" + ex4.Message);
+					Console.WriteLine(text2 + "\t" + ex3.Message);
 					result = false;
 					ProjectData.ClearProjectError();
 				}
@@ -1114,8 +1042,7 @@ namespace WindowsApplication1
 			catch (Exception ex5)
 			{
 				ProjectData.SetProjectError(ex5);
-				Exception ex6 = ex5;
-				Console.WriteLine(ex6.Message);
+				Console.WriteLine(ex5.Message);
 				result = false;
 				try
 				{
@@ -1125,7 +1052,6 @@ namespace WindowsApplication1
 				catch (Exception ex7)
 				{
 					ProjectData.SetProjectError(ex7);
-					Exception ex8 = ex7;
 					ProjectData.ClearProjectError();
 				}
 				ProjectData.ClearProjectError();
@@ -1214,8 +1140,7 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				int num = (int)MessageBox.Show("Error: " + ex2.Message);
+				MessageBox.Show("Error: " + ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
@@ -1243,7 +1168,6 @@ namespace WindowsApplication1
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
 				ProjectData.ClearProjectError();
 			}
 		}
