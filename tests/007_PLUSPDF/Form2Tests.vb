@@ -225,7 +225,12 @@ Public Class Form2Tests
         f2.RichTextBoxPrintCtrl1.Text = Lungo()
         Dim pagine = 0
         AddHandler f2.PrintDocument1.PrintPage, Sub() pagine += 1
-        Using d As New Dialogs() With {.OnOther = Sub(f) Premi(f, "Close")}
+        ' Closed once the preview has drawn its pages (as a user looks at them first), or after five seconds.
+        Dim attese = 0
+        Using d As New Dialogs() With {.OnOther = Sub(f)
+                                                      attese += 1
+                                                      If pagine > 0 OrElse attese > 100 Then Premi(f, "Close")
+                                                  End Sub}
             f2.ToolStripMenuItem9.PerformClick()
         End Using
         Assert.True(pagine > 1, pagine & " pages")
