@@ -209,7 +209,7 @@ Public Class Form2
     Private Sub fai()
         Try
             Dim myfile As String = ""
-            Dim iTextParserConverter As PdfReader
+            Dim pdfReader As PdfReader
             ' Cleared before the dialog, so a cancelled or failed open leaves no earlier path in
             ' miofile.
             miofile = ""
@@ -227,17 +227,17 @@ Public Class Form2
                 ' The editor is emptied before the reader opens the file, so an unreadable PDF
                 ' leaves it blank.
                 Me.RichTextBoxPrintCtrl1.Clear()
-                iTextParserConverter = New PdfReader(myfile)
+                pdfReader = New PdfReader(myfile)
                 Dim pagine As Integer
                 Dim out As String = ""
-                pagine = iTextParserConverter.NumberOfPages
+                pagine = pdfReader.NumberOfPages
                 ' PdfReader numbers pages from 1. The page texts are joined with no separator
                 ' between them.
                 For np As Integer = 1 To pagine
-                    out &= PdfTextExtractor.GetTextFromPage(iTextParserConverter, np)
+                    out &= PdfTextExtractor.GetTextFromPage(pdfReader, np)
                 Next
                 Me.RichTextBoxPrintCtrl1.Text = out
-                iTextParserConverter.Close()
+                pdfReader.Close()
                 ' The editing controls become usable only after a PDF has been read. Form1_Load
                 ' starts with them off.
                 acce(True)
