@@ -102,7 +102,7 @@ Public Class Form2
     Private dx As Integer
     Private inter As Single
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Text = lig(43)
             leggi_printer()
@@ -238,7 +238,7 @@ Public Class Form2
                 Next
                 Me.RichTextBoxPrintCtrl1.Text = out
                 pdfReader.Close()
-                ' The editing controls become usable only after a PDF has been read. Form1_Load
+                ' The editing controls become usable only after a PDF has been read. Form2_Load
                 ' starts with them off.
                 acce(True)
             Else
@@ -362,7 +362,7 @@ Public Class Form2
     End Sub
 
     Private Sub MarginSXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarginSXToolStripMenuItem.Click
-        ' Restores the Form1_Load defaults: a right margin of 600 and an indent of 20.
+        ' Restores the Form2_Load defaults: a right margin of 600 and an indent of 20.
         Me.RichTextBoxPrintCtrl1.RightMargin = 600
         Me.RichTextBoxPrintCtrl1.SelectionIndent = 20
         dx = 20
