@@ -308,11 +308,9 @@ Public Class Form2
     Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontToolStripMenuItem.Click
         Try
             If Me.FontDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-            Dim f As Object
-            f = Me.FontDialog1.Font
             ' The font applies only to the selected text. Deselecting afterwards shows the result
             ' without the highlight.
-            Me.RichTextBoxPrintCtrl1.SelectionFont = f
+            Me.RichTextBoxPrintCtrl1.SelectionFont = Me.FontDialog1.Font
             Me.RichTextBoxPrintCtrl1.DeselectAll()
         Catch ex As Exception
             Exit Sub
@@ -321,10 +319,8 @@ Public Class Form2
     Private Sub ColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorToolStripMenuItem.Click
         Try
             If Me.ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-            Dim c As Object
-            c = Me.ColorDialog1.Color
             ' The colour applies to the selection only, like the font.
-            Me.RichTextBoxPrintCtrl1.SelectionColor = c
+            Me.RichTextBoxPrintCtrl1.SelectionColor = Me.ColorDialog1.Color
             Me.RichTextBoxPrintCtrl1.DeselectAll()
         Catch ex As Exception
             Exit Sub
@@ -490,10 +486,8 @@ Public Class Form2
                 End If
                 testo_nuovo = Me.RichTextBoxPrintCtrl1.Text
 
-                Dim RectA As iTextSharp.text.Rectangle
                 ' A4 in iTextSharp is 595 by 842 points.
-                RectA = iTextSharp.text.PageSize.A4
-                PdfManipulation2.xCreateBlankPdf(RectA, myfile)
+                PdfManipulation2.xCreateBlankPdf(iTextSharp.text.PageSize.A4, myfile)
             End If
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message, lig(43), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
