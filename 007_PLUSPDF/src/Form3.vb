@@ -273,7 +273,6 @@ Public Class Form3
         Dim sSkipped As String = ""
         For x As Integer = 0 To fFiles.Length - 1
             Dim mysing As String = fFiles(x)
-            Dim fileInfo As New System.IO.FileInfo(mysing)
             ' Percent of files done. For 3 files this gives 33, 67, then 100.
             ToolStripProgressBar1.Value = (x + 1) / fFiles.Length * 100
             ' A file that cannot be read is left out, and the caller is told once the output is closed.
