@@ -102,7 +102,7 @@ Public Class Form2
     Private dx As Integer
     Private inter As Single
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Text = lig(43)
             leggi_printer()
@@ -209,7 +209,7 @@ Public Class Form2
     Private Sub fai()
         Try
             Dim myfile As String = ""
-            Dim iTextParserConverter As PdfReader
+            Dim pdfReader As PdfReader
             ' Cleared before the dialog, so a cancelled or failed open leaves no earlier path in
             ' miofile.
             miofile = ""
@@ -227,18 +227,18 @@ Public Class Form2
                 ' The editor is emptied before the reader opens the file, so an unreadable PDF
                 ' leaves it blank.
                 Me.RichTextBoxPrintCtrl1.Clear()
-                iTextParserConverter = New PdfReader(myfile)
+                pdfReader = New PdfReader(myfile)
                 Dim pagine As Integer
                 Dim out As String = ""
-                pagine = iTextParserConverter.NumberOfPages
+                pagine = pdfReader.NumberOfPages
                 ' PdfReader numbers pages from 1. The page texts are joined with no separator
                 ' between them.
                 For np As Integer = 1 To pagine
-                    out &= PdfTextExtractor.GetTextFromPage(iTextParserConverter, np)
+                    out &= PdfTextExtractor.GetTextFromPage(pdfReader, np)
                 Next
                 Me.RichTextBoxPrintCtrl1.Text = out
-                iTextParserConverter.Close()
-                ' The editing controls become usable only after a PDF has been read. Form1_Load
+                pdfReader.Close()
+                ' The editing controls become usable only after a PDF has been read. Form2_Load
                 ' starts with them off.
                 acce(True)
             Else
@@ -308,11 +308,9 @@ Public Class Form2
     Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontToolStripMenuItem.Click
         Try
             If Me.FontDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-            Dim f As Object
-            f = Me.FontDialog1.Font
             ' The font applies only to the selected text. Deselecting afterwards shows the result
             ' without the highlight.
-            Me.RichTextBoxPrintCtrl1.SelectionFont = f
+            Me.RichTextBoxPrintCtrl1.SelectionFont = Me.FontDialog1.Font
             Me.RichTextBoxPrintCtrl1.DeselectAll()
         Catch ex As Exception
             Exit Sub
@@ -321,10 +319,8 @@ Public Class Form2
     Private Sub ColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorToolStripMenuItem.Click
         Try
             If Me.ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-            Dim c As Object
-            c = Me.ColorDialog1.Color
             ' The colour applies to the selection only, like the font.
-            Me.RichTextBoxPrintCtrl1.SelectionColor = c
+            Me.RichTextBoxPrintCtrl1.SelectionColor = Me.ColorDialog1.Color
             Me.RichTextBoxPrintCtrl1.DeselectAll()
         Catch ex As Exception
             Exit Sub
@@ -362,7 +358,7 @@ Public Class Form2
     End Sub
 
     Private Sub MarginSXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarginSXToolStripMenuItem.Click
-        ' Restores the Form1_Load defaults: a right margin of 600 and an indent of 20.
+        ' Restores the Form2_Load defaults: a right margin of 600 and an indent of 20.
         Me.RichTextBoxPrintCtrl1.RightMargin = 600
         Me.RichTextBoxPrintCtrl1.SelectionIndent = 20
         dx = 20
@@ -490,10 +486,8 @@ Public Class Form2
                 End If
                 testo_nuovo = Me.RichTextBoxPrintCtrl1.Text
 
-                Dim RectA As iTextSharp.text.Rectangle
                 ' A4 in iTextSharp is 595 by 842 points.
-                RectA = iTextSharp.text.PageSize.A4
-                PdfManipulation2.xCreateBlankPdf(RectA, myfile)
+                PdfManipulation2.xCreateBlankPdf(iTextSharp.text.PageSize.A4, myfile)
             End If
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message, lig(43), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
