@@ -765,9 +765,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -826,10 +824,8 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
 				result = false;
-				ProjectData.ClearProjectError();
 			}
 			return result;
 		}
@@ -875,10 +871,8 @@ namespace WindowsApplication1
 			{
 				WindowsApplication1.My.MyProject.Computer.FileSystem.DeleteDirectory(Module1.datamio, DeleteDirectoryOption.DeleteAllContents);
 			}
-			catch (Exception ex)
+			catch (Exception)
 			{
-				ProjectData.SetProjectError(ex);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -895,9 +889,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -921,9 +913,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -992,11 +982,9 @@ namespace WindowsApplication1
 				{
 					System.IO.File.Delete(text);
 				}
-				catch (Exception ex)
+				catch (Exception)
 				{
-					ProjectData.SetProjectError(ex);
 					MessageBox.Show(Module1.lig[6] + text + Module1.lig[7]);
-					ProjectData.ClearProjectError();
 					return false;
 				}
 			}
@@ -1026,10 +1014,8 @@ namespace WindowsApplication1
 				}
 				catch (Exception ex3)
 				{
-					ProjectData.SetProjectError(ex3);
 					Console.WriteLine(text2 + "\t" + ex3.Message);
 					result = false;
-					ProjectData.ClearProjectError();
 				}
 			}
 			// The document is closed before the writer. If closing fails, the output stream is
@@ -1041,7 +1027,6 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex5)
 			{
-				ProjectData.SetProjectError(ex5);
 				Console.WriteLine(ex5.Message);
 				result = false;
 				try
@@ -1049,12 +1034,9 @@ namespace WindowsApplication1
 					fileStream.Close();
 					System.IO.File.Delete(text);
 				}
-				catch (Exception ex7)
+				catch (Exception)
 				{
-					ProjectData.SetProjectError(ex7);
-					ProjectData.ClearProjectError();
 				}
-				ProjectData.ClearProjectError();
 			}
 			return result;
 		}
@@ -1139,9 +1121,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -1165,10 +1145,8 @@ namespace WindowsApplication1
 				string url = Conversions.ToString(ListBox1.Items[ListBox1.SelectedIndex]);
 				WebBrowser1.Navigate(url);
 			}
-			catch (Exception ex)
+			catch (Exception)
 			{
-				ProjectData.SetProjectError(ex);
-				ProjectData.ClearProjectError();
 			}
 		}
 

@@ -74,10 +74,8 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 FileSystem.FileClose(1);
                 MessageBox.Show("Error: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
             // The return value is never assigned, so callers always get false.
             return leggi;
@@ -137,9 +135,7 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 MessageBox.Show("Errore: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -169,13 +165,11 @@ namespace WindowsApplication1
                     MyProject.Forms.Form1.LToolStripMenuItem.Visible = false;
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 // Errors here are swallowed with no message, and the local settings stay in
                 // effect.
-                ProjectData.SetProjectError(ex);
                 FileSystem.FileClose(1);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -225,9 +219,7 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 MessageBox.Show("Error: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -246,9 +238,7 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 MessageBox.Show("Error: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
 
             return scriveini;
