@@ -968,7 +968,7 @@ namespace WindowsApplication1
 			bool result = true;
 			string path = Module1.datamioy;
 			DirectoryInfo directoryInfo = new DirectoryInfo(path);
-			string text = Module1.miofile;
+			string outputPath = Module1.miofile;
 			// With no output path chosen, nothing is written.
 			if (Operators.CompareString(Module1.miofile, "", false).Equals(0))
 			{
@@ -976,15 +976,15 @@ namespace WindowsApplication1
 			}
 			// An existing output file is deleted up front. If it cannot be deleted, the merge
 			// stops here and the old file stays.
-			if (System.IO.File.Exists(text))
+			if (System.IO.File.Exists(outputPath))
 			{
 				try
 				{
-					System.IO.File.Delete(text);
+					System.IO.File.Delete(outputPath);
 				}
 				catch (Exception)
 				{
-					MessageBox.Show(Module1.lig[6] + text + Module1.lig[7]);
+					MessageBox.Show(Module1.lig[6] + outputPath + Module1.lig[7]);
 					return false;
 				}
 			}
@@ -995,26 +995,26 @@ namespace WindowsApplication1
 				return false;
 			}
 			iTextSharp.text.Document document = new iTextSharp.text.Document();
-			FileStream fileStream = new FileStream(text, FileMode.Create);
-			PdfWriter instance = PdfWriter.GetInstance(document, fileStream);
+			FileStream fileStream = new FileStream(outputPath, FileMode.Create);
+			PdfWriter writer = PdfWriter.GetInstance(document, fileStream);
 			document.Open();
 			// The names carry the three-digit list position, so this sort decides the page order
 			// of the result.
 			Array.Sort(files);
 			for (int i = 0; i < files.Length; i++)
 			{
-				string text2 = files[i];
+				string file = files[i];
 				// Progress moves per file, not per page. With 3 files it goes 33, 67, 100.
 				ProgressBar1.Value = (int)Math.Round((double)(i + 1) / files.Length * 100.0);
 				// A file that fails to read is logged to the console and skipped, and the merge
 				// carries on with the rest, but is not reported as done.
 				try
 				{
-					AddPdf(text2, ref document, ref instance);
+					AddPdf(file, ref document, ref writer);
 				}
 				catch (Exception ex3)
 				{
-					Console.WriteLine(text2 + "\t" + ex3.Message);
+					Console.WriteLine(file + "\t" + ex3.Message);
 					result = false;
 				}
 			}
@@ -1023,7 +1023,7 @@ namespace WindowsApplication1
 			try
 			{
 				document.Close();
-				instance.Close();
+				writer.Close();
 			}
 			catch (Exception ex5)
 			{
@@ -1032,7 +1032,7 @@ namespace WindowsApplication1
 				try
 				{
 					fileStream.Close();
-					System.IO.File.Delete(text);
+					System.IO.File.Delete(outputPath);
 				}
 				catch (Exception)
 				{
