@@ -926,17 +926,17 @@ namespace WindowsApplication1
 			PdfContentByte directContent = oPdfWriter.DirectContent;
 			PdfReader pdfReader = new PdfReader(sInFilePath);
 			int numberOfPages = pdfReader.NumberOfPages;
-			int num = 0;
+			int page = 0;
 			// iTextSharp page numbers start at 1, so the counter is incremented before it is used.
-			while (num < numberOfPages)
+			while (page < numberOfPages)
 			{
-				num++;
-				int pageRotation = pdfReader.GetPageRotation(num);
-				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, num);
+				page++;
+				int pageRotation = pdfReader.GetPageRotation(page);
+				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, page);
 				// The page size has to be set before NewPage, because it applies to the page that
 				// NewPage opens. Rotated pages use the rotated size, so an A4 page turned by 90
 				// degrees comes out landscape.
-				oPdfDoc.SetPageSize(pdfReader.GetPageSizeWithRotation(num));
+				oPdfDoc.SetPageSize(pdfReader.GetPageSizeWithRotation(page));
 				oPdfDoc.NewPage();
 				// For 90 degrees, the matrix (0, -1, 1, 0) turns the imported page a quarter turn.
 				// Shifting it up by the rotated height brings it back into the visible area. For 270,
@@ -944,11 +944,11 @@ namespace WindowsApplication1
 				// other rotation is placed unchanged.
 				if (pageRotation == 90)
 				{
-					directContent.AddTemplate(importedPage, 0f, -1f, 1f, 0f, 0f, pdfReader.GetPageSizeWithRotation(num).Height);
+					directContent.AddTemplate(importedPage, 0f, -1f, 1f, 0f, 0f, pdfReader.GetPageSizeWithRotation(page).Height);
 				}
 				else if (pageRotation == 270)
 				{
-					directContent.AddTemplate(importedPage, 0f, 1f, -1f, 0f, pdfReader.GetPageSizeWithRotation(num).Width, 0f);
+					directContent.AddTemplate(importedPage, 0f, 1f, -1f, 0f, pdfReader.GetPageSizeWithRotation(page).Width, 0f);
 				}
 				else
 				{
