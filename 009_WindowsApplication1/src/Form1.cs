@@ -103,7 +103,7 @@ namespace WindowsApplication1
 		[DebuggerStepThrough]
 		private void InitializeComponent()
 		{
-			ComponentResourceManager a = new ComponentResourceManager(typeof(Form1));
+			ComponentResourceManager resources = new ComponentResourceManager(typeof(Form1));
 			OpenFileDialog1 = new OpenFileDialog();
 			SaveFileDialog1 = new SaveFileDialog();
 			Button2 = new Button();
@@ -133,7 +133,7 @@ namespace WindowsApplication1
 			Button2.Enabled = false;
 			Button2.FlatStyle = FlatStyle.Popup;
 			Button2.ForeColor = Color.FromArgb(224, 224, 224);
-			Button2.Image = (Image)a.GetObject("Button2.Image");
+			Button2.Image = (Image)resources.GetObject("Button2.Image");
 			Button2.ImageAlign = ContentAlignment.TopCenter;
 			Button2.Location = new Point(526, 97);
 			Button2.Name = "Button2";
@@ -145,7 +145,7 @@ namespace WindowsApplication1
 			Button1.Cursor = Cursors.Hand;
 			Button1.FlatStyle = FlatStyle.Popup;
 			Button1.ForeColor = Color.FromArgb(224, 224, 224);
-			Button1.Image = (Image)a.GetObject("Button1.Image");
+			Button1.Image = (Image)resources.GetObject("Button1.Image");
 			Button1.ImageAlign = ContentAlignment.TopCenter;
 			Button1.Location = new Point(526, 31);
 			Button1.Name = "Button1";
@@ -174,7 +174,7 @@ namespace WindowsApplication1
 			ProgressBar1.TabIndex = 15;
 			Button3.FlatStyle = FlatStyle.Popup;
 			Button3.ForeColor = Color.FromArgb(224, 224, 224);
-			Button3.Image = (Image)a.GetObject("Button3.Image");
+			Button3.Image = (Image)resources.GetObject("Button3.Image");
 			Button3.ImageAlign = ContentAlignment.TopCenter;
 			Button3.Location = new Point(526, 363);
 			Button3.Name = "Button3";
@@ -186,7 +186,7 @@ namespace WindowsApplication1
 			Button4.Enabled = false;
 			Button4.FlatStyle = FlatStyle.Popup;
 			Button4.ForeColor = Color.FromArgb(224, 224, 224);
-			Button4.Image = (Image)a.GetObject("Button4.Image");
+			Button4.Image = (Image)resources.GetObject("Button4.Image");
 			Button4.ImageAlign = ContentAlignment.TopCenter;
 			Button4.Location = new Point(526, 163);
 			Button4.Name = "Button4";
@@ -202,7 +202,7 @@ namespace WindowsApplication1
 			WebBrowser1.TabIndex = 18;
 			Button5.FlatStyle = FlatStyle.Popup;
 			Button5.ForeColor = Color.FromArgb(224, 224, 224);
-			Button5.Image = (Image)a.GetObject("Button5.Image");
+			Button5.Image = (Image)resources.GetObject("Button5.Image");
 			Button5.ImageAlign = ContentAlignment.TopCenter;
 			Button5.Location = new Point(526, 297);
 			Button5.Name = "Button5";
@@ -213,7 +213,7 @@ namespace WindowsApplication1
 			Button5.UseVisualStyleBackColor = true;
 			Button6.FlatStyle = FlatStyle.Popup;
 			Button6.ForeColor = Color.FromArgb(224, 224, 224);
-			Button6.Image = (Image)a.GetObject("Button6.Image");
+			Button6.Image = (Image)resources.GetObject("Button6.Image");
 			Button6.ImageAlign = ContentAlignment.TopCenter;
 			Button6.Location = new Point(526, 229);
 			Button6.Name = "Button6";
@@ -242,7 +242,7 @@ namespace WindowsApplication1
 			ToolStripMenuItem1.Name = "ToolStripMenuItem1";
 			ToolStripMenuItem1.Size = new Size(43, 20);
 			ToolStripMenuItem1.Text = "? ....";
-			InfoToolStripMenuItem.Image = (Image)a.GetObject("InfoToolStripMenuItem.Image");
+			InfoToolStripMenuItem.Image = (Image)resources.GetObject("InfoToolStripMenuItem.Image");
 			InfoToolStripMenuItem.Name = "InfoToolStripMenuItem";
 			InfoToolStripMenuItem.Size = new Size(152, 22);
 			InfoToolStripMenuItem.Text = "Info ....";
@@ -289,7 +289,7 @@ namespace WindowsApplication1
 			base.Controls.Add(MenuStrip1);
 			base.DoubleBuffered = true;
 			FormBorderStyle = FormBorderStyle.FixedDialog;
-			Icon = (Icon)a.GetObject("$this.Icon");
+			Icon = (Icon)resources.GetObject("$this.Icon");
 			MainMenuStrip = MenuStrip1;
 			MaximizeBox = false;
 			MinimizeBox = false;
