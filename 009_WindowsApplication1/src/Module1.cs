@@ -23,7 +23,6 @@ namespace WindowsApplication1
 
         public static bool leggi()
         {
-            bool leggi = default;
             int provi;
             string riga;
 
@@ -77,8 +76,8 @@ namespace WindowsApplication1
                 FileSystem.FileClose(1);
                 MessageBox.Show("Error: " + ex.Message);
             }
-            // The return value is never assigned, so callers always get false.
-            return leggi;
+            // No result is ever set, so callers always get false.
+            return false;
         }
 
         public static void check_elimina(int co)
@@ -225,7 +224,6 @@ namespace WindowsApplication1
 
         public static bool scriveini()
         {
-            bool scriveini = default;
             try
             {
                 FileSystem.FileOpen(1, datamiox + "iniziaty.ini", OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1);
@@ -241,7 +239,7 @@ namespace WindowsApplication1
                 MessageBox.Show("Error: " + ex.Message);
             }
 
-            return scriveini;
+            return false;
         }
     }
 }
