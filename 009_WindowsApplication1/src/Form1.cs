@@ -103,7 +103,7 @@ namespace WindowsApplication1
 		[DebuggerStepThrough]
 		private void InitializeComponent()
 		{
-			ComponentResourceManager a = new ComponentResourceManager(typeof(Form1));
+			ComponentResourceManager resources = new ComponentResourceManager(typeof(Form1));
 			OpenFileDialog1 = new OpenFileDialog();
 			SaveFileDialog1 = new SaveFileDialog();
 			Button2 = new Button();
@@ -133,7 +133,7 @@ namespace WindowsApplication1
 			Button2.Enabled = false;
 			Button2.FlatStyle = FlatStyle.Popup;
 			Button2.ForeColor = Color.FromArgb(224, 224, 224);
-			Button2.Image = (Image)a.GetObject("Button2.Image");
+			Button2.Image = (Image)resources.GetObject("Button2.Image");
 			Button2.ImageAlign = ContentAlignment.TopCenter;
 			Button2.Location = new Point(526, 97);
 			Button2.Name = "Button2";
@@ -145,7 +145,7 @@ namespace WindowsApplication1
 			Button1.Cursor = Cursors.Hand;
 			Button1.FlatStyle = FlatStyle.Popup;
 			Button1.ForeColor = Color.FromArgb(224, 224, 224);
-			Button1.Image = (Image)a.GetObject("Button1.Image");
+			Button1.Image = (Image)resources.GetObject("Button1.Image");
 			Button1.ImageAlign = ContentAlignment.TopCenter;
 			Button1.Location = new Point(526, 31);
 			Button1.Name = "Button1";
@@ -174,7 +174,7 @@ namespace WindowsApplication1
 			ProgressBar1.TabIndex = 15;
 			Button3.FlatStyle = FlatStyle.Popup;
 			Button3.ForeColor = Color.FromArgb(224, 224, 224);
-			Button3.Image = (Image)a.GetObject("Button3.Image");
+			Button3.Image = (Image)resources.GetObject("Button3.Image");
 			Button3.ImageAlign = ContentAlignment.TopCenter;
 			Button3.Location = new Point(526, 363);
 			Button3.Name = "Button3";
@@ -186,7 +186,7 @@ namespace WindowsApplication1
 			Button4.Enabled = false;
 			Button4.FlatStyle = FlatStyle.Popup;
 			Button4.ForeColor = Color.FromArgb(224, 224, 224);
-			Button4.Image = (Image)a.GetObject("Button4.Image");
+			Button4.Image = (Image)resources.GetObject("Button4.Image");
 			Button4.ImageAlign = ContentAlignment.TopCenter;
 			Button4.Location = new Point(526, 163);
 			Button4.Name = "Button4";
@@ -202,7 +202,7 @@ namespace WindowsApplication1
 			WebBrowser1.TabIndex = 18;
 			Button5.FlatStyle = FlatStyle.Popup;
 			Button5.ForeColor = Color.FromArgb(224, 224, 224);
-			Button5.Image = (Image)a.GetObject("Button5.Image");
+			Button5.Image = (Image)resources.GetObject("Button5.Image");
 			Button5.ImageAlign = ContentAlignment.TopCenter;
 			Button5.Location = new Point(526, 297);
 			Button5.Name = "Button5";
@@ -213,7 +213,7 @@ namespace WindowsApplication1
 			Button5.UseVisualStyleBackColor = true;
 			Button6.FlatStyle = FlatStyle.Popup;
 			Button6.ForeColor = Color.FromArgb(224, 224, 224);
-			Button6.Image = (Image)a.GetObject("Button6.Image");
+			Button6.Image = (Image)resources.GetObject("Button6.Image");
 			Button6.ImageAlign = ContentAlignment.TopCenter;
 			Button6.Location = new Point(526, 229);
 			Button6.Name = "Button6";
@@ -242,7 +242,7 @@ namespace WindowsApplication1
 			ToolStripMenuItem1.Name = "ToolStripMenuItem1";
 			ToolStripMenuItem1.Size = new Size(43, 20);
 			ToolStripMenuItem1.Text = "? ....";
-			InfoToolStripMenuItem.Image = (Image)a.GetObject("InfoToolStripMenuItem.Image");
+			InfoToolStripMenuItem.Image = (Image)resources.GetObject("InfoToolStripMenuItem.Image");
 			InfoToolStripMenuItem.Name = "InfoToolStripMenuItem";
 			InfoToolStripMenuItem.Size = new Size(152, 22);
 			InfoToolStripMenuItem.Text = "Info ....";
@@ -289,7 +289,7 @@ namespace WindowsApplication1
 			base.Controls.Add(MenuStrip1);
 			base.DoubleBuffered = true;
 			FormBorderStyle = FormBorderStyle.FixedDialog;
-			Icon = (Icon)a.GetObject("$this.Icon");
+			Icon = (Icon)resources.GetObject("$this.Icon");
 			MainMenuStrip = MenuStrip1;
 			MaximizeBox = false;
 			MinimizeBox = false;
@@ -765,9 +765,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -826,10 +824,8 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
 				result = false;
-				ProjectData.ClearProjectError();
 			}
 			return result;
 		}
@@ -875,10 +871,8 @@ namespace WindowsApplication1
 			{
 				WindowsApplication1.My.MyProject.Computer.FileSystem.DeleteDirectory(Module1.datamio, DeleteDirectoryOption.DeleteAllContents);
 			}
-			catch (Exception ex)
+			catch (Exception)
 			{
-				ProjectData.SetProjectError(ex);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -895,9 +889,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -921,9 +913,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -936,17 +926,17 @@ namespace WindowsApplication1
 			PdfContentByte directContent = oPdfWriter.DirectContent;
 			PdfReader pdfReader = new PdfReader(sInFilePath);
 			int numberOfPages = pdfReader.NumberOfPages;
-			int num = 0;
+			int page = 0;
 			// iTextSharp page numbers start at 1, so the counter is incremented before it is used.
-			while (num < numberOfPages)
+			while (page < numberOfPages)
 			{
-				num++;
-				int pageRotation = pdfReader.GetPageRotation(num);
-				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, num);
+				page++;
+				int pageRotation = pdfReader.GetPageRotation(page);
+				PdfImportedPage importedPage = oPdfWriter.GetImportedPage(pdfReader, page);
 				// The page size has to be set before NewPage, because it applies to the page that
 				// NewPage opens. Rotated pages use the rotated size, so an A4 page turned by 90
 				// degrees comes out landscape.
-				oPdfDoc.SetPageSize(pdfReader.GetPageSizeWithRotation(num));
+				oPdfDoc.SetPageSize(pdfReader.GetPageSizeWithRotation(page));
 				oPdfDoc.NewPage();
 				// For 90 degrees, the matrix (0, -1, 1, 0) turns the imported page a quarter turn.
 				// Shifting it up by the rotated height brings it back into the visible area. For 270,
@@ -954,11 +944,11 @@ namespace WindowsApplication1
 				// other rotation is placed unchanged.
 				if (pageRotation == 90)
 				{
-					directContent.AddTemplate(importedPage, 0f, -1f, 1f, 0f, 0f, pdfReader.GetPageSizeWithRotation(num).Height);
+					directContent.AddTemplate(importedPage, 0f, -1f, 1f, 0f, 0f, pdfReader.GetPageSizeWithRotation(page).Height);
 				}
 				else if (pageRotation == 270)
 				{
-					directContent.AddTemplate(importedPage, 0f, 1f, -1f, 0f, pdfReader.GetPageSizeWithRotation(num).Width, 0f);
+					directContent.AddTemplate(importedPage, 0f, 1f, -1f, 0f, pdfReader.GetPageSizeWithRotation(page).Width, 0f);
 				}
 				else
 				{
@@ -978,7 +968,7 @@ namespace WindowsApplication1
 			bool result = true;
 			string path = Module1.datamioy;
 			DirectoryInfo directoryInfo = new DirectoryInfo(path);
-			string text = Module1.miofile;
+			string outputPath = Module1.miofile;
 			// With no output path chosen, nothing is written.
 			if (Operators.CompareString(Module1.miofile, "", false).Equals(0))
 			{
@@ -986,17 +976,15 @@ namespace WindowsApplication1
 			}
 			// An existing output file is deleted up front. If it cannot be deleted, the merge
 			// stops here and the old file stays.
-			if (System.IO.File.Exists(text))
+			if (System.IO.File.Exists(outputPath))
 			{
 				try
 				{
-					System.IO.File.Delete(text);
+					System.IO.File.Delete(outputPath);
 				}
-				catch (Exception ex)
+				catch (Exception)
 				{
-					ProjectData.SetProjectError(ex);
-					MessageBox.Show(Module1.lig[6] + text + Module1.lig[7]);
-					ProjectData.ClearProjectError();
+					MessageBox.Show(Module1.lig[6] + outputPath + Module1.lig[7]);
 					return false;
 				}
 			}
@@ -1007,29 +995,27 @@ namespace WindowsApplication1
 				return false;
 			}
 			iTextSharp.text.Document document = new iTextSharp.text.Document();
-			FileStream fileStream = new FileStream(text, FileMode.Create);
-			PdfWriter instance = PdfWriter.GetInstance(document, fileStream);
+			FileStream fileStream = new FileStream(outputPath, FileMode.Create);
+			PdfWriter writer = PdfWriter.GetInstance(document, fileStream);
 			document.Open();
 			// The names carry the three-digit list position, so this sort decides the page order
 			// of the result.
 			Array.Sort(files);
 			for (int i = 0; i < files.Length; i++)
 			{
-				string text2 = files[i];
+				string file = files[i];
 				// Progress moves per file, not per page. With 3 files it goes 33, 67, 100.
 				ProgressBar1.Value = (int)Math.Round((double)(i + 1) / files.Length * 100.0);
 				// A file that fails to read is logged to the console and skipped, and the merge
 				// carries on with the rest, but is not reported as done.
 				try
 				{
-					AddPdf(text2, ref document, ref instance);
+					AddPdf(file, ref document, ref writer);
 				}
 				catch (Exception ex3)
 				{
-					ProjectData.SetProjectError(ex3);
-					Console.WriteLine(text2 + "\t" + ex3.Message);
+					Console.WriteLine(file + "\t" + ex3.Message);
 					result = false;
-					ProjectData.ClearProjectError();
 				}
 			}
 			// The document is closed before the writer. If closing fails, the output stream is
@@ -1037,24 +1023,20 @@ namespace WindowsApplication1
 			try
 			{
 				document.Close();
-				instance.Close();
+				writer.Close();
 			}
 			catch (Exception ex5)
 			{
-				ProjectData.SetProjectError(ex5);
 				Console.WriteLine(ex5.Message);
 				result = false;
 				try
 				{
 					fileStream.Close();
-					System.IO.File.Delete(text);
+					System.IO.File.Delete(outputPath);
 				}
-				catch (Exception ex7)
+				catch (Exception)
 				{
-					ProjectData.SetProjectError(ex7);
-					ProjectData.ClearProjectError();
 				}
-				ProjectData.ClearProjectError();
 			}
 			return result;
 		}
@@ -1139,9 +1121,7 @@ namespace WindowsApplication1
 			}
 			catch (Exception ex)
 			{
-				ProjectData.SetProjectError(ex);
 				MessageBox.Show("Error: " + ex.Message);
-				ProjectData.ClearProjectError();
 			}
 		}
 
@@ -1165,10 +1145,8 @@ namespace WindowsApplication1
 				string url = Conversions.ToString(ListBox1.Items[ListBox1.SelectedIndex]);
 				WebBrowser1.Navigate(url);
 			}
-			catch (Exception ex)
+			catch (Exception)
 			{
-				ProjectData.SetProjectError(ex);
-				ProjectData.ClearProjectError();
 			}
 		}
 

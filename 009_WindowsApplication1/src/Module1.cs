@@ -23,7 +23,6 @@ namespace WindowsApplication1
 
         public static bool leggi()
         {
-            bool leggi = default;
             int provi;
             string riga;
 
@@ -74,13 +73,11 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 FileSystem.FileClose(1);
                 MessageBox.Show("Error: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
-            // The return value is never assigned, so callers always get false.
-            return leggi;
+            // No result is ever set, so callers always get false.
+            return false;
         }
 
         public static void check_elimina(int co)
@@ -137,9 +134,7 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 MessageBox.Show("Errore: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -169,13 +164,11 @@ namespace WindowsApplication1
                     MyProject.Forms.Form1.LToolStripMenuItem.Visible = false;
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 // Errors here are swallowed with no message, and the local settings stay in
                 // effect.
-                ProjectData.SetProjectError(ex);
                 FileSystem.FileClose(1);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -225,15 +218,12 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 MessageBox.Show("Error: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
         }
 
         public static bool scriveini()
         {
-            bool scriveini = default;
             try
             {
                 FileSystem.FileOpen(1, datamiox + "iniziaty.ini", OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1);
@@ -246,12 +236,10 @@ namespace WindowsApplication1
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 MessageBox.Show("Error: " + ex.Message);
-                ProjectData.ClearProjectError();
             }
 
-            return scriveini;
+            return false;
         }
     }
 }
