@@ -1,4 +1,4 @@
-''' <summary>Issue 12's jobs of 008's main window, each driven through Form1 as a user does.</summary>
+''' <summary>008's main window, each of its jobs driven through Form1 as a user does.</summary>
 Public Class Form1Tests
 
     <Fact>

@@ -2,10 +2,10 @@ Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 
 ''' <summary>
-''' Issue 14's jobs of 008's colour table (tav_color), opened from Form1 as the program does and driven as the user
+''' 008's colour table (tav_color), opened from Form1 as the program does and driven as the user
 ''' drives it: the pointer on the image, the buttons, the sliders, the palette.
 ''' </summary>
-Public Class TavColor14Tests
+Public Class TavColorTests
 
     ''' <summary>
     ''' Opens the colour table from Form1's item (the toolbar's by default) and does the user's steps in it while it

@@ -1,8 +1,8 @@
 ''' <summary>
-''' Issue 13's jobs of 008's main window: the image routines and the BMP format dialog, each driven through Form1's
+''' 008's main window: the image routines and the BMP format dialog, each driven through Form1's
 ''' menus, toolbar and panels on a small image the test makes, checking pixels of the result.
 ''' </summary>
-Public Class Effetti13Tests
+Public Class EffettiTests
     Private Shared ReadOnly Arancio As Color = Color.FromArgb(200, 100, 50), Grigio As Color = Color.FromArgb(100, 100, 100)
 
     Private Shared Function Img(f As Form1) As Image

@@ -1,10 +1,10 @@
 Imports UglyToad.PdfPig
 
 ''' <summary>
-''' Issue 14's jobs of 008: the PDF capture window, printing, the other windows Form1 opens and the suite's programs
+''' 008: the PDF capture window, printing, the other windows Form1 opens and the suite's programs
 ''' it starts with Shell (the stand-ins beside the program).
 ''' </summary>
-Public Class Finestre14Tests
+Public Class FinestreTests
 
     Public Sub New()
         ' As the program's start does: Shell finds the suite's programs in the program's folder.
