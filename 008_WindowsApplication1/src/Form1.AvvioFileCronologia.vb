@@ -497,7 +497,6 @@ Partial Public Class Form1
             PictureBox1.Refresh()
 
             AggiungiElementoCronologia(GrigioToolStripMenuItem1.Text)
-            Dim KCC As Image = PictureBox1.Image
 
 
             ' The order matters. The result is first drawn through the old Grafica into its
@@ -518,7 +517,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(NegativoToolStripMenuItem1.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica = Graphics.FromImage(png)
 
             salvato = False
@@ -555,7 +553,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ContrastoToolStripMenuItem.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica.DrawImage(png, 0, 0)
             Grafica = Graphics.FromImage(png)
 
@@ -583,7 +580,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(LuminositàToolStripMenuItem.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica.DrawImage(png, 0, 0)
             Grafica = Graphics.FromImage(png)
             salvato = False
@@ -601,7 +597,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ScuroToolStripMenuItem.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica.DrawImage(png, 0, 0)
             Grafica = Graphics.FromImage(png)
             salvato = False

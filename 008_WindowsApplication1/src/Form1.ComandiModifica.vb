@@ -183,7 +183,6 @@ Partial Public Class Form1
             Dim m1 As Image = PictureBox1.Image
             Dim m2 As New Bitmap(rec.Width, rec.Height)
             m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
-            Dim r As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
             Dim r1 As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
             Dim nB As Bitmap = Disegno
             ModificaDimensioni(nB.Width, nB.Height)
@@ -436,7 +435,6 @@ Partial Public Class Form1
         PictureBox1.Refresh()
 
         AggiungiElementoCronologia(FontToolStripMenuItem.Text)
-        Dim mm As Image = PictureBox1.Image
         Grafica.DrawImage(bm2, 0, 0)
         ' From here on Grafica draws on bm2, the bitmap now shown, rather than on the one it held
         ' before.
@@ -472,7 +470,6 @@ Partial Public Class Form1
             PictureBox1.Image = bp
             PictureBox1.Refresh()
             AggiungiElementoCronologia(SeppiaToolStripMenuItem.Text)
-            Dim mm As Image = PictureBox1.Image
             Grafica.DrawImage(bp, 0, 0)
             ' Grafica is pointed at the new sepia bitmap so later drawing lands on what is shown.
             Grafica.Dispose()
@@ -554,7 +551,6 @@ Partial Public Class Form1
             End If
             des()
             AggiungiElementoCronologia(forma.Text)
-            Dim mm As Image = PictureBox1.Image
             salvato = False
         Catch ex As Exception
         End Try

@@ -129,7 +129,6 @@ Partial Public Class Form1
         tav_color.Dispose()
         If faix = True Then
             AggiungiElementoCronologia(SostituireColoreToolStripMenuItem.Text)
-            Dim ds As Image = PictureBox1.Image
         End If
         ' faix is cleared after it is read so the next dialog starts from False.
         faix = False
@@ -167,8 +166,6 @@ Partial Public Class Form1
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(BlueToolStripMenuItem.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             ' Same order as in the other colour filters: draw the result through the old Grafica,
             ' then point Grafica at the new bitmap so later drawing lands on what is displayed.
             Grafica.DrawImage(Bmm, 0, 0)
@@ -185,8 +182,6 @@ Partial Public Class Form1
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(RedToolStripMenuItem.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -201,8 +196,6 @@ Partial Public Class Form1
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -217,8 +210,6 @@ Partial Public Class Form1
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem1.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -381,8 +372,6 @@ Partial Public Class Form1
             PictureBox1.Invalidate()
             Dim Immagine As Bitmap = PictureBox1.Image
             AggiungiElementoCronologia(t)
-            Dim rt As Image
-            rt = PictureBox1.Image
             ' Draw onto the current surface first, then rebind Grafica to the flipped bitmap so
             ' later drawing goes to the image on screen.
             Grafica.DrawImage(Immagine, 0, 0)
@@ -422,13 +411,11 @@ Partial Public Class Form1
     End Sub
     Private Sub freezerx()
         Try
-            Dim img As Image
             Dim Bmm As Bitmap
             Bmm = freezer(CType(PictureBox1.Image, Bitmap))
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(FreezerToolStripMenuItem.Text)
-            img = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -542,7 +529,6 @@ Partial Public Class Form1
             Dim Immagine2 As Bitmap = SFOCA(Immagine, 1)
             PictureBox1.Image = Immagine2
             AggiungiElementoCronologia(BlurToolStripMenuItem1.Text)
-            Dim rt As Image = PictureBox1.Image
             salvato = False
         Catch ex As Exception
         End Try
@@ -627,7 +613,6 @@ Partial Public Class Form1
 
             PictureBox1.Image = b1
             AggiungiElementoCronologia(ToolStripMenuItem6.Text)
-            Dim ert As Image = PictureBox1.Image
             salvato = False
             ProgressBar1.Value = 0
         Catch ex As Exception
@@ -681,7 +666,6 @@ Partial Public Class Form1
         salvato = False
         des()
         AggiungiElementoCronologia(ToolStripMenuItem9.Text)
-        Dim sx As Image = PictureBox1.Image
     End Sub
 
     Private Sub oscura1()
@@ -693,7 +677,6 @@ Partial Public Class Form1
         salvato = False
         des()
         AggiungiElementoCronologia(ToolStripMenuItem9.Text)
-        Dim dx As Image = PictureBox1.Image
 
     End Sub
 

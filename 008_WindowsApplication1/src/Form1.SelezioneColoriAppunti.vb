@@ -20,7 +20,6 @@ Partial Public Class Form1
             PictureBox1.Image = bit
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ColoriToolStripMenuItem.Text)
-            Dim bitma As Image = PictureBox1.Image
             ' Order matters here. The result is first drawn onto the current drawing surface, then
             ' Grafica is rebound to the new bitmap so later drawing lands on the displayed image.
             Grafica.DrawImage(bit, 0, 0)
@@ -117,7 +116,6 @@ Partial Public Class Form1
                 Exit Sub
             End If
         End If
-        Dim pb As PictureBox = DirectCast(sender, PictureBox)
         Dim AD() As String = e.Data.GetData(DataFormats.FileDrop)
         Dim estensione As String = Path.GetExtension(AD(0))
         ' Only the first dropped file is used. The extension test ignores case, and anything
@@ -282,7 +280,6 @@ Partial Public Class Form1
 
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.Click
         If variabili.sel = False Then Exit Sub
-        Dim pnt3 As Point
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 des()
@@ -311,7 +308,6 @@ Partial Public Class Form1
 
                     Label8.Text = Str(point1.X) & "," & Str(point1.Y)
 
-                    pnt3 = e.Location
                     ' The rectangle starts at point0, the top left corner, and grows right and down:
                     ' corners (100,100) and (40,60) give a 60x40 area at (40,60).
                     Dim rett As New Rectangle(point0.X, point0.Y, Math.Abs(point1.X - point0.X), Math.Abs(point1.Y - point0.Y))
@@ -661,7 +657,6 @@ Partial Public Class Form1
             PictureBox1.Image = bita
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ColoriToolStripMenuItem.Text)
-            Dim bitma As Image = PictureBox1.Image
             ' Same order as in colorix: draw onto the old surface first, then rebind Grafica to
             ' the new bitmap.
             Grafica.DrawImage(bita, 0, 0)
@@ -808,7 +803,6 @@ Partial Public Class Form1
             PictureBox1.Image = bita
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ToolStripMenuItem3.Text)
-            Dim bitma As Image = PictureBox1.Image
             salvato = False
             des()
         Catch ex As Exception
@@ -826,7 +820,6 @@ Partial Public Class Form1
 
     Private Sub cut_image()
         Try
-            Dim rettangolo As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
             Dim rett As New Rectangle(variabili.p0.X, variabili.p0.Y, Math.Abs(variabili.p1.X - variabili.p0.X), Math.Abs(variabili.p1.Y - variabili.p0.Y))
 
             Dim bita As Bitmap = Disegno

@@ -145,7 +145,6 @@ Public Class tav_color
         Label6.BackColor = Label2.BackColor
         c_color = Nothing
         Dim b As Bitmap = col_pic.Image
-        Dim c As Color = colo_new
         ' c_color holds exactly one colour, so the loop below runs once.
         ReDim Preserve c_color(0)
         c_color(0) = colo
@@ -206,7 +205,6 @@ Public Class tav_color
         anul()
         c_color = Nothing
         Dim b As Bitmap = col_pic.Image
-        Dim c As Color = colo_new
         ReDim Preserve c_color(0)
         c_color(0) = colo
 
