@@ -27,7 +27,7 @@ Partial Public Class Form1
     Dim Curwidth As Integer = Me.Width
     Dim Curheight As Integer = Me.Height
     Dim selectbrush As New SolidBrush(Color.FromArgb(128, 72, 145, 220))
-    Dim brush_s As New SolidBrush(Color.FromArgb(255, 255, 255, 255))
+    Dim brush_s As New SolidBrush(Color.White)
 
     Private Sub form1_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         Dim vert As Double

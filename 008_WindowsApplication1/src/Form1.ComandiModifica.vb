@@ -286,7 +286,7 @@ Partial Public Class Form1
     Private Sub subito()
         Try
             ' Double quotes are removed so a path passed quoted still resolves.
-            cfil = Replace(cfil, Chr(34), "")
+            cfil = Replace(cfil, ControlChars.Quote, "")
             If cfil = "" Then Exit Sub
             Dim estensione As String = IO.Path.GetExtension(cfil)
             ' The extension test is case-insensitive; any extension outside this list goes to

@@ -110,8 +110,8 @@ Partial Public Class Form1
 
     Private Sub picturebox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         If salvato = False Then
-            ' Style 4 is Yes/No. Any answer but Yes keeps the current unsaved image.
-            If MsgBox(lig(88), 4) = vbYes Then
+            ' Any answer but Yes keeps the current unsaved image.
+            If MsgBox(lig(88), MsgBoxStyle.YesNo) = vbYes Then
             Else
                 Exit Sub
             End If
@@ -176,7 +176,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
             If salvato = False Then
-                If MsgBox(lig(88), 4) = vbYes Then
+                If MsgBox(lig(88), MsgBoxStyle.YesNo) = vbYes Then
                 Else
                     GroupBox1.Visible = False
                     Panel5.Visible = True
@@ -543,7 +543,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub paste()
         If salvato = False Then
-            If MsgBox(lig(88), 4) = vbYes Then
+            If MsgBox(lig(88), MsgBoxStyle.YesNo) = vbYes Then
             Else
                 Exit Sub
             End If
