@@ -29,8 +29,7 @@ Partial Public Class Form1
         Try
 
             Dim m1 As Image = PictureBox1.Image
-            Dim m2 As New Bitmap(rec.Width, rec.Height)
-            m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
+            Dim m2 As Bitmap = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
             PictureBox2.Image = m2
             clipo.Image = m2
             Clipboard.Clear()
@@ -71,8 +70,7 @@ Partial Public Class Form1
             Label8.Text = Str(point1.X) + "," + Str(point1.Y)
             ' Abs keeps width and height non-negative even if point1 lies left of or above point0;
             ' for a w 800, h 600 image the selection is (0,0,800,600).
-            Dim r As New Rectangle(point0.X, point0.Y, Abs(point1.X - point0.X), Abs(point1.Y - point0.Y))
-            rec = r
+            rec = New Rectangle(point0.X, point0.Y, Abs(point1.X - point0.X), Abs(point1.Y - point0.Y))
 
             sel = True : nsel = 2
             ena_menu(True)
@@ -144,9 +142,8 @@ Partial Public Class Form1
         Try
 
             Dim m1 As Image = PictureBox1.Image
-            Dim m2 As New Bitmap(rec.Width, rec.Height)
             ' If crop throws, the catch is silent and PictureBox1.Image stays unchanged.
-            m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
+            Dim m2 As Bitmap = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
             ' The crop is taken before anything is drawn, because the fill below paints over the
             ' whole box and m2 is the only copy of the selected pixels that survives it.
             PictureBox1.Image = m2
@@ -181,8 +178,7 @@ Partial Public Class Form1
         Try
 
             Dim m1 As Image = PictureBox1.Image
-            Dim m2 As New Bitmap(rec.Width, rec.Height)
-            m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
+            Dim m2 As Bitmap = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
             Dim r1 As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
             Dim nB As Bitmap = Disegno
             ModificaDimensioni(nB.Width, nB.Height)
@@ -539,7 +535,7 @@ Partial Public Class Form1
 
             ' figura 0 draws a rectangle and any other value an ellipse, unlike cmargi, which
             ' fills only for 0 or 1.
-            Dim sb1 As New SolidBrush(Color.FromArgb(Colore.A, Colore.R, Colore.G, Colore.B))
+            Dim sb1 As New SolidBrush(Colore)
             Dim gr As Graphics
             ' This draws straight into the bitmap PictureBox1 is showing, not through Grafica.
             gr = Graphics.FromImage(PictureBox1.Image)

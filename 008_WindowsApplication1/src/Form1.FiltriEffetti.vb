@@ -162,7 +162,7 @@ Partial Public Class Form1
             ' in their history label.
             cosa = 0
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = blur(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(BlueToolStripMenuItem.Text)
@@ -178,7 +178,7 @@ Partial Public Class Form1
         Try
             cosa = 1
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = blur(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(RedToolStripMenuItem.Text)
@@ -192,7 +192,7 @@ Partial Public Class Form1
         Try
             cosa = 2
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = blur(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem.Text)
@@ -206,7 +206,7 @@ Partial Public Class Form1
         Try
             cosa = 3
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = blur(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem1.Text)
@@ -412,7 +412,7 @@ Partial Public Class Form1
     Private Sub freezerx()
         Try
             Dim Bmm As Bitmap
-            Bmm = freezer(CType(PictureBox1.Image, Bitmap))
+            Bmm = freezer(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(FreezerToolStripMenuItem.Text)
@@ -524,9 +524,7 @@ Partial Public Class Form1
 #Region "sfuoca e luminosita e contrasto"
     Private Sub immagine_sfuoca()
         Try
-            Dim Immagine As Bitmap
-            Immagine = CType(PictureBox1.Image, Bitmap)
-            Dim Immagine2 As Bitmap = SFOCA(Immagine, 1)
+            Dim Immagine2 As Bitmap = SFOCA(PictureBox1.Image, 1)
             PictureBox1.Image = Immagine2
             AggiungiElementoCronologia(BlurToolStripMenuItem1.Text)
             salvato = False

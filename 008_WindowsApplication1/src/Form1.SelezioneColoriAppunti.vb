@@ -16,7 +16,7 @@ Partial Public Class Form1
         Dim r As Single = TrackBar1.Value, v As Single = TrackBar2.Value, b As Single = TrackBar3.Value, a As Single = TrackBar4.Value
         Try
 
-            bit = ZallaTia_IMMAGINE_RGBA(DirectCast(PictureBox1.Image, Bitmap), r, v, b, a)
+            bit = ZallaTia_IMMAGINE_RGBA(PictureBox1.Image, r, v, b, a)
             PictureBox1.Image = bit
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ColoriToolStripMenuItem.Text)
@@ -54,10 +54,10 @@ Partial Public Class Form1
             Dim bit As Bitmap
             Dim r, v, b, a As Single
             Dim bita As Bitmap = qopia
-            r = TrackBar1.Value / 1
-            v = TrackBar2.Value / 1
-            b = TrackBar3.Value / 1
-            a = TrackBar4.Value / 1
+            r = TrackBar1.Value
+            v = TrackBar2.Value
+            b = TrackBar3.Value
+            a = TrackBar4.Value
 
 
             bit = ZallaTia_IMMAGINE_RGBA(bita, r, v, b, a)
@@ -214,7 +214,7 @@ Partial Public Class Form1
                 m = Math.Min(m, 4000)
                 x = Math.Min(x, 4000)
             End If
-            Dim bitma As Bitmap = ZallaTia_IMMAGINE_RIDIMENSIONA(DirectCast(PictureBox1.Image, Bitmap), m, x, defo)
+            Dim bitma As Bitmap = ZallaTia_IMMAGINE_RIDIMENSIONA(PictureBox1.Image, m, x, defo)
 
 
             PictureBox1.Image = bitma
@@ -310,8 +310,7 @@ Partial Public Class Form1
 
                     ' The rectangle starts at point0, the top left corner, and grows right and down:
                     ' corners (100,100) and (40,60) give a 60x40 area at (40,60).
-                    Dim rett As New Rectangle(point0.X, point0.Y, Math.Abs(point1.X - point0.X), Math.Abs(point1.Y - point0.Y))
-                    rec = rett
+                    rec = New Rectangle(point0.X, point0.Y, Math.Abs(point1.X - point0.X), Math.Abs(point1.Y - point0.Y))
                     nsel = 2
                     ena_menu(True)
 
@@ -367,8 +366,7 @@ Partial Public Class Form1
                 ' A zero width or height is skipped, so the rubber band is redrawn only once the
                 ' pointer has moved on both axes.
                 If Math.Abs(pnt.X - inizio.X) <> 0 And Math.Abs(pnt.Y - inizio.Y) <> 0 And nsel = 1 Then
-                    Dim rett As New Rectangle(Math.Min(inizio.X, pnt.X), Math.Min(inizio.Y, pnt.Y), Math.Abs(pnt.X - inizio.X), Math.Abs(pnt.Y - inizio.Y))
-                    rec = rett
+                    rec = New Rectangle(Math.Min(inizio.X, pnt.X), Math.Min(inizio.Y, pnt.Y), Math.Abs(pnt.X - inizio.X), Math.Abs(pnt.Y - inizio.Y))
 
                     rect = e.Location
                     PictureBox1.Invalidate()
@@ -652,7 +650,7 @@ Partial Public Class Form1
         Try
 
 
-            Dim bita As Bitmap = ZallaTia_IMMAGINE_RGBA(DirectCast(PictureBox1.Image, Bitmap), r.Value, v.Value, b.Value, a.Value)
+            Dim bita As Bitmap = ZallaTia_IMMAGINE_RGBA(PictureBox1.Image, r.Value, v.Value, b.Value, a.Value)
 
             PictureBox1.Image = bita
             PictureBox1.Refresh()
@@ -766,10 +764,10 @@ Partial Public Class Form1
             Dim r, v, b, a As Single
             PictureBox3.Image = PictureBox1.Image
 
-            r = TrackBar1.Value / 1
-            v = TrackBar2.Value / 1
-            b = TrackBar3.Value / 1
-            a = TrackBar4.Value / 1
+            r = TrackBar1.Value
+            v = TrackBar2.Value
+            b = TrackBar3.Value
+            a = TrackBar4.Value
             qopia = ZallaTia_IMMAGINE_RGBA(bita, r, v, b, a)
 
             PictureBox3.Image = qopia

@@ -348,9 +348,7 @@ Public Class cattura_pdf
         Try
             ' Any chosen entry, also the first one that apri selects (Selected, the highlight, was False for it).
             If ToolStripComboBox1.SelectedIndex >= 0 Then
-                Dim piazzacampana As Integer
-                piazzacampana = ToolStripComboBox1.SelectedIndex + 1
-                TrackBar1.Value = piazzacampana
+                TrackBar1.Value = ToolStripComboBox1.SelectedIndex + 1
                 TrackBar1.Refresh()
                 Dim cart As String
                 cart = Str(TrackBar1.Value)

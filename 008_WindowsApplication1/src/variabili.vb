@@ -337,9 +337,7 @@ Module variabili
     End Sub
     Public Sub eliminatutto()
         Try
-            Dim xxc As String
-            xxc = datamio
-            Dim di As New System.IO.DirectoryInfo(xxc)
+            Dim di As New System.IO.DirectoryInfo(datamio)
             ' Only files directly in datamio are deleted; subfolders are not touched. The first
             ' file that cannot be deleted ends the loop, and the files after it are kept.
             For Each fi As System.IO.FileInfo In di.GetFiles
