@@ -81,7 +81,7 @@ Partial Public Class Form1
     Private Sub Ruota90ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ruota90ToolStripMenuItem.Click
         rote(1)
     End Sub
-    Private Sub rote(ByVal iii As Integer)
+    Private Sub rote(ByVal verso As Integer)
         '=================================================
         If salvato = False Then
             ' Yes goes on with the change even though the image is unsaved; No leaves the image as
@@ -98,7 +98,7 @@ Partial Public Class Form1
         svuota()
         ' Cases 2 and 3 apply the same turn; any other value rotates nothing but still saves and
         ' pastes.
-        Select Case iii
+        Select Case verso
             Case 1
                 ' A 90-degree turn swaps the sides: 800x600 becomes 600x800.
                 PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)

@@ -158,11 +158,11 @@ Partial Public Class Form1
 #Region "filtri"
     Private Sub BlueToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlueToolStripMenuItem.Click
         Try
-            ' The four colour items differ only in the value of cosa (0 to 3) set before blur and
+            ' The four colour items differ only in the value of cosa (0 to 3) set before filtro_colore and
             ' in their history label.
             cosa = 0
             Dim Bmm As Bitmap
-            Bmm = blur(PictureBox1.Image)
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(BlueToolStripMenuItem.Text)
@@ -178,7 +178,7 @@ Partial Public Class Form1
         Try
             cosa = 1
             Dim Bmm As Bitmap
-            Bmm = blur(PictureBox1.Image)
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(RedToolStripMenuItem.Text)
@@ -192,7 +192,7 @@ Partial Public Class Form1
         Try
             cosa = 2
             Dim Bmm As Bitmap
-            Bmm = blur(PictureBox1.Image)
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem.Text)
@@ -206,7 +206,7 @@ Partial Public Class Form1
         Try
             cosa = 3
             Dim Bmm As Bitmap
-            Bmm = blur(PictureBox1.Image)
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem1.Text)
@@ -219,11 +219,10 @@ Partial Public Class Form1
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
         Try
             Dim k As Bitmap = New Bitmap(PictureBox1.Image)
-            Dim oosa As String = ""
             ' datato + "PDF.png" is the handoff file for the PDF tool, and elimina_pdf later
             ' deletes this same path, so both must stay in step.
-            oosa = datato + "PDF.png"
-            k.Save(oosa, Imaging.ImageFormat.Png)
+            Dim file_pdf As String = datato + "PDF.png"
+            k.Save(file_pdf, Imaging.ImageFormat.Png)
             ' The timer is started because Shell returns at once without waiting for the tool, so
             ' polling in Timer5 is what detects its exit.
             Timer5.Enabled = True
@@ -255,10 +254,9 @@ Partial Public Class Form1
     End Sub
     Private Sub elimina_pdf()
         Try
-            Dim oosa As String = ""
-            oosa = datato + "PDF.png"
-            If System.IO.File.Exists(oosa) Then
-                System.IO.File.Delete(oosa)
+            Dim file_pdf As String = datato + "PDF.png"
+            If System.IO.File.Exists(file_pdf) Then
+                System.IO.File.Delete(file_pdf)
             End If
         Catch ex As Exception
         End Try
@@ -653,11 +651,10 @@ Partial Public Class Form1
         Using g = Graphics.FromImage(imgx)
             ' The region starts as the whole image and rec is cut out of it, so only the area
             ' outside the selection is painted with Colore, directly into the displayed image.
-            Dim ReegionPoints As Rectangle = New Rectangle(0, 0, imgx.Width, imgx.Height)
-            Using ReegionRect1 As Region = New Region(ReegionPoints)
-                ReegionRect1.Exclude(rec)
+            Using esterno As Region = New Region(New Rectangle(0, 0, imgx.Width, imgx.Height))
+                esterno.Exclude(rec)
                 Using fill As Brush = New SolidBrush(Colore)
-                    g.FillRegion(fill, ReegionRect1)
+                    g.FillRegion(fill, esterno)
                 End Using
             End Using
         End Using

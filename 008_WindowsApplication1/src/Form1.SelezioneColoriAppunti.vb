@@ -34,7 +34,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         ' Restores the snapshot that car_p saved before the colour panel opened, discarding the
         ' preview. Image.FromFile keeps the file open for as long as the image lives.
-        PictureBox1.Image = Image.FromFile(pipo)
+        PictureBox1.Image = Image.FromFile(file_istantanea)
 
         GroupBox2.Visible = False
         GroupBox1.Visible = False
@@ -753,8 +753,8 @@ Partial Public Class Form1
 
             ' Str puts a leading space before non-negative numbers, so p_n = 3 gives a name ending
             ' in " 3rule.png". p_n grows on every call, so earlier snapshots are not overwritten.
-            pipo = variabili.passaggi & Str(p_n) & "rule.png"
-            PictureBox1.Image.Save(pipo, System.Drawing.Imaging.ImageFormat.Png)
+            file_istantanea = variabili.passaggi & Str(p_n) & "rule.png"
+            PictureBox1.Image.Save(file_istantanea, System.Drawing.Imaging.ImageFormat.Png)
             p_n += 1
             TrackBar1.Value = 1
             TrackBar2.Value = 1

@@ -35,7 +35,7 @@ Partial Public Class Form1
     ''' it changes.
     ''' </summary>
     Public qopia As Bitmap
-    Dim pipo As String
+    Dim file_istantanea As String
     Dim p_n As Integer
     ''' <summary>
     ''' Holds Color.Empty (ARGB 0) until assigned, like fondo_colore.

@@ -24,7 +24,7 @@ Public Class cattura_pdf
     Dim nome_completto As String
     Dim n_pagina As String
     Dim nform As Integer
-    Dim pipo, nomef As String
+    Dim file_stampa, nomef As String
     Dim eli As Integer
 #Region "Estrai Immagini"
     Public Sub SalvaImmagine(ByVal renderInfo As iTextSharp.text.pdf.parser.ImageRenderInfo, ByVal NomeFileDaSalvare As String, ByVal nume As Integer)
@@ -387,7 +387,7 @@ Public Class cattura_pdf
             alt = lun(1, nforma)
             ruotaz = ruo
             nomef = formi(nforma)
-            pipo = FIL
+            file_stampa = FIL
             stampa.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)

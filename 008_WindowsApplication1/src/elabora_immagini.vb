@@ -159,7 +159,7 @@ Module elabora_immagini
     End Function
 
     ' filtro colore scelto da cosa: 0 blu, 1 rosso, 2 giallo, 3 giallo caldo (lascia passare solo quei colori)
-    Function blur(ByVal img As Image) As Bitmap
+    Function filtro_colore(ByVal img As Image) As Bitmap
         Dim filtri()() As Single = {New Single() {0, 0, 1}, New Single() {1, 0, 0}, New Single() {1, 1, 0}, New Single() {1, 0.75, 0}}
         Dim f() As Single = filtri(cosa)
         Return ZallaTia_IMMAGINE_RGBA(img, f(0), f(1), f(2), 1)

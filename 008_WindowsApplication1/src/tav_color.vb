@@ -448,18 +448,18 @@ Public Class tav_color
         spento(False)
     End Sub
     ''' <summary>
-    ''' bbb = False enters polygon mode. It disables the colour tools and enables Button14 to
+    ''' acceso = False enters polygon mode. It disables the colour tools and enables Button14 to
     ''' cancel.
     ''' </summary>
-    Private Sub spento(ByVal bbb As Boolean)
-        Button2.Enabled = bbb
-        Button5.Enabled = bbb
-        Button10.Enabled = bbb
-        Button11.Enabled = bbb
-        TrackBar1.Enabled = bbb
-        PictureBox4.Enabled = bbb
+    Private Sub spento(ByVal acceso As Boolean)
+        Button2.Enabled = acceso
+        Button5.Enabled = acceso
+        Button10.Enabled = acceso
+        Button11.Enabled = acceso
+        TrackBar1.Enabled = acceso
+        PictureBox4.Enabled = acceso
         Dim cc As Boolean
-        If bbb = False Then
+        If acceso = False Then
             cc = True
         Else
             cc = False
