@@ -213,9 +213,7 @@ Partial Public Class Form1
             ' sensitive.
             Dim fil1 As String = directory & "TORSALOR24\file.txt"
             If System.IO.File.Exists(fil1) = True Then
-                Dim rri1 As String
-                rri1 = My.Computer.FileSystem.ReadAllText(fil1)
-                framew.Text = " - " & rri1
+                framew.Text = " - " & My.Computer.FileSystem.ReadAllText(fil1)
             Else
                 ' Environment.Version gives the runtime (CLR) version, which several framework
                 ' releases share. When file.txt exists, its text is shown instead.
@@ -266,10 +264,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub EsciToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EsciToolStripMenuItem.Click
-        Dim mgg As String
         Dim risp As MsgBoxResult
-        mgg = lig(64)
-        risp = MsgBox(mgg, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Image TorsaLor")
+        risp = MsgBox(lig(64), MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Image TorsaLor")
         If risp = MsgBoxResult.Yes Then
             ' End stops the process without raising FormClosing. Cleanup has to happen before it,
             ' and the closing prompt is not shown a second time.

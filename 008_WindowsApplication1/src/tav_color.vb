@@ -27,7 +27,6 @@ Public Class tav_color
         InitializeComponent()
     End Sub
     Private Sub col_pic_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles col_pic.MouseMove
-        Dim exe As Boolean = True
         Try
             If dispoly = False Then
                 Dim p As Point = e.Location
@@ -65,7 +64,7 @@ Public Class tav_color
                     Label6.Refresh()
                 End If
 
-            ElseIf dispoly = exe Then
+            ElseIf dispoly = True Then
                 Exit Sub
             End If
         Catch ex As Exception
@@ -227,8 +226,7 @@ Public Class tav_color
         ' filegen instead of the in-memory snapshot.
         If met = True Then
             If My.Computer.FileSystem.FileExists(filegen) = True Then
-                Dim temb As Bitmap = LoadImageUnlocked(filegen)
-                undo.Image = temb
+                undo.Image = LoadImageUnlocked(filegen)
             End If
         End If
 
@@ -487,7 +485,6 @@ Public Class tav_color
     End Sub
 
     Private Sub col_pic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles col_pic.MouseDown
-        Dim exe As Boolean = True
         Try
             If dispoly = False Then
                 ' The last click position is the seed for PictureBox4's flood fill. It is recorded
@@ -505,7 +502,7 @@ Public Class tav_color
                     Label12.BackColor = colo
                     Label16.BackColor = colo
                 End If
-            ElseIf dispoly = exe Then
+            ElseIf dispoly = True Then
                 If e.Button = MouseButtons.Left Then
                     polyPoints.Add(e.Location)
                     col_pic.Invalidate()
