@@ -24,7 +24,7 @@ Public Class cattura_pdf
     Dim nome_completto As String
     Dim n_pagina As String
     Dim nform As Integer
-    Dim pipo, nomef As String
+    Dim file_stampa, nomef As String
     Dim eli As Integer
 #Region "Estrai Immagini"
     Public Sub SalvaImmagine(ByVal renderInfo As iTextSharp.text.pdf.parser.ImageRenderInfo, ByVal NomeFileDaSalvare As String, ByVal nume As Integer)
@@ -348,9 +348,7 @@ Public Class cattura_pdf
         Try
             ' Any chosen entry, also the first one that apri selects (Selected, the highlight, was False for it).
             If ToolStripComboBox1.SelectedIndex >= 0 Then
-                Dim piazzacampana As Integer
-                piazzacampana = ToolStripComboBox1.SelectedIndex + 1
-                TrackBar1.Value = piazzacampana
+                TrackBar1.Value = ToolStripComboBox1.SelectedIndex + 1
                 TrackBar1.Refresh()
                 Dim cart As String
                 cart = Str(TrackBar1.Value)
@@ -389,7 +387,7 @@ Public Class cattura_pdf
             alt = lun(1, nforma)
             ruotaz = ruo
             nomef = formi(nforma)
-            pipo = FIL
+            file_stampa = FIL
             stampa.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -27,7 +27,6 @@ Public Class tav_color
         InitializeComponent()
     End Sub
     Private Sub col_pic_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles col_pic.MouseMove
-        Dim exe As Boolean = True
         Try
             If dispoly = False Then
                 Dim p As Point = e.Location
@@ -65,7 +64,7 @@ Public Class tav_color
                     Label6.Refresh()
                 End If
 
-            ElseIf dispoly = exe Then
+            ElseIf dispoly = True Then
                 Exit Sub
             End If
         Catch ex As Exception
@@ -145,7 +144,6 @@ Public Class tav_color
         Label6.BackColor = Label2.BackColor
         c_color = Nothing
         Dim b As Bitmap = col_pic.Image
-        Dim c As Color = colo_new
         ' c_color holds exactly one colour, so the loop below runs once.
         ReDim Preserve c_color(0)
         c_color(0) = colo
@@ -206,7 +204,6 @@ Public Class tav_color
         anul()
         c_color = Nothing
         Dim b As Bitmap = col_pic.Image
-        Dim c As Color = colo_new
         ReDim Preserve c_color(0)
         c_color(0) = colo
 
@@ -229,8 +226,7 @@ Public Class tav_color
         ' filegen instead of the in-memory snapshot.
         If met = True Then
             If My.Computer.FileSystem.FileExists(filegen) = True Then
-                Dim temb As Bitmap = LoadImageUnlocked(filegen)
-                undo.Image = temb
+                undo.Image = LoadImageUnlocked(filegen)
             End If
         End If
 
@@ -450,18 +446,18 @@ Public Class tav_color
         spento(False)
     End Sub
     ''' <summary>
-    ''' bbb = False enters polygon mode. It disables the colour tools and enables Button14 to
+    ''' acceso = False enters polygon mode. It disables the colour tools and enables Button14 to
     ''' cancel.
     ''' </summary>
-    Private Sub spento(ByVal bbb As Boolean)
-        Button2.Enabled = bbb
-        Button5.Enabled = bbb
-        Button10.Enabled = bbb
-        Button11.Enabled = bbb
-        TrackBar1.Enabled = bbb
-        PictureBox4.Enabled = bbb
+    Private Sub spento(ByVal acceso As Boolean)
+        Button2.Enabled = acceso
+        Button5.Enabled = acceso
+        Button10.Enabled = acceso
+        Button11.Enabled = acceso
+        TrackBar1.Enabled = acceso
+        PictureBox4.Enabled = acceso
         Dim cc As Boolean
-        If bbb = False Then
+        If acceso = False Then
             cc = True
         Else
             cc = False
@@ -489,7 +485,6 @@ Public Class tav_color
     End Sub
 
     Private Sub col_pic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles col_pic.MouseDown
-        Dim exe As Boolean = True
         Try
             If dispoly = False Then
                 ' The last click position is the seed for PictureBox4's flood fill. It is recorded
@@ -507,7 +502,7 @@ Public Class tav_color
                     Label12.BackColor = colo
                     Label16.BackColor = colo
                 End If
-            ElseIf dispoly = exe Then
+            ElseIf dispoly = True Then
                 If e.Button = MouseButtons.Left Then
                     polyPoints.Add(e.Location)
                     col_pic.Invalidate()

@@ -27,7 +27,7 @@ Partial Public Class Form1
     Dim Curwidth As Integer = Me.Width
     Dim Curheight As Integer = Me.Height
     Dim selectbrush As New SolidBrush(Color.FromArgb(128, 72, 145, 220))
-    Dim brush_s As New SolidBrush(Color.FromArgb(255, 255, 255, 255))
+    Dim brush_s As New SolidBrush(Color.White)
 
     Private Sub form1_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         Dim vert As Double
@@ -213,9 +213,7 @@ Partial Public Class Form1
             ' sensitive.
             Dim fil1 As String = directory & "TORSALOR24\file.txt"
             If System.IO.File.Exists(fil1) = True Then
-                Dim rri1 As String
-                rri1 = My.Computer.FileSystem.ReadAllText(fil1)
-                framew.Text = " - " & rri1
+                framew.Text = " - " & My.Computer.FileSystem.ReadAllText(fil1)
             Else
                 ' Environment.Version gives the runtime (CLR) version, which several framework
                 ' releases share. When file.txt exists, its text is shown instead.
@@ -266,10 +264,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub EsciToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EsciToolStripMenuItem.Click
-        Dim mgg As String
         Dim risp As MsgBoxResult
-        mgg = lig(64)
-        risp = MsgBox(mgg, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Image TorsaLor")
+        risp = MsgBox(lig(64), MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Image TorsaLor")
         If risp = MsgBoxResult.Yes Then
             ' End stops the process without raising FormClosing. Cleanup has to happen before it,
             ' and the closing prompt is not shown a second time.
@@ -497,7 +493,6 @@ Partial Public Class Form1
             PictureBox1.Refresh()
 
             AggiungiElementoCronologia(GrigioToolStripMenuItem1.Text)
-            Dim KCC As Image = PictureBox1.Image
 
 
             ' The order matters. The result is first drawn through the old Grafica into its
@@ -518,7 +513,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(NegativoToolStripMenuItem1.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica = Graphics.FromImage(png)
 
             salvato = False
@@ -555,7 +549,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ContrastoToolStripMenuItem.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica.DrawImage(png, 0, 0)
             Grafica = Graphics.FromImage(png)
 
@@ -583,7 +576,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(LuminositàToolStripMenuItem.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica.DrawImage(png, 0, 0)
             Grafica = Graphics.FromImage(png)
             salvato = False
@@ -601,7 +593,6 @@ Partial Public Class Form1
             PictureBox1.Image = png
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ScuroToolStripMenuItem.Text)
-            Dim KCC As Image = PictureBox1.Image
             Grafica.DrawImage(png, 0, 0)
             Grafica = Graphics.FromImage(png)
             salvato = False

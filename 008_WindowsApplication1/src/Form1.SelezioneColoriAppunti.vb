@@ -16,11 +16,10 @@ Partial Public Class Form1
         Dim r As Single = TrackBar1.Value, v As Single = TrackBar2.Value, b As Single = TrackBar3.Value, a As Single = TrackBar4.Value
         Try
 
-            bit = ZallaTia_IMMAGINE_RGBA(DirectCast(PictureBox1.Image, Bitmap), r, v, b, a)
+            bit = ZallaTia_IMMAGINE_RGBA(PictureBox1.Image, r, v, b, a)
             PictureBox1.Image = bit
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ColoriToolStripMenuItem.Text)
-            Dim bitma As Image = PictureBox1.Image
             ' Order matters here. The result is first drawn onto the current drawing surface, then
             ' Grafica is rebound to the new bitmap so later drawing lands on the displayed image.
             Grafica.DrawImage(bit, 0, 0)
@@ -35,7 +34,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         ' Restores the snapshot that car_p saved before the colour panel opened, discarding the
         ' preview. Image.FromFile keeps the file open for as long as the image lives.
-        PictureBox1.Image = Image.FromFile(pipo)
+        PictureBox1.Image = Image.FromFile(file_istantanea)
 
         GroupBox2.Visible = False
         GroupBox1.Visible = False
@@ -55,10 +54,10 @@ Partial Public Class Form1
             Dim bit As Bitmap
             Dim r, v, b, a As Single
             Dim bita As Bitmap = qopia
-            r = TrackBar1.Value / 1
-            v = TrackBar2.Value / 1
-            b = TrackBar3.Value / 1
-            a = TrackBar4.Value / 1
+            r = TrackBar1.Value
+            v = TrackBar2.Value
+            b = TrackBar3.Value
+            a = TrackBar4.Value
 
 
             bit = ZallaTia_IMMAGINE_RGBA(bita, r, v, b, a)
@@ -111,13 +110,12 @@ Partial Public Class Form1
 
     Private Sub picturebox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         If salvato = False Then
-            ' Style 4 is Yes/No. Any answer but Yes keeps the current unsaved image.
-            If MsgBox(lig(88), 4) = vbYes Then
+            ' Any answer but Yes keeps the current unsaved image.
+            If MsgBox(lig(88), MsgBoxStyle.YesNo) = vbYes Then
             Else
                 Exit Sub
             End If
         End If
-        Dim pb As PictureBox = DirectCast(sender, PictureBox)
         Dim AD() As String = e.Data.GetData(DataFormats.FileDrop)
         Dim estensione As String = Path.GetExtension(AD(0))
         ' Only the first dropped file is used. The extension test ignores case, and anything
@@ -178,7 +176,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
             If salvato = False Then
-                If MsgBox(lig(88), 4) = vbYes Then
+                If MsgBox(lig(88), MsgBoxStyle.YesNo) = vbYes Then
                 Else
                     GroupBox1.Visible = False
                     Panel5.Visible = True
@@ -216,7 +214,7 @@ Partial Public Class Form1
                 m = Math.Min(m, 4000)
                 x = Math.Min(x, 4000)
             End If
-            Dim bitma As Bitmap = ZallaTia_IMMAGINE_RIDIMENSIONA(DirectCast(PictureBox1.Image, Bitmap), m, x, defo)
+            Dim bitma As Bitmap = ZallaTia_IMMAGINE_RIDIMENSIONA(PictureBox1.Image, m, x, defo)
 
 
             PictureBox1.Image = bitma
@@ -282,7 +280,6 @@ Partial Public Class Form1
 
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.Click
         If variabili.sel = False Then Exit Sub
-        Dim pnt3 As Point
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 des()
@@ -311,11 +308,9 @@ Partial Public Class Form1
 
                     Label8.Text = Str(point1.X) & "," & Str(point1.Y)
 
-                    pnt3 = e.Location
                     ' The rectangle starts at point0, the top left corner, and grows right and down:
                     ' corners (100,100) and (40,60) give a 60x40 area at (40,60).
-                    Dim rett As New Rectangle(point0.X, point0.Y, Math.Abs(point1.X - point0.X), Math.Abs(point1.Y - point0.Y))
-                    rec = rett
+                    rec = New Rectangle(point0.X, point0.Y, Math.Abs(point1.X - point0.X), Math.Abs(point1.Y - point0.Y))
                     nsel = 2
                     ena_menu(True)
 
@@ -371,8 +366,7 @@ Partial Public Class Form1
                 ' A zero width or height is skipped, so the rubber band is redrawn only once the
                 ' pointer has moved on both axes.
                 If Math.Abs(pnt.X - inizio.X) <> 0 And Math.Abs(pnt.Y - inizio.Y) <> 0 And nsel = 1 Then
-                    Dim rett As New Rectangle(Math.Min(inizio.X, pnt.X), Math.Min(inizio.Y, pnt.Y), Math.Abs(pnt.X - inizio.X), Math.Abs(pnt.Y - inizio.Y))
-                    rec = rett
+                    rec = New Rectangle(Math.Min(inizio.X, pnt.X), Math.Min(inizio.Y, pnt.Y), Math.Abs(pnt.X - inizio.X), Math.Abs(pnt.Y - inizio.Y))
 
                     rect = e.Location
                     PictureBox1.Invalidate()
@@ -547,7 +541,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub paste()
         If salvato = False Then
-            If MsgBox(lig(88), 4) = vbYes Then
+            If MsgBox(lig(88), MsgBoxStyle.YesNo) = vbYes Then
             Else
                 Exit Sub
             End If
@@ -656,12 +650,11 @@ Partial Public Class Form1
         Try
 
 
-            Dim bita As Bitmap = ZallaTia_IMMAGINE_RGBA(DirectCast(PictureBox1.Image, Bitmap), r.Value, v.Value, b.Value, a.Value)
+            Dim bita As Bitmap = ZallaTia_IMMAGINE_RGBA(PictureBox1.Image, r.Value, v.Value, b.Value, a.Value)
 
             PictureBox1.Image = bita
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ColoriToolStripMenuItem.Text)
-            Dim bitma As Image = PictureBox1.Image
             ' Same order as in colorix: draw onto the old surface first, then rebind Grafica to
             ' the new bitmap.
             Grafica.DrawImage(bita, 0, 0)
@@ -760,8 +753,8 @@ Partial Public Class Form1
 
             ' Str puts a leading space before non-negative numbers, so p_n = 3 gives a name ending
             ' in " 3rule.png". p_n grows on every call, so earlier snapshots are not overwritten.
-            pipo = variabili.passaggi & Str(p_n) & "rule.png"
-            PictureBox1.Image.Save(pipo, System.Drawing.Imaging.ImageFormat.Png)
+            file_istantanea = variabili.passaggi & Str(p_n) & "rule.png"
+            PictureBox1.Image.Save(file_istantanea, System.Drawing.Imaging.ImageFormat.Png)
             p_n += 1
             TrackBar1.Value = 1
             TrackBar2.Value = 1
@@ -771,10 +764,10 @@ Partial Public Class Form1
             Dim r, v, b, a As Single
             PictureBox3.Image = PictureBox1.Image
 
-            r = TrackBar1.Value / 1
-            v = TrackBar2.Value / 1
-            b = TrackBar3.Value / 1
-            a = TrackBar4.Value / 1
+            r = TrackBar1.Value
+            v = TrackBar2.Value
+            b = TrackBar3.Value
+            a = TrackBar4.Value
             qopia = ZallaTia_IMMAGINE_RGBA(bita, r, v, b, a)
 
             PictureBox3.Image = qopia
@@ -808,7 +801,6 @@ Partial Public Class Form1
             PictureBox1.Image = bita
             PictureBox1.Refresh()
             AggiungiElementoCronologia(ToolStripMenuItem3.Text)
-            Dim bitma As Image = PictureBox1.Image
             salvato = False
             des()
         Catch ex As Exception
@@ -826,7 +818,6 @@ Partial Public Class Form1
 
     Private Sub cut_image()
         Try
-            Dim rettangolo As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
             Dim rett As New Rectangle(variabili.p0.X, variabili.p0.Y, Math.Abs(variabili.p1.X - variabili.p0.X), Math.Abs(variabili.p1.Y - variabili.p0.Y))
 
             Dim bita As Bitmap = Disegno

@@ -29,8 +29,7 @@ Partial Public Class Form1
         Try
 
             Dim m1 As Image = PictureBox1.Image
-            Dim m2 As New Bitmap(rec.Width, rec.Height)
-            m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
+            Dim m2 As Bitmap = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
             PictureBox2.Image = m2
             clipo.Image = m2
             Clipboard.Clear()
@@ -71,8 +70,7 @@ Partial Public Class Form1
             Label8.Text = Str(point1.X) + "," + Str(point1.Y)
             ' Abs keeps width and height non-negative even if point1 lies left of or above point0;
             ' for a w 800, h 600 image the selection is (0,0,800,600).
-            Dim r As New Rectangle(point0.X, point0.Y, Abs(point1.X - point0.X), Abs(point1.Y - point0.Y))
-            rec = r
+            rec = New Rectangle(point0.X, point0.Y, Abs(point1.X - point0.X), Abs(point1.Y - point0.Y))
 
             sel = True : nsel = 2
             ena_menu(True)
@@ -83,7 +81,7 @@ Partial Public Class Form1
     Private Sub Ruota90ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ruota90ToolStripMenuItem.Click
         rote(1)
     End Sub
-    Private Sub rote(ByVal iii As Integer)
+    Private Sub rote(ByVal verso As Integer)
         '=================================================
         If salvato = False Then
             ' Yes goes on with the change even though the image is unsaved; No leaves the image as
@@ -100,7 +98,7 @@ Partial Public Class Form1
         svuota()
         ' Cases 2 and 3 apply the same turn; any other value rotates nothing but still saves and
         ' pastes.
-        Select Case iii
+        Select Case verso
             Case 1
                 ' A 90-degree turn swaps the sides: 800x600 becomes 600x800.
                 PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -144,9 +142,8 @@ Partial Public Class Form1
         Try
 
             Dim m1 As Image = PictureBox1.Image
-            Dim m2 As New Bitmap(rec.Width, rec.Height)
             ' If crop throws, the catch is silent and PictureBox1.Image stays unchanged.
-            m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
+            Dim m2 As Bitmap = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
             ' The crop is taken before anything is drawn, because the fill below paints over the
             ' whole box and m2 is the only copy of the selected pixels that survives it.
             PictureBox1.Image = m2
@@ -181,9 +178,7 @@ Partial Public Class Form1
         Try
 
             Dim m1 As Image = PictureBox1.Image
-            Dim m2 As New Bitmap(rec.Width, rec.Height)
-            m2 = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
-            Dim r As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
+            Dim m2 As Bitmap = crop(m1, inizio.X, inizio.Y, rec.Width, rec.Height)
             Dim r1 As New Rectangle(0, 0, PictureBox1.Width, PictureBox1.Height)
             Dim nB As Bitmap = Disegno
             ModificaDimensioni(nB.Width, nB.Height)
@@ -287,7 +282,7 @@ Partial Public Class Form1
     Private Sub subito()
         Try
             ' Double quotes are removed so a path passed quoted still resolves.
-            cfil = Replace(cfil, Chr(34), "")
+            cfil = Replace(cfil, ControlChars.Quote, "")
             If cfil = "" Then Exit Sub
             Dim estensione As String = IO.Path.GetExtension(cfil)
             ' The extension test is case-insensitive; any extension outside this list goes to
@@ -436,7 +431,6 @@ Partial Public Class Form1
         PictureBox1.Refresh()
 
         AggiungiElementoCronologia(FontToolStripMenuItem.Text)
-        Dim mm As Image = PictureBox1.Image
         Grafica.DrawImage(bm2, 0, 0)
         ' From here on Grafica draws on bm2, the bitmap now shown, rather than on the one it held
         ' before.
@@ -472,7 +466,6 @@ Partial Public Class Form1
             PictureBox1.Image = bp
             PictureBox1.Refresh()
             AggiungiElementoCronologia(SeppiaToolStripMenuItem.Text)
-            Dim mm As Image = PictureBox1.Image
             Grafica.DrawImage(bp, 0, 0)
             ' Grafica is pointed at the new sepia bitmap so later drawing lands on what is shown.
             Grafica.Dispose()
@@ -542,7 +535,7 @@ Partial Public Class Form1
 
             ' figura 0 draws a rectangle and any other value an ellipse, unlike cmargi, which
             ' fills only for 0 or 1.
-            Dim sb1 As New SolidBrush(Color.FromArgb(Colore.A, Colore.R, Colore.G, Colore.B))
+            Dim sb1 As New SolidBrush(Colore)
             Dim gr As Graphics
             ' This draws straight into the bitmap PictureBox1 is showing, not through Grafica.
             gr = Graphics.FromImage(PictureBox1.Image)
@@ -554,7 +547,6 @@ Partial Public Class Form1
             End If
             des()
             AggiungiElementoCronologia(forma.Text)
-            Dim mm As Image = PictureBox1.Image
             salvato = False
         Catch ex As Exception
         End Try

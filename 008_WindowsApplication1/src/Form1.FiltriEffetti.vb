@@ -129,7 +129,6 @@ Partial Public Class Form1
         tav_color.Dispose()
         If faix = True Then
             AggiungiElementoCronologia(SostituireColoreToolStripMenuItem.Text)
-            Dim ds As Image = PictureBox1.Image
         End If
         ' faix is cleared after it is read so the next dialog starts from False.
         faix = False
@@ -159,16 +158,14 @@ Partial Public Class Form1
 #Region "filtri"
     Private Sub BlueToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlueToolStripMenuItem.Click
         Try
-            ' The four colour items differ only in the value of cosa (0 to 3) set before blur and
+            ' The four colour items differ only in the value of cosa (0 to 3) set before filtro_colore and
             ' in their history label.
             cosa = 0
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(BlueToolStripMenuItem.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             ' Same order as in the other colour filters: draw the result through the old Grafica,
             ' then point Grafica at the new bitmap so later drawing lands on what is displayed.
             Grafica.DrawImage(Bmm, 0, 0)
@@ -181,12 +178,10 @@ Partial Public Class Form1
         Try
             cosa = 1
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(RedToolStripMenuItem.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -197,12 +192,10 @@ Partial Public Class Form1
         Try
             cosa = 2
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -213,12 +206,10 @@ Partial Public Class Form1
         Try
             cosa = 3
             Dim Bmm As Bitmap
-            Bmm = blur(CType(PictureBox1.Image, Bitmap))
+            Bmm = filtro_colore(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(YellowToolStripMenuItem1.Text)
-            Dim dx As Image
-            dx = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -228,11 +219,10 @@ Partial Public Class Form1
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
         Try
             Dim k As Bitmap = New Bitmap(PictureBox1.Image)
-            Dim oosa As String = ""
             ' datato + "PDF.png" is the handoff file for the PDF tool, and elimina_pdf later
             ' deletes this same path, so both must stay in step.
-            oosa = datato + "PDF.png"
-            k.Save(oosa, Imaging.ImageFormat.Png)
+            Dim file_pdf As String = datato + "PDF.png"
+            k.Save(file_pdf, Imaging.ImageFormat.Png)
             ' The timer is started because Shell returns at once without waiting for the tool, so
             ' polling in Timer5 is what detects its exit.
             Timer5.Enabled = True
@@ -264,10 +254,9 @@ Partial Public Class Form1
     End Sub
     Private Sub elimina_pdf()
         Try
-            Dim oosa As String = ""
-            oosa = datato + "PDF.png"
-            If System.IO.File.Exists(oosa) Then
-                System.IO.File.Delete(oosa)
+            Dim file_pdf As String = datato + "PDF.png"
+            If System.IO.File.Exists(file_pdf) Then
+                System.IO.File.Delete(file_pdf)
             End If
         Catch ex As Exception
         End Try
@@ -381,8 +370,6 @@ Partial Public Class Form1
             PictureBox1.Invalidate()
             Dim Immagine As Bitmap = PictureBox1.Image
             AggiungiElementoCronologia(t)
-            Dim rt As Image
-            rt = PictureBox1.Image
             ' Draw onto the current surface first, then rebind Grafica to the flipped bitmap so
             ' later drawing goes to the image on screen.
             Grafica.DrawImage(Immagine, 0, 0)
@@ -422,13 +409,11 @@ Partial Public Class Form1
     End Sub
     Private Sub freezerx()
         Try
-            Dim img As Image
             Dim Bmm As Bitmap
-            Bmm = freezer(CType(PictureBox1.Image, Bitmap))
+            Bmm = freezer(PictureBox1.Image)
             PictureBox1.Image = Bmm
             PictureBox1.Refresh()
             AggiungiElementoCronologia(FreezerToolStripMenuItem.Text)
-            img = PictureBox1.Image
             Grafica.DrawImage(Bmm, 0, 0)
             Grafica = Graphics.FromImage(Bmm)
             salvato = False
@@ -537,12 +522,9 @@ Partial Public Class Form1
 #Region "sfuoca e luminosita e contrasto"
     Private Sub immagine_sfuoca()
         Try
-            Dim Immagine As Bitmap
-            Immagine = CType(PictureBox1.Image, Bitmap)
-            Dim Immagine2 As Bitmap = SFOCA(Immagine, 1)
+            Dim Immagine2 As Bitmap = SFOCA(PictureBox1.Image, 1)
             PictureBox1.Image = Immagine2
             AggiungiElementoCronologia(BlurToolStripMenuItem1.Text)
-            Dim rt As Image = PictureBox1.Image
             salvato = False
         Catch ex As Exception
         End Try
@@ -627,7 +609,6 @@ Partial Public Class Form1
 
             PictureBox1.Image = b1
             AggiungiElementoCronologia(ToolStripMenuItem6.Text)
-            Dim ert As Image = PictureBox1.Image
             salvato = False
             ProgressBar1.Value = 0
         Catch ex As Exception
@@ -670,18 +651,16 @@ Partial Public Class Form1
         Using g = Graphics.FromImage(imgx)
             ' The region starts as the whole image and rec is cut out of it, so only the area
             ' outside the selection is painted with Colore, directly into the displayed image.
-            Dim ReegionPoints As Rectangle = New Rectangle(0, 0, imgx.Width, imgx.Height)
-            Using ReegionRect1 As Region = New Region(ReegionPoints)
-                ReegionRect1.Exclude(rec)
+            Using esterno As Region = New Region(New Rectangle(0, 0, imgx.Width, imgx.Height))
+                esterno.Exclude(rec)
                 Using fill As Brush = New SolidBrush(Colore)
-                    g.FillRegion(fill, ReegionRect1)
+                    g.FillRegion(fill, esterno)
                 End Using
             End Using
         End Using
         salvato = False
         des()
         AggiungiElementoCronologia(ToolStripMenuItem9.Text)
-        Dim sx As Image = PictureBox1.Image
     End Sub
 
     Private Sub oscura1()
@@ -693,7 +672,6 @@ Partial Public Class Form1
         salvato = False
         des()
         AggiungiElementoCronologia(ToolStripMenuItem9.Text)
-        Dim dx As Image = PictureBox1.Image
 
     End Sub
 
