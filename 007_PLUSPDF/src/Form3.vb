@@ -8,7 +8,7 @@ Imports iTextSharp.text.pdf
 Public Class Form3
 
     Private Sub LISTA()
-        ListBox1.Items.Add(pipo)
+        ListBox1.Items.Add(file_scelto)
         indice = ListBox1.Items.Count
         parziali()
     End Sub
@@ -34,23 +34,23 @@ Public Class Form3
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        apri_pipo1()
+        apri_files()
     End Sub
 
-    Private Sub apri_pipo()
+    Private Sub apri_file()
 
         Try
-            pipo = ""
+            file_scelto = ""
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf"
             OpenFileDialog1.ShowDialog()
 
-            pipo = OpenFileDialog1.FileName
-            If pipo = "OpenFileDialog1" Then
-                pipo = ""
+            file_scelto = OpenFileDialog1.FileName
+            If file_scelto = "OpenFileDialog1" Then
+                file_scelto = ""
                 Return
             End If
-            If pipo <> "" Then
+            If file_scelto <> "" Then
                 LISTA()
             End If
         Catch ex As Exception
@@ -58,10 +58,10 @@ Public Class Form3
         End Try
 
     End Sub
-    Private Sub apri_pipo1()
+    Private Sub apri_files()
 
         Try
-            pipo = ""
+            file_scelto = ""
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf"
             OpenFileDialog1.ShowDialog()
@@ -72,7 +72,7 @@ Public Class Form3
             Dim iFiles As Integer
             ' Multiselect is on, so every chosen file is appended in the order the dialog returns.
             For iFiles = 0 To OpenFileDialog1.FileNames.GetUpperBound(0)
-                pipo = OpenFileDialog1.FileNames(iFiles)
+                file_scelto = OpenFileDialog1.FileNames(iFiles)
 
                 LISTA()
 
@@ -195,7 +195,7 @@ Public Class Form3
         Button7.Enabled = False
 
         miofile = ""
-        pipo = ""
+        file_scelto = ""
         StampaPDFToolStripMenuItem.Enabled = False
         Button8.Enabled = False
         indice = ListBox1.Items.Count
@@ -325,11 +325,11 @@ Public Class Form3
             OpenFileDialog1.Filter = "File PDF (*.pdf)|*.pdf"
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.ShowDialog()
-            pipo = OpenFileDialog1.FileName
+            file_scelto = OpenFileDialog1.FileName
             ' Cancel leaves FileName at the "" set above. Its designer value is "OpenFileDialog1".
-            If pipo = "OpenFileDialog1" Or pipo = "" Then Exit Sub
+            If file_scelto = "OpenFileDialog1" Or file_scelto = "" Then Exit Sub
             ' The new file goes before the selected item.
-            ListBox1.Items.Insert(ListBox1.SelectedIndex, pipo)
+            ListBox1.Items.Insert(ListBox1.SelectedIndex, file_scelto)
 
             indice = ListBox1.Items.Count
             If indice > 1 Then

@@ -22,7 +22,7 @@ Module Module1
     ''' </summary>
     Public datamiox As String
     Public miofile As String
-    Public pipo As String
+    Public file_scelto As String
     Public indice As Integer
     Public testo_nuovo As String
     Public ante As String

@@ -722,12 +722,12 @@ namespace WindowsApplication1
 		}
 
 		/// <summary>
-		/// Appends Module1.pipo to the list and refreshes Module1.indice. Merging needs at least
+		/// Appends Module1.file_scelto to the list and refreshes Module1.indice. Merging needs at least
 		/// two entries, and removing needs at least one.
 		/// </summary>
 		private void LISTA()
 		{
-			ListBox1.Items.Add(Module1.pipo);
+			ListBox1.Items.Add(Module1.file_scelto);
 			Module1.indice = ListBox1.Items.Count;
 			if (Module1.indice > 1)
 			{
@@ -755,10 +755,10 @@ namespace WindowsApplication1
 				{
 					return;
 				}
-				Module1.pipo = OpenFileDialog1.FileName;
+				Module1.file_scelto = OpenFileDialog1.FileName;
 				// "OpenFileDialog1" is the file name the dialog starts with in
 				// InitializeComponent, so a result equal to it is not added.
-				if (!Operators.CompareString(Module1.pipo, "OpenFileDialog1", false).Equals(0))
+				if (!Operators.CompareString(Module1.file_scelto, "OpenFileDialog1", false).Equals(0))
 				{
 					LISTA();
 				}
@@ -1095,10 +1095,10 @@ namespace WindowsApplication1
 					{
 						return;
 					}
-					Module1.pipo = OpenFileDialog1.FileName;
-					if (!Operators.CompareString(Module1.pipo, "OpenFileDialog1", false).Equals(0))
+					Module1.file_scelto = OpenFileDialog1.FileName;
+					if (!Operators.CompareString(Module1.file_scelto, "OpenFileDialog1", false).Equals(0))
 					{
-						ListBox1.Items.Insert(ListBox1.SelectedIndex, Module1.pipo);
+						ListBox1.Items.Insert(ListBox1.SelectedIndex, Module1.file_scelto);
 						Module1.indice = ListBox1.Items.Count;
 						if (Module1.indice > 1)
 						{

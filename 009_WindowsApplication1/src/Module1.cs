@@ -10,7 +10,7 @@ namespace WindowsApplication1
     {
         public static string miofile;
         public static int n_pdf;
-        public static string pipo;
+        public static string file_scelto;
         public static int indice;
         public static string datamio;
         public static string datamiox;
